@@ -1,0 +1,4 @@
+Partial Class 受信メイン
+    Inherits System.Windows.Forms.Form
+
+End Class
