@@ -14,6 +14,12 @@ Partial Public Class Form_Hinsyu2
     Dim lstHakari(30) As C1.Win.C1FlexGrid.C1FlexGrid
     Dim tpManager As TabPageManager
 
+    ' Form_HinsyuMaster.m_Mode: 0 adds a product, anything else edits one.
+    Private Enum EN_MODE
+        Add = 0
+        Update = 1
+    End Enum
+
     Private m_DragNo As Integer
     ''' <summary>
     ''' Same 0 to 30 bound as the control arrays, so one status entry can sit at the same index as

@@ -28,6 +28,7 @@ Module Module1
     Public 通信中 As Boolean
     Public データベースファイル名 As String
     Public データベース As DAO.Database
+    Public DAODBEngine_definst As New DAO.DBEngine
     Public SQLText As String
     Public 日付 As Date
     Public 集計開始時刻 As Date
@@ -177,6 +178,12 @@ Module Module1
         Integer型 = 3
         Long型 = 4
         Date型 = 5
+    End Enum
+
+    ' はかり情報().通信方式 and INI key MT: 1 serial COM port (Bluetooth SPP or USB), 2 ZBee.
+    Public Enum 通信方式 As Short
+        Serial = 1
+        ZBee = 2
     End Enum
 
     Public Delegate Sub DlgClosePort(ByVal PortNo As Integer)

@@ -1,4 +1,10 @@
 Public Class 通信設定
+    ' Values of はかり情報ワーク().通信方式 (INI key MT), as 通信方式 in Module1.
+    Public Enum eHakarishikibetsu As Short
+        Bluetooth = 1
+        ZiBee = 2
+    End Enum
+
     Private BZ画面遷移FLG As Boolean
 
     Private Sub リスト_AfterEdit(ByVal sender As System.Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs) Handles リスト.AfterEdit

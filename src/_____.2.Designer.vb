@@ -3259,8 +3259,8 @@ Partial Class 受信メイン
     Private WithEvents ToolStripMenuItem30_Check3 As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents Timer再接続 As System.Windows.Forms.Timer
     Private WithEvents Image2 As System.Windows.Forms.PictureBox
-    Private WithEvents ProgressBar As System.Windows.Forms.ProgressBar
-    Private WithEvents LabelMes As System.Windows.Forms.Label
+    Friend WithEvents ProgressBar As System.Windows.Forms.ProgressBar
+    Friend WithEvents LabelMes As System.Windows.Forms.Label
     Private WithEvents Buttonグラフ As System.Windows.Forms.Button
     Private WithEvents ContextMenuStrip6 As System.Windows.Forms.ContextMenuStrip
     Private WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
@@ -3273,7 +3273,7 @@ Partial Class 受信メイン
     Private WithEvents PictureBox1 As System.Windows.Forms.PictureBox
     Private WithEvents PictureBox2 As System.Windows.Forms.PictureBox
     Private WithEvents TimerRcv As System.Windows.Forms.Timer
-    Private WithEvents TimerTimeOut As System.Windows.Forms.Timer
+    Friend WithEvents TimerTimeOut As System.Windows.Forms.Timer
     Private WithEvents MainMenu1 As System.Windows.Forms.MenuStrip
     Private WithEvents ファイル As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents 終了 As System.Windows.Forms.ToolStripMenuItem
@@ -3281,7 +3281,7 @@ Partial Class 受信メイン
     Private WithEvents セットアップガイドToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents 取扱説明書 As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents バージョン情報 As System.Windows.Forms.ToolStripMenuItem
-    Private WithEvents TimerResend As System.Windows.Forms.Timer
+    Friend WithEvents TimerResend As System.Windows.Forms.Timer
     Private WithEvents cmd品種設定 As System.Windows.Forms.Button
 
 End Class

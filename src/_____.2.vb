@@ -112,7 +112,7 @@ Partial Public Class 受信メイン
             If 接続ポート番号(再接続番号) = 0 Then Exit Sub
 
             If hSerialPort(再接続番号).ToInt32 > 0 Then
-                CommPortClose(再接続番号)
+                ClosePort(再接続番号)
             End If
 
             ' The result is checked when Timer再接続 fires, not right away.

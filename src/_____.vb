@@ -9,14 +9,14 @@ Partial Public Class 受信メイン
     ''' While the communication-settings screen is being opened, closing is let through untouched;
     ''' otherwise the close is cancelled unless 処理終了 reports that shutdown finished.
     ''' </summary>
-    Private Sub 受信メイン_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub 受信メイン_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         '通信設定呼び出し前のイベントは全て無視。
         If 通信設定画面表示遷移FLG = True Then Exit Sub
         '終了処理完了していなければキャンセル。
         If 処理終了() = False Then e.Cancel = True
     End Sub
 
-    Private Sub 受信メイン_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub 受信メイン_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Load
         Dim Index As Integer
 
         受信メイン表示中 = True
@@ -282,7 +282,7 @@ Partial Public Class 受信メイン
         処理終了()
     End Sub
 
-    Private Sub 受信メイン_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub 受信メイン_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         Dim Index As Integer
         Dim ラベル間隔, ラベル左端 As Short
         Dim ラベル高, ラベル上端 As Short
