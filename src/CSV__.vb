@@ -221,13 +221,13 @@ Public Class CSV書出
                 sw.WriteLine(GetHeaderStr.ToString)
 
                 Do Until .EOF
-                    NowDate = フィールド読み出し("", Rs)
+                    NowDate = フィールド読み出し("受信日時", Rs)
                     NowDate = NowDate.Date '時刻は切捨て
-                    tTime = フィールド読み出し("", Rs)
+                    tTime = フィールド読み出し("受信日時", Rs)
                     sTime = tTime.ToString("HH:mm:ss")                                      '時刻表示
-                    skey = フィールド読み出し("", Rs)                                       ' キー項目
-                    GO = GetUnitStr(フィールド読み出し("", Rs))                             '単位
-                    GOOT = フィールド読み出し("", Rs)                                       'GO/OT
+                    skey = フィールド読み出し("はかりNo", Rs)                                       ' キー項目
+                    GO = GetUnitStr(フィールド読み出し("単位", Rs))                             '単位
+                    GOOT = フィールド読み出し("MNo", Rs)                                       'GO/OT
                     i = i + 1                                                              '連番
 
                     all = {NowDate, sTime, i, skey, GO, GOOT}
@@ -366,7 +366,7 @@ Err_:
                             If ヘッダ管理情報(fld).合計処理 = True Then
                                 SQLText = "SELECT SUM(" & ヘッダ管理情報(fld).ヘッダ & ") AS A FROM 受信データ WHERE (" & SclDateSQL & ") AND (" & sclStr & ");"
                                 Rs2 = データベース.OpenRecordset(SQLText, DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges, DAO.LockTypeEnum.dbOptimistic)
-                                sw.WriteLine(ヘッダ管理情報(fld).意味 & "," & VB.IIf(フィールド読み出し("", Rs2) = "", "0", フィールド読み出し("", Rs2)))
+                                sw.WriteLine(ヘッダ管理情報(fld).意味 & "," & VB.IIf(フィールド読み出し("A", Rs2) = "", "0", フィールド読み出し("A", Rs2)))
                                 Rs2.Close()
                             End If
                         Next fld
@@ -376,13 +376,13 @@ Err_:
                         sw.WriteLine(GetHeaderStr.ToString)
 
                         Do Until .EOF
-                            NowDate = フィールド読み出し("", Rs)
+                            NowDate = フィールド読み出し("受信日時", Rs)
                             NowDate = NowDate.Date '時刻は切捨て
-                            tTime = フィールド読み出し("", Rs)
+                            tTime = フィールド読み出し("受信日時", Rs)
                             sTime = tTime.ToString("HH:mm:ss")                                      '時刻表示
-                            skey = フィールド読み出し("", Rs)                                       ' キー項目
-                            GO = GetUnitStr(フィールド読み出し("", Rs))                             '単位
-                            GOOT = フィールド読み出し("", Rs)                                       'GO/OT
+                            skey = フィールド読み出し("はかりNo", Rs)                                       ' キー項目
+                            GO = GetUnitStr(フィールド読み出し("単位", Rs))                             '単位
+                            GOOT = フィールド読み出し("MNo", Rs)                                       'GO/OT
                             i = i + 1                                                              '連番
 
                             all = {NowDate, sTime, i, skey, GO, GOOT}
@@ -513,13 +513,13 @@ Err_:
                         sw.WriteLine(GetHeaderStr.ToString)
 
                         Do Until .EOF
-                            NowDate = フィールド読み出し("", Rs)
+                            NowDate = フィールド読み出し("受信日時", Rs)
                             NowDate = NowDate.Date '時刻は切捨て
-                            tTime = フィールド読み出し("", Rs)
+                            tTime = フィールド読み出し("受信日時", Rs)
                             sTime = tTime.ToString("HH:mm:ss")                                      '時刻表示
-                            skey = フィールド読み出し("", Rs)                                       ' キー項目
-                            GO = GetUnitStr(フィールド読み出し("", Rs))                             '単位
-                            GOOT = フィールド読み出し("", Rs)                                       'GO/OT
+                            skey = フィールド読み出し("はかりNo", Rs)                                       ' キー項目
+                            GO = GetUnitStr(フィールド読み出し("単位", Rs))                             '単位
+                            GOOT = フィールド読み出し("MNo", Rs)                                       'GO/OT
                             i = i + 1                                                              '連番
 
                             all = {NowDate, sTime, i, skey, GO, GOOT}
@@ -657,7 +657,7 @@ Err_:
                                     If ヘッダ管理情報(fld).合計処理 = True Then
                                         SQLText = "SELECT SUM(" & ヘッダ管理情報(fld).ヘッダ & ") AS A FROM 受信データ WHERE (" & DayDateSQL & ") AND (" & SclDateSQL & ");"
                                         Rs2 = データベース.OpenRecordset(SQLText, DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges, DAO.LockTypeEnum.dbOptimistic)
-                                        sw.WriteLine(ヘッダ管理情報(fld).意味 & "," & VB.IIf(フィールド読み出し("", Rs2) = "", "0", フィールド読み出し("", Rs2)))
+                                        sw.WriteLine(ヘッダ管理情報(fld).意味 & "," & VB.IIf(フィールド読み出し("A", Rs2) = "", "0", フィールド読み出し("A", Rs2)))
                                         Rs2.Close()
                                     End If
                                 Next fld
@@ -666,13 +666,13 @@ Err_:
                                 sw.WriteLine(GetHeaderStr.ToString)
 
                                 Do Until .EOF
-                                    NowDate = フィールド読み出し("", Rs)
+                                    NowDate = フィールド読み出し("受信日時", Rs)
                                     NowDate = NowDate.Date '時刻は切捨て
-                                    tTime = フィールド読み出し("", Rs)
+                                    tTime = フィールド読み出し("受信日時", Rs)
                                     sTime = tTime.ToString("HH:mm:ss")                                      '時刻表示
-                                    skey = フィールド読み出し("", Rs)                                       ' キー項目
-                                    GO = GetUnitStr(フィールド読み出し("", Rs))                             '単位
-                                    GOOT = フィールド読み出し("", Rs)                                       'GO/OT
+                                    skey = フィールド読み出し("はかりNo", Rs)                                       ' キー項目
+                                    GO = GetUnitStr(フィールド読み出し("単位", Rs))                             '単位
+                                    GOOT = フィールド読み出し("MNo", Rs)                                       'GO/OT
                                     i = i + 1
 
                                     all = {NowDate, sTime, i, skey, GO, GOOT}
@@ -826,7 +826,7 @@ Err_:
 
 				Do Until .EOF
                     VSFG日付(sd, 1) = sd.ToString
-                    VSFG日付(sd, 2) = フィールド読み出し("", Rs)
+                    VSFG日付(sd, 2) = フィールド読み出し("A", Rs)
 
                     .MoveNext()
                     sd = sd + 1
@@ -845,7 +845,7 @@ Err_:
                 VSFGはかり.Rows.Count = 1001
 
                 Do Until .EOF
-                    SclNo = フィールド読み出し("", Rs)
+                    SclNo = フィールド読み出し("A", Rs)
                     VSFGはかり(sd, 1) = SclNo
                     VSFGはかり(sd, 2) = はかり情報(SclNo).はかり名称
 

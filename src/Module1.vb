@@ -859,7 +859,7 @@ Module Module1
                 If .RecordCount <> 0 Then
                     While Not .EOF
 
-                        If フィールド読み出し("", Rs_D) = Index.ToString Then
+                        If フィールド読み出し("はかりNo", Rs_D) = Index.ToString Then
                             受信リスト.VSFG.RemoveItem(受信リスト.VSFG.Rows.Count - 1 - cnt)
                             Exit While
                         End If
@@ -984,14 +984,14 @@ Module Module1
             .Move(受信リスト.VSFG.Rows.Count - 1)
 
             While Not .EOF
-                SerialNo = フィールド読み出し("", Rec)
+                SerialNo = フィールド読み出し("はかりNo", Rec)
                 RecCnt = 受信リスト.VSFG.Rows.Count
-                TmpDate = CDate(フィールド読み出し("", Rec))
+                TmpDate = CDate(フィールド読み出し("受信日時", Rec))
                 CutDate = TmpDate.Date
-                TmpDate = CDate(フィールド読み出し("", Rec))
+                TmpDate = CDate(フィールド読み出し("受信日時", Rec))
                 TmpDate = TmpDate.ToString("HH:mm:ss")
-                UnitStr = GetUnitStr(フィールド読み出し("", Rec))
-                Index = フィールド読み出し("", Rec)
+                UnitStr = GetUnitStr(フィールド読み出し("単位", Rec))
+                Index = フィールド読み出し("MNo", Rec)
                 sWork = New Object() {CutDate, TmpDate, RecCnt, SerialNo, UnitStr, Index}
                 For i = 1 To 6
                     ColumnDisplayFlag = (表示フィールド & 汎用表示フィールド).Substring(i - 1, 1)
@@ -1133,12 +1133,12 @@ Module Module1
                 i = 1
                 汎用表示フィールド = ""
                 While i <= .RecordCount
-                    ヘッダ管理情報(i).ヘッダ = フィールド読み出し("", Rec)
-                    ヘッダ管理情報(i).意味 = フィールド読み出し("", Rec)
-                    ヘッダ管理情報(i).重量FLG = フィールド読み出し("", Rec)
-                    ヘッダ管理情報(i).表示 = フィールド読み出し("", Rec)
-                    ヘッダ管理情報(i).合計処理 = フィールド読み出し("", Rec)
-                    ヘッダ管理情報(i).合計可能 = フィールド読み出し("", Rec)
+                    ヘッダ管理情報(i).ヘッダ = フィールド読み出し("ヘッダ", Rec)
+                    ヘッダ管理情報(i).意味 = フィールド読み出し("意味", Rec)
+                    ヘッダ管理情報(i).重量FLG = フィールド読み出し("重量フラグ", Rec)
+                    ヘッダ管理情報(i).表示 = フィールド読み出し("表示", Rec)
+                    ヘッダ管理情報(i).合計処理 = フィールド読み出し("合計処理", Rec)
+                    ヘッダ管理情報(i).合計可能 = フィールド読み出し("合計可能", Rec)
                     If ヘッダ管理情報(i).表示 Then
                         汎用表示フィールド = 汎用表示フィールド & "1"
                     Else
@@ -1920,11 +1920,11 @@ Module Module1
             lst.Rows.Count = 1
             While Not Rec.EOF
                 lst.Rows.Count += 1
-                lst.Item(lst.Rows.Count - 1, 0) = フィールド読み出し("", Rec)
-                lst.Item(lst.Rows.Count - 1, 1) = フィールド読み出し("", Rec)
-                lst.Item(lst.Rows.Count - 1, 2) = フィールド読み出し("", Rec)
-                lst.Item(lst.Rows.Count - 1, 3) = フィールド読み出し("", Rec)
-                lst.Item(lst.Rows.Count - 1, 4) = フィールド読み出し("", Rec)
+                lst.Item(lst.Rows.Count - 1, 0) = フィールド読み出し("MNo", Rec)
+                lst.Item(lst.Rows.Count - 1, 1) = フィールド読み出し("品名", Rec)
+                lst.Item(lst.Rows.Count - 1, 2) = フィールド読み出し("下限値", Rec)
+                lst.Item(lst.Rows.Count - 1, 3) = フィールド読み出し("上限値", Rec)
+                lst.Item(lst.Rows.Count - 1, 4) = フィールド読み出し("小数点", Rec)
                 Rec.MoveNext()
             End While
             Rec.Close()
@@ -1958,13 +1958,13 @@ Module Module1
             Rec = データベース.OpenRecordset(strSQL, RecordsetTypeEnum.dbOpenDynaset, RecordsetOptionEnum.dbSeeChanges, LockTypeEnum.dbOptimistic)
 
             While Not Rec.EOF
-                iHakari = フィールド読み出し("", Rec)
+                iHakari = フィールド読み出し("はかりNo", Rec)
                 iHinban = tpHinsyuNoMemory(iHakari).iHinbanIndex
-                tpHinsyuNoMemory(iHakari).tHinban(iHinban).iMNo = フィールド読み出し("", Rec)
-                tpHinsyuNoMemory(iHakari).tHinban(iHinban).cName = フィールド読み出し("", Rec)
-                tpHinsyuNoMemory(iHakari).tHinban(iHinban).sLower = フィールド読み出し("", Rec)
-                tpHinsyuNoMemory(iHakari).tHinban(iHinban).sUpper = フィールド読み出し("", Rec)
-                tpHinsyuNoMemory(iHakari).tHinban(iHinban).iPoint = フィールド読み出し("", Rec)
+                tpHinsyuNoMemory(iHakari).tHinban(iHinban).iMNo = フィールド読み出し("MNo", Rec)
+                tpHinsyuNoMemory(iHakari).tHinban(iHinban).cName = フィールド読み出し("品名", Rec)
+                tpHinsyuNoMemory(iHakari).tHinban(iHinban).sLower = フィールド読み出し("下限値", Rec)
+                tpHinsyuNoMemory(iHakari).tHinban(iHinban).sUpper = フィールド読み出し("上限値", Rec)
+                tpHinsyuNoMemory(iHakari).tHinban(iHinban).iPoint = フィールド読み出し("小数点", Rec)
                 Rec.MoveNext()
             End While
             Rec.Close()
@@ -1998,13 +1998,13 @@ Module Module1
             Rec = データベース.OpenRecordset(strSQL, RecordsetTypeEnum.dbOpenDynaset, RecordsetOptionEnum.dbSeeChanges, LockTypeEnum.dbOptimistic)
 
             While Not Rec.EOF
-                iHakari = フィールド読み出し("", Rec)
-                iHinban = フィールド読み出し("", Rec)
-                tpHinsyuMemory(iHakari).tHinban(iHinban).iMNo = フィールド読み出し("", Rec)
-                tpHinsyuMemory(iHakari).tHinban(iHinban).cName = フィールド読み出し("", Rec)
-                tpHinsyuMemory(iHakari).tHinban(iHinban).sLower = フィールド読み出し("", Rec)
-                tpHinsyuMemory(iHakari).tHinban(iHinban).sUpper = フィールド読み出し("", Rec)
-                tpHinsyuMemory(iHakari).tHinban(iHinban).iPoint = フィールド読み出し("", Rec)
+                iHakari = フィールド読み出し("はかりNo", Rec)
+                iHinban = フィールド読み出し("品番", Rec)
+                tpHinsyuMemory(iHakari).tHinban(iHinban).iMNo = フィールド読み出し("MNo", Rec)
+                tpHinsyuMemory(iHakari).tHinban(iHinban).cName = フィールド読み出し("品名", Rec)
+                tpHinsyuMemory(iHakari).tHinban(iHinban).sLower = フィールド読み出し("下限値", Rec)
+                tpHinsyuMemory(iHakari).tHinban(iHinban).sUpper = フィールド読み出し("上限値", Rec)
+                tpHinsyuMemory(iHakari).tHinban(iHinban).iPoint = フィールド読み出し("小数点", Rec)
                 Rec.MoveNext()
             End While
             Rec.Close()
