@@ -2673,12 +2673,12 @@ sub_exit:
             Exit Sub
         End If
 
-        value_opt = Single.TryParse(フィールド読み出し("小数点", RS), value)
-        lower_opt = Single.TryParse(フィールド読み出し("下限値", RS), lower)
-        upper_opt = Single.TryParse(フィールド読み出し("上限値", RS), upper)
+        value_opt = Single.TryParse(フィールド読み出し("NW", RS), value)
+        lower_opt = Single.TryParse(フィールド読み出し("LL", RS), lower)
+        upper_opt = Single.TryParse(フィールド読み出し("LH", RS), upper)
 
-        base_opt = Single.TryParse(フィールド読み出し("合計下限", RS), base_value)
-        width_opt = Single.TryParse(フィールド読み出し("合計上限", RS), width)
+        base_opt = Single.TryParse(フィールド読み出し("PL", RS), base_value)
+        width_opt = Single.TryParse(フィールド読み出し("PH", RS), width)
 
         If value_opt Then
             If lower_opt Then

@@ -801,13 +801,13 @@ Partial Public Class 受信メイン
     Public Function 処理終了() As Boolean
         Dim StrBuf As String
         Dim MesBuf As String
-        Dim 戻り値 As String
+        Dim 戻り値 As DialogResult
 
         '処理終了(Exit)
         MesBuf = My.Application.Info.Title & "を終了します。" & CR & "よろしいですか？"
         StrBuf = My.Application.Info.Title & "終了確認"
 
-        戻り値 = MessageBox.Show(MesBuf, StrBuf, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2).ToString
+        戻り値 = MessageBox.Show(MesBuf, StrBuf, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
 
         Select Case 戻り値
             Case DialogResult.Yes
