@@ -53,30 +53,6 @@ Module Module1
     Public AllShow As Boolean   'データベース内のデータを一括表示True
     Public BeepLH As Boolean   'YOT上下限チェック結果ブザー有無True
 
-    Public Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
-    Public Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
-    Public Declare Function timeGetTime Lib "winmm.dll" () As Integer
-    Public Declare Auto Function CreateFile Lib "kernel32.dll" Alias "CreateFile" ( _
-    ByVal lpFileName As String, _
-    ByVal dwDesiredAccess As Integer, _
-    ByVal dwShareMode As Integer, _
-    ByVal lpSecurityAttributes As IntPtr, _
-    ByVal dwCreationDisposition As Integer, _
-    ByVal dwFlagsAndAttributes As Integer, _
-    ByVal hTemplateFile As IntPtr _
-    ) As IntPtr
-    Public Declare Auto Function GetCommState Lib "kernel32.dll" (ByVal nCid As IntPtr, ByRef lpDCB As DCB) As Boolean
-    Public Declare Auto Function SetCommState Lib "kernel32.dll" (ByVal nCid As IntPtr, ByRef lpDCB As DCB) As Boolean
-    Public Declare Auto Function GetCommTimeouts Lib "kernel32.dll" (ByVal hFile As IntPtr, ByRef lpCommTimeouts As COMMTIMEOUTS) As Boolean
-    Public Declare Auto Function SetCommTimeouts Lib "kernel32.dll" (ByVal hFile As IntPtr, ByRef lpCommTimeouts As COMMTIMEOUTS) As Boolean
-    Public Declare Auto Function WriteFile Lib "kernel32.dll" (ByVal hFile As IntPtr, ByVal lpBuffer As Byte(), ByVal nNumberOfBytesToWrite As Integer, ByRef lpNumberOfBytesWritten As Integer, ByVal lpOverlapped As IntPtr) As Boolean
-    Public Declare Auto Function ReadFile Lib "kernel32.dll" (ByVal hFile As IntPtr, ByVal lpBuffer As Byte(), ByVal nNumberOfBytesToRead As Integer, ByRef lpNumberOfBytesRead As Integer, ByVal lpOverlapped As IntPtr) As Boolean
-    Public Declare Auto Function CloseHandle Lib "kernel32.dll" (ByVal hObject As IntPtr) As Boolean
-    Public Declare Function GetCommModemStatus Lib "kernel32" Alias "GetCommModemStatus" (ByVal hFile As IntPtr, ByRef lpModemStat As Integer) As Integer
-    Public Declare Function SetupComm Lib "kernel32" Alias "SetupComm" (ByVal hFile As Integer, ByVal dwInQueue As Integer, ByVal dwOutQueue As Integer) As Integer
-    Public Declare Function ClearCommError Lib "kernel32" Alias "ClearCommError" (ByVal hFile As Integer, ByRef lpErrors As Integer, ByRef lpStat As COMSTAT) As Integer
-    Public Declare Function PurgeComm Lib "kernel32" Alias "PurgeComm" (ByVal hFile As Integer, ByVal dwFlags As Integer) As Integer
-
     '通信定数
     Public Const Y_TITLE As String = "DRAVEVIA-Z"
     Public Const T_TITLE As String = "TCW-DATA-TRANSFER"
