@@ -28,6 +28,7 @@ Module Module1
     Public 通信中 As Boolean
     Public データベースファイル名 As String
     Public データベース As DAO.Database
+    Public DAODBEngine_definst As New DAO.DBEngine
     Public SQLText As String
     Public 日付 As Date
     Public 集計開始時刻 As Date
