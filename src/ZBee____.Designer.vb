@@ -134,7 +134,6 @@ Partial Class ZBee通信設定
         Me.接続確認.TabIndex = 2
         Me.接続確認.Text = "通信確認"
         Me.接続確認.UseVisualStyleBackColor = False
-        Me.接続確認.Visible = False
         '
         'ZBee通信設定
         '

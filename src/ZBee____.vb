@@ -408,7 +408,7 @@ Public Class ZBee通信設定
 
             For n = 1 To 30
                 'アドレスが一致していればOK
-                If はかり情報(CType(リスト.Item(i, 0), Integer)).ポートORアドレス.ToUpper = str(n).ToUpper Then
+                If はかり情報ワーク(CType(リスト.Item(i, 0), Integer)).ポートORアドレス.ToUpper = str(n).ToUpper Then
                     リスト.Item(i, 3) = "OK"
                     Exit For
                 End If

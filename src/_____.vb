@@ -260,7 +260,6 @@ Partial Public Class 受信メイン
     Private Sub Cmd通信設定_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cmd通信設定.Click
         Dim msg As String
 
-        通信設定画面表示遷移FLG = True
         If 通信中 = True Then
             msg = MessageBox.Show("はかりとの通信が切断されます。" & CR & "通信設定画面を表示しますか？", "通信中断の確認", _
                 MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
@@ -272,6 +271,7 @@ Partial Public Class 受信メイン
                 Exit Sub
             End If
         End If
+        通信設定画面表示遷移FLG = True
         ' The main form stays hidden while the settings dialog is open.
         Me.Visible = False
         通信設定.Enabled = True '固まる対策
