@@ -130,7 +130,7 @@ Public Class CommSettingsTests
     ''' and interval; a changed function clears the scale's products on saving, a deleted scale takes its products along.
     ''' </summary>
     <Fact>
-    Public Sub ZBeeEditsDeletesChecksAndRestoresThePort()
+    Public Sub ZBeeEditsDeletesAndRestoresThePort()
         Sim("serial", "45")
         StartProgram(Ini2 & "ID5=増設" & vbCrLf & "AD5=0013A20040A1B2C5" & vbCrLf & "MT5=2" & vbCrLf)
         データベース.Execute("INSERT INTO マスタデータ (MNo, 品名, 下限値, 上限値, 小数点) VALUES (7, 'みかん', 9.5, 10.5, 1);")
