@@ -315,7 +315,7 @@ Module Module1
 
         ヘッダ管理設定ファイル読込()
 
-        日付 = Date.FromOADate(Today.ToOADate + 集計開始時刻.ToOADate)
+        日付 = Date.FromOADate(Int(Now.ToOADate - 集計開始時刻.ToOADate) + 集計開始時刻.ToOADate)
         '保存期間を過ぎたデータを削除する
         If 保存日数 <> 0 Then
             SQLText = "SELECT 受信日時 FROM 受信データ WHERE 受信日時 < #" & Date.FromOADate(日付.ToOADate - 保存日数) & "# ;"

@@ -33,7 +33,7 @@ Friend Class 設定
         If CDbl(Text保存日数.Text) > 60 Then
             MessageBox.Show("受信データの削除の日数は60日以内で設定して下さい。", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
-        ElseIf Val(表示フィールド) = 0 Then
+        ElseIf Val(表示フィールド & 汎用表示フィールド) = 0 Then
             MessageBox.Show("表示・書出項目を１つ以上選択してください。", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         Else
@@ -55,7 +55,7 @@ Friend Class 設定
                     日付 = System.DateTime.FromOADate(DateTimePicker.Value.Date.ToOADate + 集計開始時刻.ToOADate)
                 Else
                     PastView = False
-                    日付 = System.DateTime.FromOADate(Today.ToOADate + 集計開始時刻.ToOADate)
+                    日付 = System.DateTime.FromOADate(Int(Now.ToOADate - 集計開始時刻.ToOADate) + 集計開始時刻.ToOADate)
                 End If
             End If
             If Optionデータ削除あり.Checked = True Then

@@ -20,8 +20,6 @@ Friend Class 受信リスト
     Private Sub Cmd通信設定_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Cmd通信設定.Click
         Dim resp As String
 
-        受信メイン.通信設定画面表示遷移FLG = True
-
         If 通信中 Then
             resp = MessageBox.Show("はかりとの通信が切断されます。" & CR & _
                                    "通信設定画面を表示しますか？", _
@@ -39,6 +37,7 @@ Friend Class 受信リスト
 
         ' This form is hidden while the communication settings dialog is open, and the button is
         ' reset because communication has stopped.
+        受信メイン.通信設定画面表示遷移FLG = True
         Me.Visible = False
         LabelMes.Text = ""
         Cmd通信開始中断.Text = "通信開始"

@@ -173,10 +173,10 @@ Partial Public Class 受信メイン
             time = My.Computer.Clock.LocalTime
 
             ' Differences in OADate are in days. For example, with a start time of 06:00 (0.25
-            ' day), 日付 becomes today + 0.25. A clock earlier than that, or more than one day
-            ' later, starts a new day.
+            ' day), 日付 becomes the last 06:00 passed: today + 0.25, or yesterday + 0.25 before
+            ' 06:00. A clock earlier than 日付, or more than one day later, starts a new day.
             If (time.ToOADate - 日付.ToOADate() < 0) Or (My.Computer.Clock.LocalTime.ToOADate - 日付.ToOADate) > 1 Then
-                日付 = DateTime.FromOADate(Today.ToOADate + 集計開始時刻.ToOADate)
+                日付 = DateTime.FromOADate(Int(time.ToOADate - 集計開始時刻.ToOADate) + 集計開始時刻.ToOADate)
 
                 ' Only the screens currently visible are redrawn for the new day.
                 If 受信リスト.Visible Then
