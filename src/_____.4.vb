@@ -38,6 +38,7 @@ Friend Class 受信リスト
 
         ' This form is hidden while the communication settings dialog is open, and the button is
         ' reset because communication has stopped.
+        受信メイン.通信設定画面表示遷移FLG = True
         Me.Visible = False
         LabelMes.Text = ""
         Cmd通信開始中断.Text = "通信開始"
