@@ -34,7 +34,6 @@ Friend Class 受信リスト
                     Exit Sub
             End Select
         End If
-        受信メイン.通信設定画面表示遷移FLG = True
 
         ' This form is hidden while the communication settings dialog is open, and the button is
         ' reset because communication has stopped.

@@ -283,10 +283,9 @@ Public Class ListTests
         End Get
     End Property
 
-    ''' <summary>The program as Sub Main leaves it: its folder, the item names and the main screen shown.</summary>
+    ''' <summary>The program as Sub Main leaves it: its folder and the main screen shown.</summary>
     Private Shared Sub Start(ByVal system As String)
         StartProgram(Scales & system)
-        表示項目名 = New String() {"日付", "時刻", "シリアル", "はかりNo", "単位", "MNo"}
         F.受信メイン.Show()
     End Sub
 

@@ -20,6 +20,7 @@ Friend Module TestEnv
         File.Copy(Path.Combine(ProgramDir, "Shipped", "ReceivedData.mdb"), Path.Combine(ProgramDir, "ReceivedData.mdb"))
         File.WriteAllText(Path.Combine(ProgramDir, "DRAVEVIA.ini"), ini, System.Text.Encoding.GetEncoding(932))
         通信定数初期化()
+        表示項目名 = New String() {"日付", "時刻", "シリアル", "はかりNo", "単位", "MNo"}
         ホームディレクトリ = ProgramDir
         iniファイル名 = ホームディレクトリ & "\DRAVEVIA.ini"
         CreateMasterDataDB()
