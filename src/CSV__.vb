@@ -130,7 +130,7 @@ Public Class CSV書出
 				Call CSV書出処理実行()
 				Call WriteVSFG()
 
-				保存ディレクトリ = sFileName.Substring(0, sFileName.LastIndexOf("\"))
+				保存ディレクトリ = System.IO.Path.GetDirectoryName(sFileName)
 				Call 保存先設定ファイル書出(iniファイル名)
 				If グラフ.Visible = False Then
 					Call システム設定ファイル書出(iniファイル名)
