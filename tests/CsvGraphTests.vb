@@ -20,7 +20,6 @@ Public Class CsvGraphTests
         StartProgram("[Port]" & vbCrLf & "ID1=ライン1" & vbCrLf & "AD1=30" & vbCrLf & "MT1=1" & vbCrLf & "DS1=2" & vbCrLf &
                      "ID2=ライン2" & vbCrLf & "AD2=31" & vbCrLf & "MT2=1" & vbCrLf & "DS2=1" & vbCrLf &
                      "[System]" & vbCrLf & "ST=04:00" & vbCrLf & "FD=111111" & vbCrLf)
-        表示項目名 = {"日付", "時刻", "シリアル", "はかりNo", "単位", "MNo"} ' as Sub Main sets them
         データベース.Execute("INSERT INTO マスタデータ (MNo, 品名, 下限値, 上限値, 小数点) VALUES (1, 'りんご', 10, 11, 2);")
         データベース.Execute("INSERT INTO マスタデータ (MNo, 品名, 下限値, 上限値, 小数点) VALUES (2, 'みかん', 4, 6, 1);")
         ' The day before (04:00 to 04:00, so today's 02:00 belongs to it) and today.
