@@ -233,6 +233,7 @@ Friend Class 受信リスト
     ''' </summary>
     Private Sub Cmd機種一覧_Click(sender As Object, e As EventArgs) Handles Cmd機種一覧.Click
         受信メイン表示中 = True
+        機種一覧表示質量ラベル値設定()
         受信メイン.Enabled = True
         受信メイン.Visible = True
         Me.Close()
