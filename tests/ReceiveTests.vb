@@ -74,8 +74,6 @@ Public Class ReceiveTests
         Dim ser As Process = Sim("serial 15")
         Try
             Start(Serial1)
-            ' The list's base captions, which Sub Main sets at the start.
-            表示項目名 = {"日付", "時刻", "シリアル", "はかりNo", "単位", "MNo"}
             受信リスト.Show()
             Assert.True(Until(Function() 受信リスト.Enabled))
             ser.StandardInput.WriteLine("1.00 kg")
