@@ -352,11 +352,11 @@ Partial Public Class Form_Hinsyu2
         List.Clip = CType(e.Data.GetData(GetType(String)), String)
 
         '       強制的にチェックを入れる
-        List.SetData(Row, 6, False)
+        List.SetData(Row, 6, True)
         List.SetData(Row, 7, True)
 
         ' An empty point cell yields style suffix 0.
-        Color = "ColorY" & fGetInteger(sender, Row, 5).ToString
+        Color = "ColorB" & fGetInteger(sender, Row, 5).ToString
         st = sender.GetCellRange(Row, 1, Row, sender.Cols.Count - 1)
         st.Style = sender.Styles(Color)
 

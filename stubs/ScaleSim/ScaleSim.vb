@@ -62,7 +62,9 @@ Module ScaleSim
             line = Console.ReadLine()
         Loop
         ' socat ends at the end of its input: the link goes and the program's side of the line hangs up.
-        socat.StandardInput.Close()
+        SyncLock socat
+            socat.StandardInput.Close()
+        End SyncLock
         socat.WaitForExit()
         Return 0
     End Function
@@ -136,6 +138,8 @@ Module ScaleSim
     Sub Send(ByVal s As String)
         Dim b() As Byte = Latin1.GetBytes(s)
         SyncLock socat
+            ' Nothing goes out once the input has ended and the line is going.
+            If socat.StandardInput.BaseStream Is Nothing Then Exit Sub
             socat.StandardInput.BaseStream.Write(b, 0, b.Length)
             socat.StandardInput.BaseStream.Flush()
         End SyncLock
