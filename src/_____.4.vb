@@ -210,7 +210,7 @@ Friend Class 受信リスト
     Public Sub 取扱説明書_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles 取扱説明書.Click
 
         Try
-            Process.Start(ホームディレクトリ & "\" & My.Application.Info.Title & "取扱説明書.pdf")
+            ShellOpen(ホームディレクトリ & "\" & My.Application.Info.Title & "取扱説明書.pdf")
         Catch
             MessageBox.Show(My.Application.Info.Title & "取扱説明書.pdf を開くときにエラーが発生しました。", "ファイル実行失敗", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
@@ -220,7 +220,7 @@ Friend Class 受信リスト
     '通信設定画面のヘルプ
     Private Sub セットアップガイドの参照SToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles セットアップガイドの参照SToolStripMenuItem.Click
         Try
-            Process.Start(ホームディレクトリ & "\" & "ZBeeセットアップガイド.pdf")
+            ShellOpen(ホームディレクトリ & "\" & "ZBeeセットアップガイド.pdf")
         Catch
             MessageBox.Show("ZBeeセットアップガイド.pdf を開くときにエラーが発生しました。", "ファイル実行失敗", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try

@@ -217,7 +217,7 @@ Partial Public Class 受信メイン
         Try
             ' Any failure to open the manual, such as a missing file or no PDF viewer, shows the
             ' same message.
-            System.Diagnostics.Process.Start(ホームディレクトリ & "\" & My.Application.Info.Title & "取扱説明書.pdf")
+            ShellOpen(ホームディレクトリ & "\" & My.Application.Info.Title & "取扱説明書.pdf")
         Catch
             MessageBox.Show(My.Application.Info.Title & "取扱説明書.pdf を開くときにエラーが発生しました。", "ファイル実行失敗", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
@@ -225,7 +225,7 @@ Partial Public Class 受信メイン
 
     Private Sub セットアップガイドToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles セットアップガイドToolStripMenuItem.Click
         Try
-            System.Diagnostics.Process.Start(ホームディレクトリ & "\" & "ZBeeセットアップガイド.pdf")
+            ShellOpen(ホームディレクトリ & "\" & "ZBeeセットアップガイド.pdf")
         Catch
             MessageBox.Show("ZBeeセットアップガイド.pdf を開くときにエラーが発生しました。", "ファイル実行失敗", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try

@@ -1,4 +1,4 @@
-' Stand-in for the Windows API functions Module1 declared (kernel32 INI files and COM ports, winmm timeGetTime), on Linux's libc.
+' Stand-in for the Windows API functions Module1 declared (kernel32 INI files and COM ports, winmm timeGetTime), on Linux's libc, and for the shell's opening of a document (xdg-open).
 Option Strict Off
 Option Explicit On
 Imports System.IO
@@ -294,6 +294,19 @@ Module WinApi
         End If
         Return 1
     End Function
+
+#End Region
+
+#Region "Documents: the desktop's viewer"
+
+    ' Opens a document with the desktop's viewer, as the Windows shell does for Process.Start(file):
+    ' Mono's Process.Start never hands a document to xdg-open (mono/mono#17204). Raises, as
+    ' Process.Start does, when the opener is missing or gives up at once (no such file, no viewer);
+    ' a viewer that opens keeps xdg-open running, and the caller goes on.
+    Public Sub ShellOpen(ByVal lpFile As String)
+        Dim Opener As Process = Process.Start(New ProcessStartInfo("xdg-open", """" & lpFile.Replace("\", "/") & """") With {.UseShellExecute = False})
+        If Opener.WaitForExit(1000) AndAlso Opener.ExitCode <> 0 Then Throw New FileNotFoundException(lpFile)
+    End Sub
 
 #End Region
 
