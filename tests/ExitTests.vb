@@ -11,7 +11,7 @@ Public Class ExitTests
     Public Sub ClosingAsksNoKeepsRunningYesStopsAndWaitsForTheCoordinator()
         StartProgram(Wireless)
         CreateLogFolder() ' as Sub Main does: the line is logged
-        Using coordinator = Process.Start(New ProcessStartInfo("socat", "PTY,link=/dev/ttyS65,raw,echo=0 STDIO") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Using coordinator = Process.Start(New ProcessStartInfo("socat", "PTY,link=/dev/ttyS65,raw,echo=0 STDIO") With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
             Try
                 For i = 1 To 50
                     If File.Exists("/dev/ttyS65") Then Exit For
@@ -37,7 +37,8 @@ Public Class ExitTests
                 Main.TimerTimeOut.Enabled = False ' its End would end the test run
                 ClosePort(0)
                 Main.Hide()
-                coordinator.Kill()
+                coordinator.StandardInput.Close() ' socat ends and takes its link away
+                coordinator.WaitForExit()
             End Try
         End Using
     End Sub
