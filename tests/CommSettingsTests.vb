@@ -89,7 +89,6 @@ Public Class CommSettingsTests
         StartProgram("[Port]" & vbCrLf & "ID1=登録はかり3" & vbCrLf & "AD1=46" & vbCrLf & "MT1=1" & vbCrLf &
                      "ID2=登録はかり3-1" & vbCrLf & "AD2=45" & vbCrLf & "MT2=1" & vbCrLf & "ID3=旧" & vbCrLf & "AD3=0013A20040A1B2C5" & vbCrLf &
                      "MT3=2" & vbCrLf & "ID6=増設" & vbCrLf & "AD6=0013A20040A1B2C6" & vbCrLf & "MT6=2" & vbCrLf)
-        CreateLogFolder()
         F.受信メイン.Show()
         F.通信設定.Show()
         F.通信設定.ZBee設定.PerformClick()

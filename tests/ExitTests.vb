@@ -10,7 +10,6 @@ Public Class ExitTests
     <Fact>
     Public Sub ClosingAsksNoKeepsRunningYesStopsAndWaitsForTheCoordinator()
         StartProgram(Wireless)
-        CreateLogFolder() ' as Sub Main does: the line is logged
         Using coordinator = Process.Start(New ProcessStartInfo("socat", "PTY,link=/dev/ttyS65,raw,echo=0 STDIO") With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
             Try
                 For i = 1 To 50

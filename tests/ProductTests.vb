@@ -196,7 +196,6 @@ Public Class ProductTests
     ''' <summary>The program after its start, with the log folder that Sub Main makes.</summary>
     Private Sub Start(ByVal ini As String)
         StartProgram(ini)
-        CreateLogFolder()
     End Sub
 
     Private ReadOnly Property Main As 受信メイン

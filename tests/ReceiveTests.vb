@@ -155,7 +155,6 @@ Public Class ReceiveTests
     ''' <summary>The program after its start with the main screen shown, and 通信開始 pressed.</summary>
     Private Sub Start(ByVal ini As String)
         StartProgram(ini)
-        CreateLogFolder()
         For Each f In Directory.GetFiles(Path.Combine(ProgramDir, "Log"))
             File.Delete(f)
         Next

@@ -3,7 +3,7 @@ Imports DRAVEVIA.Module1
 
 ''' <summary>
 ''' The program's folder (My.Application.Info.DirectoryPath, the tests' output folder) put in the state
-''' that Sub Main leaves after its start: the shipped ReceivedData.mdb, a new MasterData.mdb, the
+''' that Sub Main leaves after its start: the Log folder, the shipped ReceivedData.mdb, a new MasterData.mdb, the
 ''' link tables, DRAVEVIA.ini, the headers and the product assignments read.
 ''' </summary>
 Friend Module TestEnv
@@ -22,6 +22,7 @@ Friend Module TestEnv
         通信定数初期化()
         表示項目名 = New String() {"日付", "時刻", "シリアル", "はかりNo", "単位", "MNo"}
         ホームディレクトリ = ProgramDir
+        CreateLogFolder()
         iniファイル名 = ホームディレクトリ & "\DRAVEVIA.ini"
         CreateMasterDataDB()
         If Not DBファイル設定() Then Throw New InvalidOperationException("DBファイル設定")
