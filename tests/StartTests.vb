@@ -26,4 +26,28 @@ Public Class StartTests
         Assert.Equal("みかん", tpHinsyuNoMemory(2).tHinban(tpHinsyuNoMemory(2).iHinbanIndex).cName)
         Assert.Equal(10.5F, tpHinsyuNoMemory(2).tHinban(tpHinsyuNoMemory(2).iHinbanIndex).sUpper)
     End Sub
+
+    <Fact>
+    Public Sub WithoutDatabasesTheProgramCreatesBothFilesWithTheirTablesAndLinksThem()
+        StartProgram()
+        データベース.Close()
+        File.Delete(Path.Combine(ProgramDir, "ReceivedData.mdb"))
+        File.Delete(Path.Combine(ProgramDir, "MasterData.mdb"))
+        CreateReceivedDataDB()
+        CreateMasterDataDB()
+        Assert.True(DBファイル設定())
+        SetLinkTable()
+        ヘッダ管理設定ファイル読込()
+        Assert.Equal("", ヘッダ管理情報(1).ヘッダ)
+        Dim td As DAO.TableDef = データベース.TableDefs("受信データ")
+        Assert.Equal(4, td.Fields.Count)
+        Assert.Equal("MNo", td.Fields(3).Name)
+        Assert.Equal(CInt(DAO.DataTypeEnum.dbDate), CInt(td.Fields(0).Type))
+        ' The records go through the link into ReceivedData.mdb.
+        データベース.Execute("INSERT INTO 受信データ (受信日時, はかりNo, 単位, MNo) VALUES (#2026/12/15 9:30:00#, 3, 2, 7);")
+        Assert.Equal(#12/15/2026 9:30:00 AM#, Query("SELECT 受信日時 FROM 受信データ WHERE はかりNo = 3;")(0))
+        データベース.Close()
+        データベース = DAODBEngine_definst.Workspaces(0).OpenDatabase(ProgramDir & "\ReceivedData.mdb", False, False)
+        Assert.Equal(1, Query("SELECT COUNT(*) FROM 受信データ;")(0))
+    End Sub
 End Class
