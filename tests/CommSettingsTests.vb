@@ -1,4 +1,3 @@
-Imports System.IO
 Imports System.Windows.Forms
 Imports Xunit
 Imports DRAVEVIA.Module1
@@ -36,8 +35,7 @@ Public Class CommSettingsTests
         Assert.Equal({"", "無線はかり", "0013 A200 40A1 B2C3", ""}, {Cells(fm.リスト, 2, 1)(0), Cells(fm.リスト, 3, 1)(0), Cells(fm.リスト, 3, 3)(0), Cells(fm.リスト, 4, 1)(0)})
         ' The name is cut to 40 Shift_JIS bytes: 20 of these 25 characters.
         Edit(fm.リスト, 3, 1, "あいうえおかきくけこさしすせそたちつてとなにぬねの")
-        Answer(DialogResult.No)
-        fm.設定保存.PerformClick()
+        Answering(DialogResult.No, Sub() fm.設定保存.PerformClick())
 
         Assert.Equal("あいうえおかきくけこさしすせそたちつてと", IniPort("ID3"))
         Assert.Equal({"0013A20040A1B2C3", "2", "1", "30", "0.05", "2"}, {"AD3", "MT3", "MF3", "WE3", "SI3", "DP3"}.Select(AddressOf IniPort))
@@ -198,9 +196,9 @@ Public Class CommSettingsTests
         システム設定ファイル書出(iniファイル名)
         保存先設定ファイル書出(iniファイル名)
         表示はかり設定ファイル書出(iniファイル名)
-        Assert.Contains("ID7=第二工場　計量機", File.ReadAllText(Path.Combine(ProgramDir, "DRAVEVIA.ini"), Text.Encoding.GetEncoding(932)))
+        Assert.Contains("ID7=第二工場　計量機", Ini())
 
-        StartProgram(File.ReadAllText(Path.Combine(ProgramDir, "DRAVEVIA.ini"), Text.Encoding.GetEncoding(932)))
+        StartProgram(Ini())
         With はかり情報(7)
             Assert.Equal({"第二工場　計量機", "0013A20040A1B2C3"}, {.はかり名称, .ポートORアドレス})
             Assert.Equal({2, 1, 2}, {CInt(.通信方式), .iMultiFunction, .iPoint})
@@ -218,43 +216,16 @@ Public Class CommSettingsTests
         StartProgram(Ini2)
         F.受信メイン.Show()
         通信中 = True
-        Dim asked As New Timer
         Try
-            Answer(DialogResult.No)
-            F.受信メイン.Cmd通信設定.PerformClick()
+            Answering(DialogResult.No, Sub() F.受信メイン.Cmd通信設定.PerformClick())
             Assert.True(通信中)
             Assert.False(F.通信設定.Visible)
-            asked = Answer(DialogResult.No)
-            F.受信メイン.Close()
-            Assert.False(asked.Enabled)
+            Assert.Single(Answering(DialogResult.No, AddressOf F.受信メイン.Close))
             Assert.True(F.受信メイン.Visible)
         Finally
-            asked.Stop()
             通信中 = False
         End Try
     End Sub
-
-    Private ReadOnly Property F As DRAVEVIA.My.MyProject.MyForms
-        Get
-            Return DRAVEVIA.My.MyProject.Forms
-        End Get
-    End Property
-
-    ''' <summary>Answers the next message box of this thread; the timer stops once it has.</summary>
-    Private Function Answer(ByVal result As DialogResult) As Timer
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each m As Form In Application.OpenForms
-                                   If m.GetType.Name = "MessageBoxForm" Then
-                                       t.Stop()
-                                       m.DialogResult = result
-                                       Exit For
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Return t
-    End Function
 
     ''' <summary>Types text into a cell through the grid's editor, as a user does.</summary>
     Private Sub Edit(ByVal g As C1.Win.C1FlexGrid.C1FlexGrid, ByVal row As Integer, ByVal col As Integer, ByVal text As String)
@@ -274,8 +245,7 @@ Public Class CommSettingsTests
         bt.GetType.GetField("ドラッグ番号", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(bt, CShort(r))
         Dim rc As Drawing.Rectangle = grid.GetType.GetMethod("CellRect", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {slot, 1})
         Dim p = grid.PointToScreen(New Drawing.Point(rc.X + 3, rc.Y + 3))
-        grid.GetType.GetMethod("OnDragDrop", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid,
-            {New DragEventArgs(New DataObject(port), 0, p.X, p.Y, DragDropEffects.Move, DragDropEffects.Move)})
+        Raise(grid, "OnDragDrop", New DragEventArgs(New DataObject(port), 0, p.X, p.Y, DragDropEffects.Move, DragDropEffects.Move))
     End Sub
 
     Private Function Cells(ByVal g As C1.Win.C1FlexGrid.C1FlexGrid, ByVal row As Integer, ByVal ParamArray cols() As Integer) As String()
@@ -296,19 +266,15 @@ Public Class CommSettingsTests
     Private Sub ReceiveUntil(ByVal done As Func(Of Boolean))
         Dim limit = Now.AddSeconds(10)
         Do Until done() OrElse Now > limit
-            GetType(DRAVEVIA.受信メイン).GetMethod("計測データ受信", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(F.受信メイン, {Nothing, EventArgs.Empty})
+            Raise(F.受信メイン, "計測データ受信", Nothing, EventArgs.Empty)
             Threading.Thread.Sleep(20)
         Loop
     End Sub
 
-    ''' <summary>Starts the scale stand-in on /dev/ttySn (serial n, or zbee n and addresses); a line on its input sends.</summary>
+    ''' <summary>The scale stand-in (serial n, or zbee n and addresses), switched off after the test.</summary>
     Private Function Sim(ByVal ParamArray args() As String) As Process
-        Dim exe = Path.GetFullPath(Path.Combine(ProgramDir, "..", "..", "..", "..", "stubs", "ScaleSim", "bin", "Debug", "net48", "ScaleSim.exe"))
-        Dim p = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & String.Join(" ", args)) With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardError = True})
-        p.StandardError.ReadLine()
-        p.StandardInput.AutoFlush = True
-        Sims.Add(p)
-        Return p
+        Sim = StartSim(String.Join(" ", args))
+        Sims.Add(Sim)
     End Function
 
     ''' <summary>After each test the settings screens go, and the coordinator's port and the stand-ins close.</summary>
@@ -318,8 +284,7 @@ Public Class CommSettingsTests
         Next
         If hSerialPort(0).ToInt32 > 0 Then ClosePort(0)
         For Each p In Sims
-            p.StandardInput.Close()
-            p.WaitForExit(5000)
+            StopSim(p)
         Next
     End Sub
 End Class

@@ -10,12 +10,6 @@ Public Class CsvGraphTests
     Private ReadOnly OutDir As String = Path.Combine(ProgramDir, "csvout")
     Private ReadOnly Seen As New List(Of String)
 
-    Private Shared ReadOnly Property Csv As DRAVEVIA.CSV書出
-        Get
-            Return DRAVEVIA.My.MyProject.Forms.CSV書出
-        End Get
-    End Property
-
     Public Sub New()
         StartProgram("[Port]" & vbCrLf & "ID1=ライン1" & vbCrLf & "AD1=30" & vbCrLf & "MT1=1" & vbCrLf & "DS1=2" & vbCrLf &
                      "ID2=ライン2" & vbCrLf & "AD2=31" & vbCrLf & "MT2=1" & vbCrLf & "DS2=1" & vbCrLf &
@@ -26,7 +20,7 @@ Public Class CsvGraphTests
         Add(D.AddHours(-14), 1, 1, 9.8) : Add(D.AddHours(2), 1, 1, 10.4) : Add(D.AddHours(-13), 2, 2, 4.5)
         Add(D.AddHours(10), 1, 1, 10.25) : Add(D.AddHours(11), 1, 1, 10.5) : Add(D.AddHours(12), 1, 2, 10.75)
         Add(D.AddHours(10.5), 2, 2, 5.0) : Add(D.AddHours(11.5), 2, 2, 5.5) : Add(D.AddHours(12.5), 2, 2, 6.0)
-        DRAVEVIA.My.MyProject.Forms.受信メイン.Show() ' CSV書出 and グラフ are opened from it
+        F.受信メイン.Show() ' CSV書出 and グラフ are opened from it
         If Directory.Exists(OutDir) Then Directory.Delete(OutDir, True)
         Directory.CreateDirectory(OutDir)
     End Sub
@@ -40,12 +34,7 @@ Public Class CsvGraphTests
     End Sub
 
     Private Sub Add(ByVal At As Date, ByVal Scale As Short, ByVal MNo As Integer, ByVal NW As Double)
-        Dim rs As DAO.Recordset = データベース.OpenRecordset("SELECT * FROM 受信データ;", DAO.RecordsetTypeEnum.dbOpenDynaset)
-        rs.AddNew()
-        rs.Fields("受信日時").Value = At : rs.Fields("はかりNo").Value = Scale : rs.Fields("単位").Value = 2
-        rs.Fields("MNo").Value = MNo : rs.Fields("NW").Value = NW : rs.Fields("CD").Value = MNo
-        rs.Update()
-        rs.Close()
+        Rec(At, Scale, "MNo", MNo, "NW", NW, "CD", MNo)
     End Sub
 
     ' Runs Action while a timer answers the modal windows it opens, as a user would: the save dialog gets
@@ -75,19 +64,13 @@ Public Class CsvGraphTests
         Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(Controls(x)))
     End Function
 
-    Private Shared ReadOnly Property Graph As DRAVEVIA.グラフ
-        Get
-            Return DRAVEVIA.My.MyProject.Forms.グラフ
-        End Get
-    End Property
-
     ' Checks every day and scale with the form's own buttons, sets the layout and exports to OutDir\Name through 上記内容で実行.
     Private Sub Export(ByVal Name As String, ByVal DayDiv As Boolean, ByVal ScaleDiv As Boolean)
-        Csv.Cmd日付ON.PerformClick()
-        Csv.CmdはかりON.PerformClick()
-        Csv.CheckBoxDayDiv.Checked = DayDiv
-        Csv.CheckBoxScaleDiv.Checked = ScaleDiv
-        Answering(Path.Combine(OutDir, Name), Sub() Csv.Button1.PerformClick())
+        F.CSV書出.Cmd日付ON.PerformClick()
+        F.CSV書出.CmdはかりON.PerformClick()
+        F.CSV書出.CheckBoxDayDiv.Checked = DayDiv
+        F.CSV書出.CheckBoxScaleDiv.Checked = ScaleDiv
+        Answering(Path.Combine(OutDir, Name), Sub() F.CSV書出.Button1.PerformClick())
     End Sub
 
     Private Function Lines(ByVal Name As String) As String()
@@ -95,12 +78,12 @@ Public Class CsvGraphTests
     End Function
 
     Private Function Figures() As String
-        Return String.Join(" ", Graph.Label合計個数.Text, Graph.Label合計値.Text, Graph.Label平均値.Text, Graph.Label標準偏差.Text, Graph.Label最大値.Text, Graph.Label最小値.Text)
+        Return String.Join(" ", F.グラフ.Label合計個数.Text, F.グラフ.Label合計値.Text, F.グラフ.Label平均値.Text, F.グラフ.Label標準偏差.Text, F.グラフ.Label最大値.Text, F.グラフ.Label最小値.Text)
     End Function
 
     ' The histogram's bar heights.
     Private Function Bars() As Double()
-        Dim s = Graph.Chart.ChartGroups(0).ChartData.SeriesList(0)
+        Dim s = F.グラフ.Chart.ChartGroups(0).ChartData.SeriesList(0)
         Return Enumerable.Range(0, s.PointData.Length).Select(Function(i) s.Y(i)).ToArray
     End Function
 
@@ -114,9 +97,9 @@ Public Class CsvGraphTests
 
     <Fact>
     Public Sub ExportJobWritesAFilePerDayAndScaleWithTotals()
-        Csv.Show()
+        F.CSV書出.Show()
         Export("out.csv", True, True)
-        Csv.Close()
+        F.CSV書出.Close()
         Assert.Equal({"Save As", "DRAVEVIA"}, Seen)
         Dim y As String = D.AddDays(-1).ToString("yyMMdd"), t As String = D.ToString("yyMMdd")
         Assert.Equal({"計量集計結果", "データ名,合計値", "正味重量,20.2", "", "",
@@ -127,20 +110,19 @@ Public Class CsvGraphTests
         Assert.Equal(9, Lines("out_はかりNo2_ライン2_" & t & ".csv").Length)
         Assert.Equal("正味重量,4.5", Lines("out_はかりNo2_ライン2_" & y & ".csv")(2))
         Assert.Equal(4, Directory.GetFiles(OutDir).Length)
-        Dim ini As String = File.ReadAllText(iniファイル名, System.Text.Encoding.GetEncoding(932))
-        Assert.Contains("HD=" & OutDir, ini)
-        Assert.Contains("CDD=1", ini)
-        Assert.Contains("CSD=1", ini)
+        Assert.Contains("HD=" & OutDir, Ini())
+        Assert.Contains("CDD=1", Ini())
+        Assert.Contains("CSD=1", Ini())
     End Sub
 
     <Fact>
     Public Sub ExportInOneFilePerDayAndPerScale()
         FD() ' only 日付, 時刻, はかりNo and NW
-        Csv.Show()
+        F.CSV書出.Show()
         Export("all.csv", False, False)
         Export("day.csv", True, False)
         Export("scale.csv", False, True)
-        Csv.Close()
+        F.CSV書出.Close()
         Dim y As String = D.AddDays(-1).ToString("yyyy/MM/dd"), t As String = D.ToString("yyyy/MM/dd")
         Assert.Equal({"""日付"",""時刻"",""はかりNo"",""正味重量""", y & ",10:00:00,1,9.8", y & ",11:00:00,2,4.5", t & ",02:00:00,1,10.4",
                       t & ",10:00:00,1,10.25", t & ",10:30:00,2,5", t & ",11:00:00,1,10.5", t & ",11:30:00,2,5.5", t & ",12:00:00,1,10.75", t & ",12:30:00,2,6"}, Lines("all.csv"))
@@ -160,26 +142,26 @@ Public Class CsvGraphTests
 
     <Fact>
     Public Sub DeleteAfterExportLeavesTheOthersAndAnEmptyChoiceWritesNothing()
-        Csv.Show()
+        F.CSV書出.Show()
         Dim Choose = Sub()
-                         Csv.VSFG日付.SetCellCheck(1, 0, C1.Win.C1FlexGrid.CheckEnum.Checked) ' the day before
-                         Csv.VSFGはかり.SetCellCheck(2, 0, C1.Win.C1FlexGrid.CheckEnum.Checked) ' scale 2
+                         F.CSV書出.VSFG日付.SetCellCheck(1, 0, C1.Win.C1FlexGrid.CheckEnum.Checked) ' the day before
+                         F.CSV書出.VSFGはかり.SetCellCheck(2, 0, C1.Win.C1FlexGrid.CheckEnum.Checked) ' scale 2
                      End Sub
         Choose()
-        Csv.CheckBoxDayDiv.Checked = False
-        Csv.CheckBoxScaleDiv.Checked = False
-        Csv.CheckBoxDel.Checked = True
-        Answering(Path.Combine(OutDir, "del.csv"), Sub() Csv.Button1.PerformClick())
+        F.CSV書出.CheckBoxDayDiv.Checked = False
+        F.CSV書出.CheckBoxScaleDiv.Checked = False
+        F.CSV書出.CheckBoxDel.Checked = True
+        Answering(Path.Combine(OutDir, "del.csv"), Sub() F.CSV書出.Button1.PerformClick())
         Assert.Equal(2, Lines("del.csv").Length)
         Assert.Equal(8, Query("SELECT COUNT(*) FROM 受信データ;")(0))
         Assert.Equal(0, Query("SELECT COUNT(*) FROM 受信データ WHERE はかりNo = 2 AND NW = 4.5;")(0))
-        Assert.Contains("DD=1", File.ReadAllText(iniファイル名, System.Text.Encoding.GetEncoding(932)))
+        Assert.Contains("DD=1", Ini())
         ' The lists are read again: both days (scale 1) and both scales (today) still have records, but not together.
-        Assert.Equal(3, Csv.VSFG日付.Rows.Count)
-        Assert.Equal(3, Csv.VSFGはかり.Rows.Count)
+        Assert.Equal(3, F.CSV書出.VSFG日付.Rows.Count)
+        Assert.Equal(3, F.CSV書出.VSFGはかり.Rows.Count)
         Choose()
-        Answering(Path.Combine(OutDir, "none.csv"), Sub() Csv.Button1.PerformClick())
-        Csv.Close()
+        Answering(Path.Combine(OutDir, "none.csv"), Sub() F.CSV書出.Button1.PerformClick())
+        F.CSV書出.Close()
         Assert.Equal({"Save As", "DRAVEVIA"}, Seen)
         Assert.False(File.Exists(Path.Combine(OutDir, "none.csv")))
         Assert.Equal(8, Query("SELECT COUNT(*) FROM 受信データ;")(0))
@@ -187,91 +169,91 @@ Public Class CsvGraphTests
 
     <Fact>
     Public Sub ListsCountDaysFromTheStartTimeCheckAllAndNoneAndRefuseAnEmptyChoice()
-        Csv.Show()
-        Assert.Equal({D.AddDays(-1).ToString("yyyy/MM/dd"), D.ToString("yyyy/MM/dd")}, {Csv.VSFG日付(1, 2), Csv.VSFG日付(2, 2)})
-        Assert.Equal(3, Csv.VSFG日付.Rows.Count)
-        Assert.Equal({"ライン1", "ライン2"}, {Csv.VSFGはかり(1, 2), Csv.VSFGはかり(2, 2)})
+        F.CSV書出.Show()
+        Assert.Equal({D.AddDays(-1).ToString("yyyy/MM/dd"), D.ToString("yyyy/MM/dd")}, {F.CSV書出.VSFG日付(1, 2), F.CSV書出.VSFG日付(2, 2)})
+        Assert.Equal(3, F.CSV書出.VSFG日付.Rows.Count)
+        Assert.Equal({"ライン1", "ライン2"}, {F.CSV書出.VSFGはかり(1, 2), F.CSV書出.VSFGはかり(2, 2)})
         Dim Checks = Function(g As C1.Win.C1FlexGrid.C1FlexGrid) Enumerable.Range(1, g.Rows.Count - 1).Select(Function(r) g.GetCellCheck(r, 0)).ToArray
         Dim AllOn = {C1.Win.C1FlexGrid.CheckEnum.Checked, C1.Win.C1FlexGrid.CheckEnum.Checked}
         Dim AllOff = {C1.Win.C1FlexGrid.CheckEnum.Unchecked, C1.Win.C1FlexGrid.CheckEnum.Unchecked}
-        Csv.Cmd日付ON.PerformClick()
-        Csv.CmdはかりON.PerformClick()
-        Assert.Equal(AllOn, Checks(Csv.VSFG日付))
-        Assert.Equal(AllOn, Checks(Csv.VSFGはかり))
-        Csv.Cmd日付OFF.PerformClick()
-        Assert.Equal(AllOff, Checks(Csv.VSFG日付))
-        Assert.Equal(AllOn, Checks(Csv.VSFGはかり))
-        Answering("", Sub() Csv.Button1.PerformClick())
+        F.CSV書出.Cmd日付ON.PerformClick()
+        F.CSV書出.CmdはかりON.PerformClick()
+        Assert.Equal(AllOn, Checks(F.CSV書出.VSFG日付))
+        Assert.Equal(AllOn, Checks(F.CSV書出.VSFGはかり))
+        F.CSV書出.Cmd日付OFF.PerformClick()
+        Assert.Equal(AllOff, Checks(F.CSV書出.VSFG日付))
+        Assert.Equal(AllOn, Checks(F.CSV書出.VSFGはかり))
+        Answering("", Sub() F.CSV書出.Button1.PerformClick())
         Assert.Equal({"DRAVEVIA"}, Seen) ' the program's message, no save dialog
-        Csv.Cmd日付ON.PerformClick()
-        Csv.CmdはかりOFF.PerformClick()
-        Assert.Equal(AllOff, Checks(Csv.VSFGはかり))
-        Answering("", Sub() Csv.Button1.PerformClick())
+        F.CSV書出.Cmd日付ON.PerformClick()
+        F.CSV書出.CmdはかりOFF.PerformClick()
+        Assert.Equal(AllOff, Checks(F.CSV書出.VSFGはかり))
+        Answering("", Sub() F.CSV書出.Button1.PerformClick())
         Assert.Equal({"DRAVEVIA"}, Seen)
-        Csv.Close()
+        F.CSV書出.Close()
         Assert.Empty(Directory.GetFiles(OutDir))
     End Sub
 
     <Fact>
     Public Sub GraphJobShowsTheDaysFiguresAndBarsAndAddsAWeighing()
-        Graph.Show()
+        F.グラフ.Show()
         Assert.Equal("6 48.00 8.00 2.76 10.75 5.00", Figures())
         Assert.Equal(Counts(17, 0, 1, 2, 15, 15, 16), Bars()) ' bins of 0.35 from 5.00
-        Graph.ComboはかりNo.SelectedIndex = 1
-        Assert.Equal("ライン1", Graph.Comboはかり名.Text)
+        F.グラフ.ComboはかりNo.SelectedIndex = 1
+        Assert.Equal("ライン1", F.グラフ.Comboはかり名.Text)
         Assert.Equal("3 31.50 10.50 0.25 10.75 10.25", Figures())
         Assert.Equal(Counts(18, 0, 8, 16), Bars()) ' bins of 0.03 from 10.25
         ' A weighing arrives: stored, then handed to the graph as 受信メイン does.
         Add(D.AddHours(13), 1, 1, 10.45)
-        Graph.ReWrite(1, 10.45)
+        F.グラフ.ReWrite(1, 10.45)
         Assert.Equal("4 41.95 10.49 0.21 10.75 10.25", Figures())
         Assert.Equal(Counts(18, 0, 6, 8, 16), Bars())
-        Graph.Close()
+        F.グラフ.Close()
     End Sub
 
     <Fact>
     Public Sub GraphForOneProductAndForAllData()
-        Graph.Show()
-        Assert.Equal({"(全て)", "りんご", "みかん"}, Graph.cbHinmei.Items.Cast(Of String))
-        Graph.cbHinmei.SelectedIndex = 2
-        Assert.Equal({"4.0", "6.0"}, {Graph.lbLower.Text, Graph.lbUpper.Text})
+        F.グラフ.Show()
+        Assert.Equal({"(全て)", "りんご", "みかん"}, F.グラフ.cbHinmei.Items.Cast(Of String))
+        F.グラフ.cbHinmei.SelectedIndex = 2
+        Assert.Equal({"4.0", "6.0"}, {F.グラフ.lbLower.Text, F.グラフ.lbUpper.Text})
         Assert.Equal("4 27.25 6.81 2.66 10.75 5.00", Figures())
-        Graph.Close()
+        F.グラフ.Close()
         AllShow = True
-        Graph.Show()
-        Assert.Equal("全て", Graph.Label日付.Text)
+        F.グラフ.Show()
+        Assert.Equal("全て", F.グラフ.Label日付.Text)
         Assert.Equal("9 72.70 8.08 2.72 10.75 4.50", Figures())
-        Graph.cbHinmei.SelectedIndex = 2
+        F.グラフ.cbHinmei.SelectedIndex = 2
         Assert.Equal("5 31.75 6.35 2.52 10.75 4.50", Figures())
-        Graph.ComboはかりNo.SelectedIndex = 1
+        F.グラフ.ComboはかりNo.SelectedIndex = 1
         Assert.Equal("1 10.75 10.75  10.75 10.75", Figures())
-        Graph.Close()
+        F.グラフ.Close()
     End Sub
 
     <Fact>
     Public Sub GraphIgnoresOtherScalesAndRedrawsOnANewMaximum()
-        Graph.Show()
-        Graph.ComboはかりNo.SelectedIndex = 1
+        F.グラフ.Show()
+        F.グラフ.ComboはかりNo.SelectedIndex = 1
         Add(D.AddHours(13), 2, 2, 5.2)
-        Graph.ReWrite(2, 5.2)
+        F.グラフ.ReWrite(2, 5.2)
         Assert.Equal("3 31.50 10.50 0.25 10.75 10.25", Figures())
         Add(D.AddHours(14), 1, 1, 11.25)
-        Graph.ReWrite(1, 11.25)
+        F.グラフ.ReWrite(1, 11.25)
         Assert.Equal("4 42.75 10.69 0.43 11.25 10.25", Figures())
         Assert.Equal(Counts(18, 0, 4, 8, 16), Bars()) ' bins of 0.06 from 10.25, as WriteGraph makes them again
-        Graph.Close()
+        F.グラフ.Close()
     End Sub
 
     <Fact>
     Public Sub GraphCsvButtonExportsItsDayAndScale()
-        Graph.Show()
-        Graph.ComboはかりNo.SelectedIndex = 2
-        Answering(Path.Combine(OutDir, "g.csv"), Sub() Graph.ButtonCSV.PerformClick())
-        Graph.Close()
+        F.グラフ.Show()
+        F.グラフ.ComboはかりNo.SelectedIndex = 2
+        Answering(Path.Combine(OutDir, "g.csv"), Sub() F.グラフ.ButtonCSV.PerformClick())
+        F.グラフ.Close()
         Assert.Equal({"Save As", "DRAVEVIA"}, Seen)
         Assert.Equal({"g_はかりNo2_ライン2_" & D.ToString("yyMMdd") & ".csv"}, Directory.GetFiles(OutDir).Select(Function(f) Path.GetFileName(f)))
         Assert.Equal("正味重量,16.5", Lines("g_はかりNo2_ライン2_" & D.ToString("yyMMdd") & ".csv")(2))
         Assert.Equal(0, CSVDayDiv) ' the screen's own layout is kept, and not written
-        Assert.DoesNotContain("CDD", File.ReadAllText(iniファイル名, System.Text.Encoding.GetEncoding(932)))
+        Assert.DoesNotContain("CDD", Ini())
     End Sub
 End Class

@@ -16,26 +16,27 @@ Public Class ExitTests
                     If File.Exists("/dev/ttyS65") Then Exit For
                     Threading.Thread.Sleep(100)
                 Next
-                Main.Show()
-                Main.Cmd通信開始中断.PerformClick()
+                F.受信メイン.Show()
+                F.受信メイン.Cmd通信開始中断.PerformClick()
                 Assert.True(hSerialPort(0).ToInt32 > 0) ' else Yes would end the test run at once
                 ' The window's close box: No goes on communicating.
-                Assert.Equal("DRAVEVIA終了確認", Answering(DialogResult.No, AddressOf Main.Close))
-                Assert.True(Main.Visible)
+                Assert.Equal({"DRAVEVIA終了確認"}, Answering(DialogResult.No, AddressOf F.受信メイン.Close))
+                Assert.True(F.受信メイン.Visible)
                 Assert.True(通信中)
                 ' Yes stops, sends ESC E and waits up to 20 s for the coordinator's answer before it ends.
-                Assert.Equal("DRAVEVIA終了確認", Answering(DialogResult.Yes, AddressOf Main.Close))
+                Assert.Equal({"DRAVEVIA終了確認"}, Answering(DialogResult.Yes, AddressOf F.受信メイン.Close))
                 Assert.False(通信中)
-                Assert.True(Main.Visible)
+                Assert.True(F.受信メイン.Visible)
                 Assert.True(hSerialPort(0).ToInt32 > 0)
-                Assert.True(Main.TimerTimeOut.Enabled)
-                Assert.Equal(20000, Main.TimerTimeOut.Interval)
-                Assert.Equal("End", Main.TimerTimeOut.Tag)
+                Assert.True(F.受信メイン.TimerTimeOut.Enabled)
+                Assert.Equal(20000, F.受信メイン.TimerTimeOut.Interval)
+                Assert.Equal("End", F.受信メイン.TimerTimeOut.Tag)
                 Assert.EndsWith(ESC & "E" & CR, Received(coordinator, ESC & "E" & CR))
             Finally
-                Main.TimerTimeOut.Enabled = False ' its End would end the test run
+                F.受信メイン.TimerTimeOut.Enabled = False ' its End would end the test run
                 ClosePort(0)
-                Main.Hide()
+                F.受信メイン.Enabled = True ' 通信中断 disabled it; ClosePort enables it only on the timer's path
+                F.受信メイン.Hide()
                 coordinator.StandardInput.Close() ' socat ends and takes its link away
                 coordinator.WaitForExit()
             End Try
@@ -45,37 +46,37 @@ Public Class ExitTests
     <Fact>
     Public Sub VersionDialogOpensFromBothScreens()
         StartProgram()
-        Main.Show() ' as the program shows it: its receive timer runs in every dialog's loop
-        Assert.Equal("バージョン情報", Answering(DialogResult.OK, Sub() MenuItem(Main, "バージョン情報").PerformClick()))
-        Assert.Equal("バージョン情報", Answering(DialogResult.OK, Sub() MenuItem(List, "バージョン情報").PerformClick()))
-        Assert.Equal("DRAVEVIA", DRAVEVIA.My.MyProject.Forms.Formバージョン情報.LabelTitle.Text)
-        Assert.Equal("バージョン " & GetType(受信メイン).Assembly.GetName.Version.ToString, DRAVEVIA.My.MyProject.Forms.Formバージョン情報.LabelVersion.Text)
+        F.受信メイン.Show() ' as the program shows it: its receive timer runs in every dialog's loop
+        Assert.Equal({"バージョン情報"}, Answering(DialogResult.OK, Sub() MenuItem(F.受信メイン, "バージョン情報").PerformClick()))
+        Assert.Equal({"バージョン情報"}, Answering(DialogResult.OK, Sub() MenuItem(F.受信リスト, "バージョン情報").PerformClick()))
+        Assert.Equal("DRAVEVIA", F.Formバージョン情報.LabelTitle.Text)
+        Assert.Equal("バージョン " & GetType(受信メイン).Assembly.GetName.Version.ToString, F.Formバージョン情報.LabelVersion.Text)
     End Sub
 
     <Fact>
     Public Sub HelpDocumentsOpenFromTheProgramsFolderOrShowTheMessage()
         StartProgram()
-        Main.Show()
+        F.受信メイン.Show()
         ' The desktop's opener is replaced by touch (the document's time changes) and then by false (it fails).
         Dim bin As String = Path.Combine(Path.GetTempPath(), "exit-tests-bin")
         Dim oldPath As String = Environment.GetEnvironmentVariable("PATH")
         Dim manual As String = Path.Combine(ProgramDir, "DRAVEVIA取扱説明書.pdf")
         Dim guide As String = Path.Combine(ProgramDir, "ZBeeセットアップガイド.pdf")
         Directory.CreateDirectory(bin)
-        For Each f In {manual, guide}
+        For Each f As String In {manual, guide}
             File.WriteAllText(f, "%PDF-1.4")
             File.SetLastWriteTime(f, #1/1/2000#)
         Next
         Environment.SetEnvironmentVariable("PATH", bin & ":" & oldPath)
         Try
             Opener(bin, "/usr/bin/touch")
-            MenuItem(Main, "取扱説明書").PerformClick()
-            MenuItem(List, "セットアップガイドの参照SToolStripMenuItem").PerformClick()
+            MenuItem(F.受信メイン, "取扱説明書").PerformClick()
+            MenuItem(F.受信リスト, "セットアップガイドの参照SToolStripMenuItem").PerformClick()
             Assert.True(File.GetLastWriteTime(manual) > #1/1/2001#)
             Assert.True(File.GetLastWriteTime(guide) > #1/1/2001#)
             Opener(bin, "/bin/false")
-            Assert.Equal("ファイル実行失敗", Answering(DialogResult.OK, Sub() MenuItem(Main, "セットアップガイドToolStripMenuItem").PerformClick()))
-            Assert.Equal("ファイル実行失敗", Answering(DialogResult.OK, Sub() MenuItem(List, "取扱説明書").PerformClick()))
+            Assert.Equal({"ファイル実行失敗"}, Answering(DialogResult.OK, Sub() MenuItem(F.受信メイン, "セットアップガイドToolStripMenuItem").PerformClick()))
+            Assert.Equal({"ファイル実行失敗"}, Answering(DialogResult.OK, Sub() MenuItem(F.受信リスト, "取扱説明書").PerformClick()))
         Finally
             Environment.SetEnvironmentVariable("PATH", oldPath)
             Directory.Delete(bin, True)
@@ -102,45 +103,10 @@ Public Class ExitTests
         Assert.False(PrevInstance())
     End Sub
 
-    ''' <summary>The program's default instances of its two screens.</summary>
-    Private ReadOnly Property Main As 受信メイン
-        Get
-            Return DRAVEVIA.My.MyProject.Forms.受信メイン
-        End Get
-    End Property
-
-    Private ReadOnly Property List As 受信リスト
-        Get
-            Return DRAVEVIA.My.MyProject.Forms.受信リスト
-        End Get
-    End Property
-
     ''' <summary>The item of that name in one of the screen's menus.</summary>
     Private Function MenuItem(ByVal screen As Form, ByVal name As String) As ToolStripItem
         Dim menus = screen.Controls.OfType(Of MenuStrip)().First().Items.OfType(Of ToolStripMenuItem)()
         Return menus.SelectMany(Function(m) m.DropDownItems.Cast(Of ToolStripItem)()).First(Function(i) i.Name = name)
-    End Function
-
-    ''' <summary>Runs the action; the modal window it opens has its button for the answer clicked. Gives back that window's caption.</summary>
-    Private Function Answering(ByVal answer As DialogResult, ByVal action As Action) As String
-        Dim caption As String = Nothing
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms
-                                   For Each b In f.Controls.OfType(Of Button)()
-                                       If b.DialogResult = answer OrElse b.Text = answer.ToString Then ' a message box's buttons go by their text
-                                           t.Stop()
-                                           caption = f.Text
-                                           b.PerformClick()
-                                           Return
-                                       End If
-                                   Next
-                               Next
-                           End Sub
-        t.Start()
-        action()
-        t.Dispose()
-        Return caption
     End Function
 
     ''' <summary>What the program sent on the line, read until it ends with the given text or nothing more comes within a second.</summary>

@@ -1,5 +1,3 @@
-Imports System.IO
-Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
 Imports DRAVEVIA.Module1
@@ -182,7 +180,7 @@ Public Class ListTests
         Rec(Now.AddMinutes(-30), 1, "NW", 7.0)
         Try
             OpenList()
-            GetType(受信メイン).GetMethod("Timer問い合わせ_Tick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F.受信メイン, {Nothing, EventArgs.Empty})
+            Raise(F.受信メイン, "Timer問い合わせ_Tick", Nothing, EventArgs.Empty)
             WaitList()
             Assert.InRange(Now - 日付, TimeSpan.Zero, TimeSpan.FromDays(1))
             Assert.Equal(集計開始時刻.TimeOfDay, 日付.TimeOfDay)
@@ -276,13 +274,6 @@ Public Class ListTests
         End Try
     End Sub
 
-    ''' <summary>The program's default instances of its forms.</summary>
-    Private Shared ReadOnly Property F As DRAVEVIA.My.MyProject.MyForms
-        Get
-            Return DRAVEVIA.My.MyProject.Forms
-        End Get
-    End Property
-
     ''' <summary>The program as Sub Main leaves it: its folder and the main screen shown.</summary>
     Private Shared Sub Start(ByVal system As String)
         StartProgram(Scales & system)
@@ -295,27 +286,10 @@ Public Class ListTests
         WaitList()
     End Sub
 
-    ''' <summary>Writes a record of 受信データ: its time, scale (kg), and header values given as name, value, ...</summary>
-    Private Shared Sub Rec(ByVal t As Date, ByVal scale As Short, ByVal ParamArray headers() As Object)
-        Dim rs = データベース.OpenRecordset("SELECT * FROM 受信データ;", DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges, DAO.LockTypeEnum.dbOptimistic)
-        rs.AddNew()
-        rs.Fields("受信日時").Value = t
-        rs.Fields("はかりNo").Value = scale
-        rs.Fields("単位").Value = 2
-        For i = 0 To headers.Length - 1 Step 2
-            rs.Fields(CStr(headers(i))).Value = headers(i + 1)
-        Next
-        rs.Update()
-        rs.Close()
-    End Sub
-
     ''' <summary>Waits until the list's background load has ended.</summary>
     Private Shared Sub WaitList()
-        Dim limit = Now.AddSeconds(20)
-        Do
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop Until (F.受信リスト.Enabled AndAlso Not F.受信リスト.BackgroundWorker1.IsBusy) OrElse Now > limit
+        Application.DoEvents()
+        WaitUntil(Function() F.受信リスト.Enabled AndAlso Not F.受信リスト.BackgroundWorker1.IsBusy, 20000)
     End Sub
 
     Private Shared Function Captions() As String()
@@ -331,26 +305,6 @@ Public Class ListTests
         With F.受信リスト.VSFG
             Return If(.Rows(row).Style Is .Styles("Over"), "Over", If(.Rows(row).Style Is .Styles("Under"), "Under", ""))
         End With
-    End Function
-
-    Private Shared Function Ini() As String
-        Return File.ReadAllText(Path.Combine(ProgramDir, "DRAVEVIA.ini"), System.Text.Encoding.GetEncoding(932))
-    End Function
-
-    ''' <summary>Runs act, answering each message box it shows; gives back their texts.</summary>
-    Private Shared Function Answering(ByVal answer As DialogResult, ByVal act As Action) As List(Of String)
-        Dim texts As New List(Of String)
-        Dim t As New Windows.Forms.Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each box In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType.Name = "MessageBoxForm").ToList()
-                                   texts.Add(CStr(box.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
-                                   box.DialogResult = answer
-                               Next
-                           End Sub
-        t.Start()
-        act()
-        t.Dispose()
-        Return texts
     End Function
 
     ''' <summary>Leaves no screen open and the program's view settings as at a start.</summary>

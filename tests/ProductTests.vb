@@ -20,89 +20,89 @@ Public Class ProductTests
 
     <Fact>
     Public Sub ProductsGoToTheScalesThroughTheCoordinatorAndShowOnThePanels()
-        Dim printed As String(), coordinator = Device("zbee 56 " & A & " " & B, 56)
+        Dim printed As String(), coordinator = StartSim("zbee 56 " & A & " " & B)
         Try
-            Start(Scales)
-            Main.Show()
-            Dim f = DRAVEVIA.My.MyProject.Forms.Form_Hinsyu
-            f.Show()
-            Dialogs(Sub() f.btnAdd.PerformClick(), Master(102, "梨", 10, 12, 2))
-            f.lstMaster.Row = 1
+            StartProgram(Scales)
+            F.受信メイン.Show()
+            Dim fm = F.Form_Hinsyu
+            fm.Show()
+            Dialogs(Sub() fm.btnAdd.PerformClick(), Master(102, "梨", 10, 12, 2))
+            fm.lstMaster.Row = 1
             ' Scales 2, 3 and 4 can take it; scale 5 has other decimals.
-            Assert.Equal({True, True, True, False}, Enumerable.Range(1, 4).Select(Function(r) CBool(f.lstHakari.GetData(r, 7))))
+            Assert.Equal({True, True, True, False}, Enumerable.Range(1, 4).Select(Function(r) CBool(fm.lstHakari.GetData(r, 7))))
             For r = 1 To 4
-                Click(f.lstHakari, r)
+                Click(fm.lstHakari, r)
             Next
-            Assert.Equal({True, True, True, False}, Enumerable.Range(1, 4).Select(Function(r) CBool(f.lstHakari.GetData(r, 8))))
+            Assert.Equal({True, True, True, False}, Enumerable.Range(1, 4).Select(Function(r) CBool(fm.lstHakari.GetData(r, 8))))
             ' 送信 starts communication; scale 4 is not the coordinator's: asked whether to send again.
-            Dim said = Dialogs(Sub() f.btnSend.PerformClick(), Press(DialogResult.No))
+            Dim said = Dialogs(Sub() fm.btnSend.PerformClick(), Press(DialogResult.No))
             Assert.Equal({"送信が完了しました。" & vbCrLf & "設定できなかったはかりがあります。もう一度送信しますか？"}, said)
-            Assert.Equal({False, False, True}, Enumerable.Range(1, 3).Select(Function(r) CBool(f.lstHakari.GetData(r, 8))))
-            f.Close()
+            Assert.Equal({False, False, True}, Enumerable.Range(1, 3).Select(Function(r) CBool(fm.lstHakari.GetData(r, 8))))
+            fm.Close()
             Assert.Equal("梨", 名称Label(2).Text)
             Assert.Equal("梨", 名称Label(3).Text)
             Assert.Equal("", 名称Label(4).Text)
             Assert.Equal({2102, 3102}, Query("SELECT はかりNo * 1000 + MNo FROM はかり別設定_記憶なし ORDER BY はかりNo;").Select(Function(v) CInt(v)))
         Finally
             StopCommunication()
-            printed = Finish(coordinator)
+            printed = StopSim(coordinator)
         End Try
         Assert.Equal({A & " CD01", A & " PL 10.00", A & " PH 12.00", B & " CD01", B & " LL 10.00", B & " LH 12.00"}, printed)
     End Sub
 
     <Fact>
     Public Sub DroppedProductsFillSlotsThatAreSentAndAFailureNamesScaleSlotAndReason()
-        Dim printed As String(), coordinator = Device("zbee 56 " & A & " " & B, 56)
+        Dim printed As String(), coordinator = StartSim("zbee 56 " & A & " " & B)
         Try
-            Start(Scales & "[System]" & vbCrLf & "HK=1" & vbCrLf)
+            StartProgram(Scales & "[System]" & vbCrLf & "HK=1" & vbCrLf)
             データベース.Execute(Pear)
-            Main.Show()
-            Dim f = DRAVEVIA.My.MyProject.Forms.Form_Hinsyu2
-            f.Show()
-            f.lstMaster.Row = 1
-            Assert.Equal({"tpHakari2", "tpHakari3", "tpHakari4"}, f.tcHakari.TabPages.Cast(Of TabPage).Select(Function(p) p.Name))
-            f.tcHakari.SelectedTab = f.tpHakari2
+            F.受信メイン.Show()
+            Dim fm = F.Form_Hinsyu2
+            fm.Show()
+            fm.lstMaster.Row = 1
+            Assert.Equal({"tpHakari2", "tpHakari3", "tpHakari4"}, fm.tcHakari.TabPages.Cast(Of TabPage).Select(Function(p) p.Name))
+            fm.tcHakari.SelectedTab = fm.tpHakari2
             ' A drop fills the slot, selected and waiting to be sent; Delete clears a slot.
-            Drop(f.lstMaster, 1, f.lstHakari2, 3)
-            Assert.Equal({"102", "梨", "10.00", "12.00", "2"}, Enumerable.Range(1, 5).Select(Function(c) f.lstHakari2.GetDataDisplay(3, c)))
-            Assert.True(CBool(f.lstHakari2.GetData(3, 6)) And CBool(f.lstHakari2.GetData(3, 7)))
-            Drop(f.lstMaster, 1, f.lstHakari2, 5)
-            Raise(f.lstHakari2, "OnKeyDown", New KeyEventArgs(Keys.Delete))
-            Assert.Null(f.lstHakari2.GetData(5, 1))
-            Assert.Equal({"送信が完了しました。"}, Dialogs(Sub() f.btnSend.PerformClick(), Press(DialogResult.OK)))
+            Drop(fm.lstMaster, 1, fm.lstHakari2, 3)
+            Assert.Equal({"102", "梨", "10.00", "12.00", "2"}, Enumerable.Range(1, 5).Select(Function(c) fm.lstHakari2.GetDataDisplay(3, c)))
+            Assert.True(CBool(fm.lstHakari2.GetData(3, 6)) And CBool(fm.lstHakari2.GetData(3, 7)))
+            Drop(fm.lstMaster, 1, fm.lstHakari2, 5)
+            Raise(fm.lstHakari2, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+            Assert.Null(fm.lstHakari2.GetData(5, 1))
+            Assert.Equal({"送信が完了しました。"}, Dialogs(Sub() fm.btnSend.PerformClick(), Press(DialogResult.OK)))
             Assert.Equal(102, tpHinsyuMemory(2).tHinban(3).iMNo)
             ' Scale 2's slots pasted to scale 4, which the coordinator does not have.
-            f.tsmiCopy.PerformClick()
-            f.tcHakari.SelectedTab = f.tpHakari4
-            Dialogs(Sub() f.tsmiPaste.PerformClick(), Press(DialogResult.Yes))
+            fm.tsmiCopy.PerformClick()
+            fm.tcHakari.SelectedTab = fm.tpHakari4
+            Dialogs(Sub() fm.tsmiPaste.PerformClick(), Press(DialogResult.Yes))
             Assert.Equal({"はかりNo4（" & X & "）に正しく設定できませんでした。" & vbCrLf & "品番：3 [CAN受信]"},
-                         Dialogs(Sub() f.btnAllSend.PerformClick(), Press(DialogResult.OK)))
-            f.Close()
+                         Dialogs(Sub() fm.btnAllSend.PerformClick(), Press(DialogResult.OK)))
+            fm.Close()
             Assert.Equal({23102}, Query("SELECT はかりNo * 10000 + 品番 * 1000 + MNo FROM はかり別設定_記憶あり;").Select(Function(v) CInt(v)))
         Finally
             StopCommunication()
-            printed = Finish(coordinator)
+            printed = StopSim(coordinator)
         End Try
         Assert.Equal({A & " CD03", A & " PL 10.00", A & " PH 12.00"}, printed)
     End Sub
 
     <Fact>
     Public Sub MasterRefusesBadEntriesAndItsChangesFollowIntoTheAssignments()
-        Start(Scales)
-        Main.Show()
-        Dim f = DRAVEVIA.My.MyProject.Forms.Form_Hinsyu
-        f.Show()
+        StartProgram(Scales)
+        F.受信メイン.Show()
+        Dim fm = F.Form_Hinsyu
+        fm.Show()
         Assert.Equal({"品名を入力してください。", "下限値が上限値を上回っています。"},
-                     Dialogs(Sub() f.btnAdd.PerformClick(), Master(102, " ", 10, 12, 2), Press(DialogResult.OK),
+                     Dialogs(Sub() fm.btnAdd.PerformClick(), Master(102, " ", 10, 12, 2), Press(DialogResult.OK),
                              Master(102, "梨", 12.5, 12, 2), Press(DialogResult.OK), Master(102, "梨", 10, 12, 2)))
         ' A second 102 is refused by the database, through pfAddMaster's own message.
-        Dim said = Dialogs(Sub() f.btnAdd.PerformClick(), Master(102, "林檎", 1.5, 2.5, 2), Press(DialogResult.OK),
+        Dim said = Dialogs(Sub() fm.btnAdd.PerformClick(), Master(102, "林檎", 1.5, 2.5, 2), Press(DialogResult.OK),
                            Sub(m) CType(m, Form_HinsyuMaster).btnCancel.PerformClick())
         Assert.StartsWith("マスタデータの追加に失敗しました。", said.Single())
         Assert.Equal({"梨"}, Query("SELECT 品名 FROM マスタデータ WHERE MNo = 102;"))
         Assert.Equal({10122}, Query("SELECT 下限値 * 1000 + 上限値 * 10 + 小数点 FROM マスタデータ;").Select(Function(v) CInt(v)))
-        Assert.Equal(2, f.lstMaster.Rows.Count)
-        f.Close()
+        Assert.Equal(2, fm.lstMaster.Rows.Count)
+        fm.Close()
 
         ' The assignments are read from real records.
         データベース.Execute("INSERT INTO マスタデータ (MNo, 品名, 下限値, 上限値, 小数点) VALUES (101, '林檎', 1.5, 2.5, 2);")
@@ -113,23 +113,23 @@ Public Class ProductTests
         Assert.Equal("梨", tpHinsyuMemory(3).tHinban(5).cName)
         Assert.Equal(-1, tpHinsyuMemory(3).tHinban(4).iMNo)
 
-        f = DRAVEVIA.My.MyProject.Forms.Form_Hinsyu
-        f.Show()
+        fm = F.Form_Hinsyu
+        fm.Show()
         ' pfGetMaster filled the list, sorted by MNo; a header click reverses, another column sorts up.
-        Assert.Equal({"101", "林檎", "1.50", "2.50", "2"}, Enumerable.Range(0, 5).Select(Function(c) f.lstMaster.GetDataDisplay(1, c)))
-        Click(f.lstMaster, 0, 0)
-        Assert.Equal(102, CInt(f.lstMaster.GetData(1, 0)))
-        Click(f.lstMaster, 0, 2)
-        Assert.Equal(101, CInt(f.lstMaster.GetData(1, 0)))
+        Assert.Equal({"101", "林檎", "1.50", "2.50", "2"}, Enumerable.Range(0, 5).Select(Function(c) fm.lstMaster.GetDataDisplay(1, c)))
+        Click(fm.lstMaster, 0, 0)
+        Assert.Equal(102, CInt(fm.lstMaster.GetData(1, 0)))
+        Click(fm.lstMaster, 0, 2)
+        Assert.Equal(101, CInt(fm.lstMaster.GetData(1, 0)))
 
         ' 更新 with a new MNo: both assignment tables, the scales' products and the list follow.
-        f.lstMaster.Row = 2
-        Dialogs(Sub() f.btnUpdate.PerformClick(), Master(202, "梨", 10, 12, 2))
+        fm.lstMaster.Row = 2
+        Dialogs(Sub() fm.btnUpdate.PerformClick(), Master(202, "梨", 10, 12, 2))
         Assert.Equal({202}, Query("SELECT MNo FROM はかり別設定_記憶なし;").Select(Function(v) CInt(v)))
         Assert.Equal({202}, Query("SELECT MNo FROM はかり別設定_記憶あり;").Select(Function(v) CInt(v)))
         Assert.Equal(202, tpHinsyuNoMemory(2).tHinban(1).iMNo)
         Assert.Equal(202, tpHinsyuMemory(3).tHinban(5).iMNo)
-        Assert.Equal(202, CInt(f.lstHakari.GetData(1, 2)))
+        Assert.Equal(202, CInt(fm.lstHakari.GetData(1, 2)))
 
         ' pfWriteHakariSettings writes the scales' products back, as the settings screen saves them.
         tpHinsyuNoMemory(4).tHinban(1) = tpHinsyuNoMemory(2).tHinban(1)
@@ -138,28 +138,28 @@ Public Class ProductTests
         Assert.Equal({35202}, Query("SELECT はかりNo * 10000 + 品番 * 1000 + MNo FROM はかり別設定_記憶あり;").Select(Function(v) CInt(v)))
 
         ' 削除 asks, then clears it from the master, the tables and the scales.
-        Dialogs(Sub() f.btnDelete.PerformClick(), Press(DialogResult.OK))
+        Dialogs(Sub() fm.btnDelete.PerformClick(), Press(DialogResult.OK))
         Assert.Equal({101}, Query("SELECT MNo FROM マスタデータ;").Select(Function(v) CInt(v)))
         Assert.Empty(Query("SELECT MNo FROM はかり別設定_記憶なし;"))
         Assert.Empty(Query("SELECT MNo FROM はかり別設定_記憶あり;"))
         Assert.Equal({-1, -1, -1}, {tpHinsyuNoMemory(2).tHinban(1).iMNo, tpHinsyuNoMemory(4).tHinban(1).iMNo, tpHinsyuMemory(3).tHinban(5).iMNo})
-        Assert.Null(f.lstHakari.GetData(1, 2))
-        f.Close()
+        Assert.Null(fm.lstHakari.GetData(1, 2))
+        fm.Close()
     End Sub
 
     <Fact>
     Public Sub PanelMenuChoosesTheTextAndReconnectsASerialScale()
-        Dim coordinator = Device("zbee 56 " & A, 56), serial = Device("serial 57", 57)
+        Dim coordinator = StartSim("zbee 56 " & A), serial = StartSim("serial 57")
         Try
-            Start("[Port]" & vbCrLf & "ID1=計量ライン" & vbCrLf & "AD1=57" & vbCrLf & "MT1=1" & vbCrLf &
+            StartProgram("[Port]" & vbCrLf & "ID1=計量ライン" & vbCrLf & "AD1=57" & vbCrLf & "MT1=1" & vbCrLf &
                          "ID2=無線A" & vbCrLf & "AD2=" & A & vbCrLf & "MT2=2" & vbCrLf & "DP2=2" & vbCrLf & "ZP=56" & vbCrLf)
             データベース.Execute(Pear)
             データベース.Execute("INSERT INTO はかり別設定_記憶なし (はかりNo, 品番, MNo) VALUES (2, 1, 102);")
             pfGetHakariNoMemory()
-            Main.Show()
-            Main.Label表示初期化()
+            F.受信メイン.Show()
+            F.受信メイン.Label表示初期化()
             Assert.Equal("梨", 名称Label(2).Text)
-            Main.Cmd通信開始中断.PerformClick()
+            F.受信メイン.Cmd通信開始中断.PerformClick()
             Assert.Equal({True, False, False, False}, Menu(1).Select(Function(m) m.Enabled))
             Assert.Equal({False, True, True, True}, Menu(2).Select(Function(m) m.Enabled))
 
@@ -170,39 +170,28 @@ Public Class ProductTests
             Assert.Contains("DT2=1", File.ReadAllLines(iniファイル名.Replace("\", "/"), System.Text.Encoding.GetEncoding(932)))
 
             ' The serial scale is switched off: 再接続 says so at once and again at the check.
-            Finish(serial)
+            StopSim(serial)
             Raise(名称Label(1), "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
             Dim said = Dialogs(Sub()
                                    Menu(1)(0).PerformClick()
-                                   Wait(6000)
+                                   WaitUntil(Function() False, 6000)
                                End Sub, Press(DialogResult.OK), Press(DialogResult.OK))
             Assert.Equal({"はかりNo.1（COM57）と通信できません。" & CR & "はかりの電源が入っているか確認してください。",
                           "再接続に失敗しました。" & CR & " はかりNo.1 の電源が入ってない可能性があります。"}, said)
             ' Switched on again, it reconnects without a word.
-            serial = Device("serial 57", 57)
+            serial = StartSim("serial 57")
             said = Dialogs(Sub()
                                Menu(1)(0).PerformClick()
-                               Wait(6000)
+                               WaitUntil(Function() False, 6000)
                            End Sub)
             Assert.Empty(said)
             Assert.True(CommPortCTSHolding(1))
         Finally
             StopCommunication()
-            Finish(serial)
-            Finish(coordinator)
+            StopSim(serial)
+            StopSim(coordinator)
         End Try
     End Sub
-
-    ''' <summary>The program after its start, with the log folder that Sub Main makes.</summary>
-    Private Sub Start(ByVal ini As String)
-        StartProgram(ini)
-    End Sub
-
-    Private ReadOnly Property Main As 受信メイン
-        Get
-            Return DRAVEVIA.My.MyProject.Forms.受信メイン
-        End Get
-    End Property
 
     ''' <summary>The menu items (再接続, 品名, 下限値, 上限値) of a scale's panel.</summary>
     Private Function Menu(ByVal scale As Integer) As ToolStripMenuItem()
@@ -211,37 +200,9 @@ Public Class ProductTests
 
     ''' <summary>Ends communication as 通信中断 does, without waiting for the coordinator's answer.</summary>
     Private Sub StopCommunication()
-        If 通信中 Then Main.通信中断()
+        If 通信中 Then F.受信メイン.通信中断()
         ClosePort(0)
-        Main.Hide()
-    End Sub
-
-    ''' <summary>Starts the scale stand-in on /dev/ttySn.</summary>
-    Private Function Device(ByVal args As String, ByVal n As Integer) As Process
-        Dim sim As String = Path.GetFullPath(Path.Combine(ProgramDir, "..", "..", "..", "..", "stubs", "ScaleSim", "bin", "Debug", "net48", "ScaleSim.exe"))
-        Dim p = Process.Start(New ProcessStartInfo("mono", """" & sim & """ " & args) With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
-        For i = 1 To 100
-            If File.Exists("/dev/ttyS" & n) Then Exit For
-            Threading.Thread.Sleep(50)
-        Next
-        Return p
-    End Function
-
-    ''' <summary>Ends the stand-in as a scale switched off; gives back what it printed.</summary>
-    Private Function Finish(ByVal p As Process) As String()
-        If p.HasExited Then Return {}
-        p.StandardInput.Close()
-        Dim out As String = p.StandardOutput.ReadToEnd()
-        p.WaitForExit(5000)
-        Return out.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
-    End Function
-
-    Private Sub Wait(ByVal ms As Integer)
-        Dim sw = Stopwatch.StartNew()
-        Do While sw.ElapsedMilliseconds < ms
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
+        F.受信メイン.Hide()
     End Sub
 
     ''' <summary>Runs the action; each modal window it opens is handled by the next step. Gives back the messages shown.</summary>
@@ -280,11 +241,6 @@ Public Class ProductTests
                    d.btnRegist.PerformClick()
                End Sub
     End Function
-
-    ''' <summary>Raises a control's event as Windows Forms does for user input.</summary>
-    Private Sub Raise(ByVal c As Control, ByVal method As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
-    End Sub
 
     ''' <summary>A left click on a grid's cell, found through its own HitTest.</summary>
     Private Sub Click(ByVal grid As C1FlexGrid, ByVal row As Integer, Optional ByVal col As Integer = 1)

@@ -1,6 +1,5 @@
 Imports System.Drawing
 Imports System.IO
-Imports System.Windows.Forms
 Imports Xunit
 Imports DRAVEVIA.Module1
 
@@ -11,21 +10,19 @@ Imports DRAVEVIA.Module1
 Public Class ReceiveTests
     Private Const Addr As String = "0013A20040A1B2C3"
     Private Const Serial1 As String = "[Port]" & vbCrLf & "ID1=計量ライン1" & vbCrLf & "AD1=15" & vbCrLf & "MT1=1" & vbCrLf
-    Private ReadOnly SimExe As String = Path.GetFullPath(Path.Combine(ProgramDir, "..", "..", "..", "..", "stubs", "ScaleSim", "bin", "Debug", "net48", "ScaleSim.exe"))
-    Private ReadOnly Sims As New List(Of Process)
 
     <Fact>
     Public Sub WeighingsShowAreStoredAndTheLinksGoRedAndGrey()
-        Dim ser As Process = Sim("serial 15"), zb As Process = Sim("zbee 16 " & Addr)
+        Dim ser As Process = StartSim("serial 15"), zb As Process = StartSim("zbee 16 " & Addr)
         Try
             Start(Serial1 & "ID2=無線はかり" & vbCrLf & "AD2=" & Addr & vbCrLf & "MT2=2" & vbCrLf & "ZP=16" & vbCrLf)
             Assert.Equal(Color.Blue, 名称Label(1).BackColor)
             Assert.Equal(Color.MediumSeaGreen, 名称Label(2).BackColor)
             ' The coordinator's answer to ESC S stops the resending.
-            Assert.True(Until(Function() Not 受信メイン.TimerResend.Enabled))
+            Assert.True(WaitUntil(Function() Not F.受信メイン.TimerResend.Enabled))
             ser.StandardInput.WriteLine("12.50 kg CD05")
             zb.StandardInput.WriteLine(Addr & " 150.0 g CD01")
-            Assert.True(Until(Function() Count() = 2))
+            Assert.True(WaitUntil(Function() Count() = 2))
             Assert.Equal("12.50kg", 重量Label(1).Text)
             Assert.Equal("150.0 g", 重量Label(2).Text)
             Assert.Equal({"12.5", "150"}, Col("NW", "はかりNo"))
@@ -34,88 +31,88 @@ Public Class ReceiveTests
 
             ' The serial scale is switched off: the next poll shows it red and closes its port.
             ser.StandardInput.Close()
-            Assert.True(Until(Function() 名称Label(1).BackColor = Color.Red, 6000))
+            Assert.True(WaitUntil(Function() 名称Label(1).BackColor = Color.Red, 6000))
             Assert.Equal(IntPtr.Zero, hSerialPort(1))
             Assert.Equal(Color.MediumSeaGreen, 名称Label(2).BackColor)
 
             ' 通信中断: ESC E to the coordinator, whose answer closes its port.
-            受信メイン.Cmd通信開始中断.PerformClick()
-            Assert.True(Until(Function() hSerialPort(0) = IntPtr.Zero))
+            F.受信メイン.Cmd通信開始中断.PerformClick()
+            Assert.True(WaitUntil(Function() hSerialPort(0) = IntPtr.Zero))
             Assert.Equal(Color.LightGray, 名称Label(2).BackColor)
             Dim log As String = File.ReadAllText(Path.Combine(ProgramDir, "Log", Today.ToString("yyyyMMdd") & ".log"))
             Assert.Contains(",SND,<ESC>E<CR>", log)
             Assert.Contains(",RCV,<SYN>" & Addr & "<SOH>01<SP><SP><STX>NW<SP><SP><SP>150.0<SP>g,CD01,<ETX>", log)
         Finally
-            StopAll()
+            StopAll(ser, zb)
         End Try
     End Sub
 
     <Fact>
     Public Sub FramesWithAWrongBccWithoutEtxOrRepeatedAreNotStored()
-        Dim ser As Process = Sim("serial 15")
+        Dim ser As Process = StartSim("serial 15")
         Try
             Start(Serial1 & "[System]" & vbCrLf & "LOG=1" & vbCrLf)
             ' One frame at a time, so that each is read on its own.
             For Each line As String In {"1.00 kg", "!again", "!badbcc 2.00 kg", "!noetx 3.00 kg", "4.00 kg"}
                 ser.StandardInput.WriteLine(line)
-                Until(Function() False, 500)
+                WaitUntil(Function() False, 500)
             Next
             Assert.Equal({"1", "4"}, Col("NW"))
             Dim log As String = File.ReadAllText(Path.Combine(ProgramDir, "Log", Today.ToString("yyyyMMdd") & ".txt"))
             Assert.Contains("BCCエラー,はかりNo=1", log)
             Assert.Contains("ETXエラー,はかりNo=1", log)
         Finally
-            StopAll()
+            StopAll(ser)
         End Try
     End Sub
 
     <Fact>
     Public Sub ZS40DeletesTheScalesPreviousRecordAndItsListRowOnce()
-        Dim ser As Process = Sim("serial 15")
+        Dim ser As Process = StartSim("serial 15")
         Try
             Start(Serial1)
-            受信リスト.Show()
-            Assert.True(Until(Function() 受信リスト.Enabled))
+            F.受信リスト.Show()
+            Assert.True(WaitUntil(Function() F.受信リスト.Enabled))
             ser.StandardInput.WriteLine("1.00 kg")
             ser.StandardInput.WriteLine("2.00 kg")
-            Assert.True(Until(Function() 受信リスト.VSFG.Rows.Count = 3))
+            Assert.True(WaitUntil(Function() F.受信リスト.VSFG.Rows.Count = 3))
             ser.StandardInput.WriteLine("ZS40")
-            Assert.True(Until(Function() Count() = 1))
-            Assert.Equal(2, 受信リスト.VSFG.Rows.Count)
+            Assert.True(WaitUntil(Function() Count() = 1))
+            Assert.Equal(2, F.受信リスト.VSFG.Rows.Count)
             ' A second request deletes nothing more until a weighing is stored again.
             ser.StandardInput.WriteLine("ZS40")
             ser.StandardInput.WriteLine("3.00 kg")
-            Assert.True(Until(Function() Count() = 2))
+            Assert.True(WaitUntil(Function() Count() = 2))
             Assert.Equal({"1", "3"}, Col("NW"))
-            Assert.Equal(3, 受信リスト.VSFG.Rows.Count)
+            Assert.Equal(3, F.受信リスト.VSFG.Rows.Count)
             ' Back on the main screen, the panel shows the last weighing received while the list was open.
-            受信リスト.Cmd機種一覧.PerformClick()
+            F.受信リスト.Cmd機種一覧.PerformClick()
             Assert.Equal("3.00kg", 重量Label(1).Text)
         Finally
-            StopAll()
+            StopAll(ser)
         End Try
     End Sub
 
     <Fact>
     Public Sub TheUnitIsStoredAsItsCodeAndShownWithTheWeight()
-        Dim ser As Process = Sim("serial 15")
+        Dim ser As Process = StartSim("serial 15")
         Try
             Start(Serial1)
             For Each line As String In {"1500 g", "1.50 kg", "0.02 t", "3.3 lb", "53 oz"}
                 ser.StandardInput.WriteLine(line)
                 Dim n As Integer = Count()
-                Assert.True(Until(Function() Count() = n + 1))
+                Assert.True(WaitUntil(Function() Count() = n + 1))
             Next
             Assert.Equal({"1", "2", "3", "4", "5"}, Col("単位"))
             Assert.Equal("53oz", 重量Label(1).Text)
         Finally
-            StopAll()
+            StopAll(ser)
         End Try
     End Sub
 
     <Fact>
     Public Sub TheFramesCDSetsTheScalesProductOnlyInMemoryMode()
-        Dim ser As Process = Sim("serial 15")
+        Dim ser As Process = StartSim("serial 15")
         Try
             Start(Serial1)
             データベース.Execute("INSERT INTO マスタデータ (MNo, 品名, 下限値, 上限値, 小数点) VALUES (7, 'みかん', 9.5, 10.5, 1);")
@@ -125,82 +122,42 @@ Public Class ReceiveTests
             pfGetHakariNoMemory()
             pfGetHakariMemory()
             ser.StandardInput.WriteLine("2.00 kg CD05")
-            Assert.True(Until(Function() Count() = 1))
+            Assert.True(WaitUntil(Function() Count() = 1))
             ' Memory mode on, as 設定 sets it: the CD that came without it chose no slot.
             bpHakariMemory = True
             Assert.Equal(-1, pfGetCurrentMaster(1).iMNo)
             ser.StandardInput.WriteLine("10.00 kg CD05")
-            Assert.True(Until(Function() Count() = 2))
+            Assert.True(WaitUntil(Function() Count() = 2))
             Assert.Equal({"8", "7"}, Col("MNo"))
             Assert.Equal("みかん", pfGetCurrentMaster(1).cName)
         Finally
             bpHakariMemory = False
-            StopAll()
+            StopAll(ser)
         End Try
     End Sub
-
-    ' The program's default instances of its forms, as its own code reaches them.
-    Private ReadOnly Property 受信メイン As DRAVEVIA.受信メイン
-        Get
-            Return DRAVEVIA.My.MyProject.Forms.受信メイン
-        End Get
-    End Property
-
-    Private ReadOnly Property 受信リスト As DRAVEVIA.受信リスト
-        Get
-            Return DRAVEVIA.My.MyProject.Forms.受信リスト
-        End Get
-    End Property
 
     ''' <summary>The program after its start with the main screen shown, and 通信開始 pressed.</summary>
     Private Sub Start(ByVal ini As String)
         StartProgram(ini)
-        For Each f In Directory.GetFiles(Path.Combine(ProgramDir, "Log"))
+        For Each f As String In Directory.GetFiles(Path.Combine(ProgramDir, "Log"))
             File.Delete(f)
         Next
         ' The last sequence digits are the program's own from its start.
         Array.Clear(LastRcvTimes, 0, LastRcvTimes.Length)
-        受信メイン.Show()
+        F.受信メイン.Show()
         受信メイン表示中 = True
-        受信メイン.Label表示初期化()
-        受信メイン.Cmd通信開始中断.PerformClick()
+        F.受信メイン.Label表示初期化()
+        F.受信メイン.Cmd通信開始中断.PerformClick()
     End Sub
 
-    ''' <summary>A scale stand-in on /dev/ttySn, once its device is there.</summary>
-    Private Function Sim(ByVal args As String) As Process
-        Dim psi As New ProcessStartInfo("mono", """" & SimExe & """ " & args)
-        psi.UseShellExecute = False
-        psi.RedirectStandardInput = True
-        psi.RedirectStandardError = True
-        Dim p As Process = Process.Start(psi)
-        Sims.Add(p)
-        p.StandardInput.AutoFlush = True
-        Assert.Contains("ready", p.StandardError.ReadLine())
-        Return p
-    End Function
-
-    Private Sub StopAll()
-        If 通信中 Then 受信メイン.Cmd通信開始中断.PerformClick()
-        Until(Function() hSerialPort(0) = IntPtr.Zero)
-        For Each p As Process In Sims
-            Try
-                p.StandardInput.Close()
-            Catch
-            End Try
-            If Not p.WaitForExit(5000) Then p.Kill()
+    ''' <summary>通信中断 if communicating, until the coordinator's port is closed; then the stand-ins are switched off.</summary>
+    Private Sub StopAll(ByVal ParamArray sims() As Process)
+        If 通信中 Then F.受信メイン.Cmd通信開始中断.PerformClick()
+        WaitUntil(Function() hSerialPort(0) = IntPtr.Zero)
+        For Each p As Process In sims
+            StopSim(p)
         Next
     End Sub
-
-    ''' <summary>Lets the program's timers run until cond holds or ms have passed.</summary>
-    Private Function Until(ByVal cond As Func(Of Boolean), Optional ByVal ms As Integer = 3000) As Boolean
-        Dim clock As Stopwatch = Stopwatch.StartNew
-        Do Until cond()
-            If clock.ElapsedMilliseconds > ms Then Return False
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-        Return True
-    End Function
 
     ''' <summary>One column of 受信データ, each value as text.</summary>
     Private Function Col(ByVal name As String, Optional ByVal order As String = "受信日時") As String()
