@@ -1849,10 +1849,11 @@ Module Module1
         '取得するファイルとディレクトリをArrayListに追加
         FileAll.AddRange(di.GetFiles("*.txt", SearchOption.TopDirectoryOnly))
         For i = 0 To FileAll.Count - 1
-            If System.Text.RegularExpressions.Regex.IsMatch(FileAll(i).ToString, "^[0-9]{8}.txt$") Then
-                FileHit.Add(FileAll(i).ToString)
+            If System.Text.RegularExpressions.Regex.IsMatch(FileAll(i).Name, "^[0-9]{8}.txt$") Then
+                FileHit.Add(FileAll(i).Name)
             End If
         Next
+        FileHit.Sort()
         '検索にヒットしたファイルの中古いファイルを削除
         If FileHit.Count > 10 Then
             For i = 0 To FileHit.Count - 1 - 10
@@ -2621,10 +2622,11 @@ sub_exit:
         '取得するファイルとディレクトリをArrayListに追加
         FileAll.AddRange(di.GetFiles("*.log", SearchOption.TopDirectoryOnly))
         For i = 0 To FileAll.Count - 1
-            If System.Text.RegularExpressions.Regex.IsMatch(FileAll(i).ToString, "^[0-9]{8}.log$") Then
-                FileHit.Add(FileAll(i).ToString)
+            If System.Text.RegularExpressions.Regex.IsMatch(FileAll(i).Name, "^[0-9]{8}.log$") Then
+                FileHit.Add(FileAll(i).Name)
             End If
         Next
+        FileHit.Sort()
         '検索にヒットしたファイルの中古いファイルを削除
         If FileHit.Count > 10 Then
             For i = 0 To FileHit.Count - 1 - 10

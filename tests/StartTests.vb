@@ -50,4 +50,29 @@ Public Class StartTests
         データベース = DAODBEngine_definst.Workspaces(0).OpenDatabase(ProgramDir & "\ReceivedData.mdb", False, False)
         Assert.Equal(1, Query("SELECT COUNT(*) FROM 受信データ;")(0))
     End Sub
+
+    <Fact>
+    Public Sub AtStartOnlyTheTenNewestDatedLogsOfEachKindAreKept()
+        Dim logDir As String = Path.Combine(ProgramDir, "Log")
+        CreateLogFolder()
+        For Each f As String In Directory.GetFiles(logDir)
+            File.Delete(f)
+        Next
+        ' Made newest first, so the directory's order is not the names' order.
+        For d As Integer = 12 To 1 Step -1
+            File.WriteAllText(Path.Combine(logDir, String.Format("200011{0:00}.log", d)), "")
+            File.WriteAllText(Path.Combine(logDir, String.Format("200011{0:00}.txt", d)), "")
+        Next
+        File.WriteAllText(Path.Combine(logDir, "keep.txt"), "")
+        DeleteLogFile()
+        psDeleteDebugLog()
+        Dim left As String() = Directory.GetFiles(logDir).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f).ToArray()
+        Dim expected As New List(Of String)
+        For d As Integer = 3 To 12
+            expected.Add(String.Format("200011{0:00}.log", d))
+            expected.Add(String.Format("200011{0:00}.txt", d))
+        Next
+        expected.Add("keep.txt")
+        Assert.Equal(expected.OrderBy(Function(f) f).ToArray(), left)
+    End Sub
 End Class
