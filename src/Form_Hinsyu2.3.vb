@@ -345,6 +345,8 @@ Partial Public Class Form_Hinsyu2
         htl = List.HitTest(List.PointToClient(New Point(e.X, e.Y)).X, List.PointToClient(New Point(e.X, e.Y)).Y)
 
         Row = htl.Row                                                      ' ドラッグ行
+        ' Row 0 is the header, and -1 means the drop was below the last row.
+        If Row <= 0 Then Exit Sub
         ' Selection starts at column 1, so master columns 0 to 4 are pasted into slot columns 1 to
         ' 5.
         List.Select(Row, 1, Row, List.Cols.Count - 1, False)

@@ -66,6 +66,9 @@ Public Class ProductTests
             Drop(fm.lstMaster, 1, fm.lstHakari2, 3)
             Assert.Equal({"102", "梨", "10.00", "12.00", "2"}, Enumerable.Range(1, 5).Select(Function(c) fm.lstHakari2.GetDataDisplay(3, c)))
             Assert.True(CBool(fm.lstHakari2.GetData(3, 6)) And CBool(fm.lstHakari2.GetData(3, 7)))
+            ' A drop on the header fills no row.
+            Drop(fm.lstMaster, 1, fm.lstHakari2, 0)
+            Assert.Equal("MNo", fm.lstHakari2.GetData(0, 1))
             Drop(fm.lstMaster, 1, fm.lstHakari2, 5)
             Raise(fm.lstHakari2, "OnKeyDown", New KeyEventArgs(Keys.Delete))
             Assert.Null(fm.lstHakari2.GetData(5, 1))
