@@ -2063,7 +2063,7 @@ Module Module1
         Try
             Rec.AddNew()
             Rec.Fields("MNo").Value = mst.iMNo
-            Rec.Fields("品名").Value = pfAddQuotes(mst.cName)
+            Rec.Fields("品名").Value = mst.cName
             Rec.Fields("下限値").Value = mst.sLower
             Rec.Fields("上限値").Value = mst.sUpper
             Rec.Fields("小数点").Value = mst.iPoint
@@ -2089,7 +2089,7 @@ Module Module1
         Try
             Rec.Edit()
             Rec.Fields("MNo").Value = mst.iMNo
-            Rec.Fields("品名").Value = pfAddQuotes(mst.cName)
+            Rec.Fields("品名").Value = mst.cName
             Rec.Fields("下限値").Value = mst.sLower
             Rec.Fields("上限値").Value = mst.sUpper
             Rec.Fields("小数点").Value = mst.iPoint

@@ -147,6 +147,13 @@ Public Class ProductTests
         Assert.Empty(Query("SELECT MNo FROM はかり別設定_記憶あり;"))
         Assert.Equal({-1, -1, -1}, {tpHinsyuNoMemory(2).tHinban(1).iMNo, tpHinsyuNoMemory(4).tHinban(1).iMNo, tpHinsyuMemory(3).tHinban(5).iMNo})
         Assert.Null(fm.lstHakari.GetData(1, 2))
+
+        ' A name with an apostrophe is stored as typed, added and edited; the list is sorted by 下限値.
+        Dialogs(Sub() fm.btnAdd.PerformClick(), Master(103, "Tom's pear", 1, 2, 2))
+        Assert.Equal({"Tom's pear"}, Query("SELECT 品名 FROM マスタデータ WHERE MNo = 103;"))
+        fm.lstMaster.Row = 1
+        Dialogs(Sub() fm.btnUpdate.PerformClick(), Master(103, "Tom's apple", 1, 2, 2))
+        Assert.Equal({"Tom's apple"}, Query("SELECT 品名 FROM マスタデータ WHERE MNo = 103;"))
         fm.Close()
     End Sub
 
