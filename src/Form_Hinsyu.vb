@@ -447,10 +447,12 @@ Public Class Form_Hinsyu
 
                 iHakariNo = CType(lstHakari.GetData(row, 1), Integer)
 
-                ' A return of 0 is treated as success. Any other value keeps the row for the next
-                ' pass.
+                ' A return of 0 that is also stored is treated as success. Any other value, or a
+                ' failed store, keeps the row for the next pass.
                 If pfSendSetting(iHakariNo, 1, tMst) = 0 Then
                     If pfUpdateHakariSettings(False, iHakariNo, 1, tMst.iMNo) = False Then
+                        bSts = True
+                        Continue For
                     End If
                     ' Slot 1 in memory now matches what was sent. This is the value rows revert to
                     ' on a click, an edit or a delete.

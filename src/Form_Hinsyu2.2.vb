@@ -59,7 +59,7 @@ Partial Public Class Form_Hinsyu2
 
                 cs = lstHakari(i).Styles.Add("ColorY" & j.ToString)
                 With cs
-                    .BackColor = Color.White
+                    .BackColor = Color.Yellow
                     .Font = New Font(.Font.Name, .Font.Size, FontStyle.Bold Or FontStyle.Italic)
                     .Format = "F" & j.ToString
                 End With

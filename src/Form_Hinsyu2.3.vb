@@ -187,9 +187,11 @@ Partial Public Class Form_Hinsyu2
                 Exit For
             Else
                 If Not pfUpdateHakariSettings(True, HakariNo, i, tpHeader.iMNo) Then
+                    sMsg = "はかり別設定情報の更新に失敗しました。"
+                    Exit For
                 End If
 
-                ' The in-memory copy is updated only after the scale accepted this slot.
+                ' The in-memory copy is updated only once the slot is both sent and stored.
                 tpHinsyuMemory(HakariNo).tHinban(i) = tpHeader
                 ' Clears both the selected and unsent flags and repaints the whole row white.
                 lstHakari(HakariNo).SetData(i, 6, False)
@@ -270,6 +272,8 @@ Partial Public Class Form_Hinsyu2
                 Exit For
             Else
                 If Not pfUpdateHakariSettings(True, HakariNo, i, tpHeader.iMNo) Then
+                    sMsg = "はかり別設定情報の更新に失敗しました。"
+                    Exit For
                 End If
 
                 tpHinsyuMemory(HakariNo).tHinban(i) = tpHeader

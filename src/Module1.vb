@@ -2097,6 +2097,7 @@ Module Module1
         Catch ex As Exception
             MsgBox("マスタデータの更新に失敗しました。" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             bpRC = False
+            Rec.Close()
             GoTo sub_exit
         End Try
         Rec.Close()
