@@ -391,12 +391,12 @@ Public Class ZBee通信設定
 
         For i = 1 To 30
 
-            ' Addresses are read at a 21-character stride, taking the first 16 characters of each,
-            ' and only while a full 21 characters remain. For example, a remaining length of 42
-            ' yields two addresses and stops at the third.
-            If 21 * i > 受信データ.Length Then Exit For
+            ' Addresses are read at a 17-character stride, taking the first 16 characters of each,
+            ' and only while a full 17 characters remain. For example, a remaining length of 35
+            ' (two addresses, each with its space, and CR) yields two addresses and stops at the third.
+            If 17 * i > 受信データ.Length Then Exit For
 
-            str(i) = 受信データ.Substring(21 * (i - 1), 16)
+            str(i) = 受信データ.Substring(17 * (i - 1), 16)
         Next
 
         ' Rows are packed from row 1, so the first empty slot cell marks the end of the list.

@@ -159,7 +159,7 @@ Module ScaleSim
     ''' <summary>
     ''' Answers each complete command in got and gives back what is left of an incomplete one.
     ''' ESC S CR: a status line ESC S CR (only its CR stops 受信メイン's resend); ESC E CR: ESC E CR;
-    ''' ESC 1 CR: ESC 1, 21 characters per scale (its address first, as ZBee接続情報更新メイン reads), CR;
+    ''' ESC 1 CR: ESC 1, each scale's address and one space (as ZBee接続情報更新メイン's header says), CR;
     ''' ESC W address ENQ, EOT, or SOH SOH data BCC CR (pfSendSetting, the BCC over data only):
     ''' SYN address ACK, CAN for an address it does not have, NAK for a spoilt frame (fJudgeCommand).
     ''' </summary>
@@ -177,7 +177,7 @@ Module ScaleSim
                     reply = ESC & got.Substring(1, 1)
                     If got.Substring(1, 1) = "1" Then
                         For Each a As String In Seq.Keys
-                            reply = reply & a & Space(5)
+                            reply = reply & a & " "
                         Next
                     End If
                     Send(reply & CR)
