@@ -171,13 +171,13 @@ Partial Public Class 受信メイン
 
         iResult = 0
 
-        ' Anything shorter than 18 characters cannot hold a full reply frame, so it is treated as
-        ' no command (0).
+        ' Anything shorter than 18 characters, or with fewer than 18 from its first SYN, cannot
+        ' hold a full reply frame, so it is treated as no command (0).
         If cData.Length < 18 Then
             fJudgeCommand = 0
         Else
             index = cData.IndexOf(SYN)
-            If index = -1 Then
+            If index = -1 Or index + 17 >= cData.Length Then
                 fJudgeCommand = 0
             Else
                 ' 4byte SYN + 12 byte 無線LAN ADDR + 1byte ACK(ESC)

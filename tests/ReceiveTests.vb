@@ -136,6 +136,24 @@ Public Class ReceiveTests
         End Try
     End Sub
 
+    ''' <summary>A reply with a stray CR after it, then a weighing whose address comes before the rest of it: the weighing is stored.</summary>
+    <Fact>
+    Public Sub AWeighingSplitAfterAReplyAndAStrayCRIsStored()
+        Dim zb As Process = StartSim("zbee 16 " & Addr)
+        Try
+            Start("[Port]" & vbCrLf & "ID2=無線はかり" & vbCrLf & "AD2=" & Addr & vbCrLf & "MT2=2" & vbCrLf & "ZP=16" & vbCrLf)
+            Assert.True(WaitUntil(Function() Not F.受信メイン.TimerResend.Enabled))
+            Dim a As String = String.Join(" ", Addr.Select(Function(c) Hex(AscW(c))))
+            zb.StandardInput.WriteLine("!raw 16 " & a & " 06 0D 16 " & a)
+            WaitUntil(Function() False, 500)
+            zb.StandardInput.WriteLine("!raw 01 30 35 20 20 02 4E 57 20 20 20 20 32 2E 34 30 6B 67 2C 03 24 0D")
+            Assert.True(WaitUntil(Function() Count() = 1))
+            Assert.Equal({"2.4"}, Col("NW"))
+        Finally
+            StopAll(zb)
+        End Try
+    End Sub
+
     ''' <summary>The program after its start with the main screen shown, and 通信開始 pressed.</summary>
     Private Sub Start(ByVal ini As String)
         StartProgram(ini)
