@@ -711,12 +711,15 @@ Partial Public Class 受信メイン
                     接続ポート番号(i) = 0
                 End If
             Next
+            ' The rest of the stop (the coordinator, the button, polling) is 通信中断's.
+            Call 通信中断()
+            Exit Sub
 
         End If
 
         'タイマーカスタム化に対応 2015/03/20
         Timer問い合わせ.Interval = 5000
-        ' Polling every 5000 ms is started on both branches.
+        ' Polling every 5000 ms is started once communication starts.
         Timer問い合わせ.Enabled = True
 
         Cmd通信開始中断.Text = "通信中断"

@@ -154,6 +154,22 @@ Public Class ReceiveTests
         End Try
     End Sub
 
+    ''' <summary>通信開始メイン while communicating stops it, as 通信中断 does.</summary>
+    <Fact>
+    Public Sub StartMainWhileCommunicatingStops()
+        Dim ser As Process = StartSim("serial 15")
+        Try
+            Start(Serial1)
+            F.受信メイン.通信開始メイン()
+            Assert.False(通信中)
+            Assert.False(F.受信メイン.Timer問い合わせ.Enabled)
+            Assert.Equal("通信開始", F.受信メイン.Cmd通信開始中断.Text)
+            Assert.Equal(IntPtr.Zero, hSerialPort(1))
+        Finally
+            StopAll(ser)
+        End Try
+    End Sub
+
     ''' <summary>The program after its start with the main screen shown, and 通信開始 pressed.</summary>
     Private Sub Start(ByVal ini As String)
         StartProgram(ini)
