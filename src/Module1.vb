@@ -1087,6 +1087,10 @@ Module Module1
             ID = "DP" & i
             Value = CStr(はかり情報(i).iPoint)
             DSPNum = WritePrivateProfileString("Port", ID, Value, 設定ファイル名)
+
+            ID = "DT" & i
+            Value = CStr(はかり情報(i).iDispType)
+            DSPNum = WritePrivateProfileString("Port", ID, Value, 設定ファイル名)
         Next
         ID = "ZP"
         Value = CStr(ZBeeポート番号)

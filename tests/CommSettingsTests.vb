@@ -186,6 +186,7 @@ Public Class CommSettingsTests
         はかり情報(7).sCapacity = 30.5
         はかり情報(7).sScale = 0.05
         はかり情報(7).iPoint = 2
+        はかり情報(7).iDispType = 2
         ZBeeポート番号 = 12
         データ削除 = 1 : 保存日数 = 30 : 最新表示 = 1 : CSVDayDiv = 1 : CSVSclDiv = 0
         集計開始時刻 = #8:30:00 AM#
@@ -201,7 +202,7 @@ Public Class CommSettingsTests
         StartProgram(Ini())
         With はかり情報(7)
             Assert.Equal({"第二工場　計量機", "0013A20040A1B2C3"}, {.はかり名称, .ポートORアドレス})
-            Assert.Equal({2, 1, 2}, {CInt(.通信方式), .iMultiFunction, .iPoint})
+            Assert.Equal({2, 1, 2, 2}, {CInt(.通信方式), .iMultiFunction, .iPoint, .iDispType})
             Assert.Equal({30.5F, 0.05F}, {.sCapacity, .sScale})
         End With
         Assert.Equal(CShort(12), ZBeeポート番号)
