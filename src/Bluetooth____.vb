@@ -119,7 +119,7 @@ Friend Class Bluetooth通信設定
         Dim R As Integer = ht.Row
 
         '空き列の場合
-        If VSFG.Item(R, 1) = "" Then
+        If VSFG.Item(R, 2) = "" Then
             ' Selecting from column 2 makes the pasted clip land in the port column.
             myGrid.Select(R, 2, R, myGrid.Cols.Count - 1, False)
             myGrid.Clip = e.Data.GetData(GetType(String))
