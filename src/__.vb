@@ -28,9 +28,9 @@ Friend Class 設定
         dp日付 = 日付
         bp_DecideLH = DecideLH
         bp全受信表示 = AllShow
-        ' The 60-day limit is checked even when deletion is off, because the text box keeps its
-        ' value while disabled.
-        If CDbl(Text保存日数.Text) > 60 Then
+        ' The 60-day limit, and a box that holds no number, are checked even when deletion is off,
+        ' because the text box keeps its value while disabled.
+        If Not IsNumeric(Text保存日数.Text) OrElse CDbl(Text保存日数.Text) > 60 Then
             MessageBox.Show("受信データの削除の日数は60日以内で設定して下さい。", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         ElseIf Val(表示フィールド & 汎用表示フィールド) = 0 Then

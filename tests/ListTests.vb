@@ -111,9 +111,9 @@ Public Class ListTests
         End Try
     End Sub
 
-    ''' <summary>More than 60 days is refused; 0 with deletion on keeps the days; header columns alone count as display items.</summary>
+    ''' <summary>More than 60 days or no number is refused; 0 with deletion on keeps the days; header columns alone count as display items.</summary>
     <Fact>
-    Public Sub SettingsRefuseOver60DaysKeepDaysOnZeroAndTakeHeaderColumnsAlone()
+    Public Sub SettingsRefuseOver60DaysOrTextKeepDaysOnZeroAndTakeHeaderColumnsAlone()
         Start("DHN=15" & vbCrLf & "FD=000000" & vbCrLf)
         Rec(日付.AddDays(-3), 1, "NW", 1.0)
         Rec(日付.AddHours(1), 1, "NW", 2.0)
@@ -122,6 +122,9 @@ Public Class ListTests
             Assert.Equal({"正味重量"}, Captions().Take(1))
             F.設定.Show()
             F.設定.Text保存日数.Text = "61"
+            Assert.Single(Answering(DialogResult.OK, Sub() F.設定.Cmd設定.PerformClick()))
+            Assert.DoesNotContain("AS=", Ini())
+            F.設定.Text保存日数.Text = "abc" ' pasted
             Assert.Single(Answering(DialogResult.OK, Sub() F.設定.Cmd設定.PerformClick()))
             Assert.DoesNotContain("AS=", Ini())
 
