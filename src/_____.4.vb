@@ -90,8 +90,8 @@ Friend Class 受信リスト
 
         LabelMes.Text = ""
 
-        全受信データ書込()
         Combo表示初期設定()
+        全受信データ書込()
 
         If 通信中 Then
             Cmd通信開始中断.Text = "通信中断"
@@ -335,6 +335,9 @@ Friend Class 受信リスト
         LabelMes.Text = ""
         Me.Enabled = True
         Combo表示.Enabled = True
+        If e.Error IsNot Nothing Then
+            MessageBox.Show("データベースの読み込み中にエラーが発生しました。", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End If
     End Sub
 
     Private Sub AllDataWriteExecute()
@@ -379,8 +382,9 @@ Friend Class 受信リスト
                 RSCnt = .RecordCount
                 .MoveFirst()
                 ' Skips as many records as the grid already has rows past the first, so each
-                ' record lines up with the grid row it fills.
-                .Move(VSFG.Rows.Count - 1)
+                ' record lines up with the grid row it fills. This runs on the worker thread, so
+                ' the grid is read, filled and styled on the form's thread through Invoke.
+                .Move(Me.Invoke(New Func(Of Integer)(Function() VSFG.Rows.Count)) - 1)
 
 
                 Do Until .EOF
@@ -389,7 +393,7 @@ Friend Class 受信リスト
 
                     ' This is the index the next added row gets, and it is also shown as the row's
                     ' sequence number.
-                    i = VSFG.Rows.Count
+                    i = Me.Invoke(New Func(Of Integer)(Function() VSFG.Rows.Count))
 
                     '時刻、重量、正味重量、個数の編集
                     Datebuf = CDate(フィールド読み出し("受信日時", RS)).Date
@@ -429,8 +433,10 @@ Friend Class 受信リスト
                     ' Drops the trailing tab. Jyuyo is not empty here because the loader exits
                     ' early when no column is selected.
                     Jyuyo = Jyuyo.Substring(0, Jyuyo.Length - 1)
-                    VSFG.AddItem(Jyuyo)
-                    DecideOverUnder(RS, i)
+                    Me.Invoke(New MethodInvoker(Sub()
+                                                    VSFG.AddItem(Jyuyo)
+                                                    DecideOverUnder(RS, i)
+                                                End Sub))
                     .MoveNext()
 
                     Jyuyo = ""

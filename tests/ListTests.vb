@@ -146,6 +146,22 @@ Public Class ListTests
         End Try
     End Sub
 
+    ''' <summary>A saved scale that no longer has a name: the list falls back to 全て and shows every scale's rows.</summary>
+    <Fact>
+    Public Sub ListOfASavedScaleWithoutANameShowsAll()
+        Start("FD=111111" & vbCrLf & "DSP=3" & vbCrLf)
+        Rec(日付.AddHours(1), 1, "NW", 1.0)
+        Rec(日付.AddHours(2), 2, "NW", 2.0)
+        Try
+            OpenList()
+            Assert.Equal("全て", F.受信リスト.Combo表示.Text)
+            Assert.Contains("DSP=0", Ini())
+            Assert.Equal({"1", "2"}, {Cell(1, "正味重量"), Cell(2, "正味重量")})
+        Finally
+            CloseScreens()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ListColoursRowsOutsideTheLimitsOnlyWhenColouringIsOn()
         Start("DLH=1" & vbCrLf & "FD=111111" & vbCrLf)
