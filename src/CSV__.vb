@@ -276,6 +276,8 @@ Public Class CSV書出
         LabelMes.Text = ""
         Exit Sub
 Err_:
+        If sw IsNot Nothing Then sw.Close()
+        If Rs IsNot Nothing Then Rs.Close()
         ProBar.Visible = False
         LabelMes.Text = ""
         MessageBox.Show("データ書き出し中にエラーが発生しました。", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -345,6 +347,7 @@ Err_:
         SclDateSQL = SclDateSQL.Substring(0, SclDateSQL.Length - 4)
         SQLText = GetCSVSQL.ToString
         Rs = データベース.OpenRecordset(SQLText, DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges, DAO.LockTypeEnum.dbOptimistic)
+        Rs.Close()
 
         For _y = 1 To VSFGはかり.Rows.Count - 1
             If VSFGはかり.GetCellCheck(_y, 0) = C1.Win.C1FlexGrid.CheckEnum.Checked Then
@@ -435,6 +438,7 @@ Err_:
         Exit Sub
 
 Err_:
+        If sw IsNot Nothing Then sw.Close()
         ProBar.Visible = False
         LabelMes.Text = ""
         MessageBox.Show("データ書き出し中にエラーが発生しました。", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -572,6 +576,7 @@ Err_:
         Exit Sub
 
 Err_:
+        If sw IsNot Nothing Then sw.Close()
         ProBar.Visible = False
         LabelMes.Text = ""
         MessageBox.Show("データ書き出し中にエラーが発生しました。", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -727,6 +732,7 @@ Err_:
         Exit Sub
 
 Err_:
+        If sw IsNot Nothing Then sw.Close()
         ProBar.Visible = False
         LabelMes.Text = ""
         MessageBox.Show("データ書き出し中にエラーが発生しました。", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -793,10 +799,11 @@ Err_:
         With Rs
             If .RecordCount <> 0 Then
                 .MoveLast()
-                Return .RecordCount
+                GetSelCnt = .RecordCount
             Else
-                Return 0
+                GetSelCnt = 0
             End If
+            .Close()
         End With
 
     End Function
@@ -822,7 +829,9 @@ Err_:
 		With Rs
 			If .RecordCount <> 0 Then
 				sd = 1
-                VSFG日付.Rows.Count = 1001
+                .MoveLast()
+                VSFG日付.Rows.Count = .RecordCount + 1
+                .MoveFirst()
 
 				Do Until .EOF
                     VSFG日付(sd, 1) = sd.ToString

@@ -195,6 +195,17 @@ Public Class CsvGraphTests
     End Sub
 
     <Fact>
+    Public Sub DayListHoldsMoreThanAThousandDays()
+        For k = 2 To 1001
+            Rec(D.AddDays(-k).AddHours(12), 1, "NW", 1.0)
+        Next
+        F.CSV書出.Show()
+        Assert.Equal(1003, F.CSV書出.VSFG日付.Rows.Count)
+        Assert.Equal(D.ToString("yyyy/MM/dd"), F.CSV書出.VSFG日付(1002, 2))
+        F.CSV書出.Close()
+    End Sub
+
+    <Fact>
     Public Sub GraphJobShowsTheDaysFiguresAndBarsAndAddsAWeighing()
         F.グラフ.Show()
         Assert.Equal("6 48.00 8.00 2.76 10.75 5.00", Figures())
