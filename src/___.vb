@@ -331,6 +331,7 @@ Public Class グラフ
 
         Next
       End With
+      記録セット.Close()
 
       If Ｘの差 = 0 Then
         '２個ないと表示されないので・・・
@@ -657,7 +658,7 @@ Public Class グラフ
 
       Do Until .EOF
         iWork = IIf(IsDBNull(.Fields("はかりNo").Value), 0, .Fields("はかりNo").Value)
-        If はかり情報(iWork).小数点位置 > iMaxポイント Then
+        If はかり情報(iWork).小数点位置 > iMaxポイント Or iMaxHakariNo = 0 Then
           iMaxポイント = はかり情報(iWork).小数点位置
           iMaxHakariNo = iWork
         End If
