@@ -842,8 +842,8 @@ Module Module1
                         cnt = cnt + 1
                         .MoveNext()
                     End While
-                    .Close()
                 End If
+                .Close()
             End With
         End If
 
@@ -1104,9 +1104,9 @@ Module Module1
 
         SQLText = "SELECT * FROM 受信データヘッダ情報;"
         Rec = データベース.OpenRecordset(SQLText, RecordsetTypeEnum.dbOpenDynaset, RecordsetOptionEnum.dbSeeChanges, LockTypeEnum.dbOptimistic)
+        i = 1
         With Rec
             If .RecordCount <> 0 Then
-                i = 1
                 汎用表示フィールド = ""
                 While i <= .RecordCount
                     ヘッダ管理情報(i).ヘッダ = フィールド読み出し("ヘッダ", Rec)
