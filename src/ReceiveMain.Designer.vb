@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class 受信メイン
     Inherits System.Windows.Forms.Form
 
@@ -2993,6 +2994,15 @@ Partial Class 受信メイン
     End Sub
 #End Region
 
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents Timer問い合わせ As System.Windows.Forms.Timer
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Public WithEvents Cmd通信設定 As System.Windows.Forms.Button
+    Public WithEvents CmdCSV書出 As System.Windows.Forms.Button
+    Public WithEvents Cmd終了 As System.Windows.Forms.Button
+    Public WithEvents Cmd設定 As System.Windows.Forms.Button
+    Public WithEvents 詳細 As System.Windows.Forms.Button
+    Public WithEvents Cmd通信開始中断 As System.Windows.Forms.Button
     Private WithEvents 重量Label30 As System.Windows.Forms.Label
     Private WithEvents 重量Label29 As System.Windows.Forms.Label
     Private WithEvents 重量Label28 As System.Windows.Forms.Label

@@ -5,6 +5,8 @@ Partial Public Class 受信メイン
 
 #End Region
 
+    Public 通信設定画面表示遷移FLG As Boolean
+
     ''' <summary>
     ''' While the communication-settings screen is being opened, closing is let through untouched;
     ''' otherwise the close is cancelled unless 処理終了 reports that shutdown finished.

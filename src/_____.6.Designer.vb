@@ -1,4 +1,0 @@
-Partial Class 受信メイン
-    Inherits System.Windows.Forms.Form
-
-End Class
