@@ -220,7 +220,7 @@ Module Module1
             CloseHandle(hSerialPort(PortNo))
             hSerialPort(PortNo) = IntPtr.Zero
 
-            If PortNo = 0 Then
+            If PortNo = ZBPortIndex Then
                 If 受信メイン.TimerResend.Enabled Then
                     受信メイン.TimerResend.Enabled = False
                 End If
@@ -269,7 +269,6 @@ Module Module1
     <STAThread()> _
     Public Sub Main()
         Dim DSPNum As Integer
-        Dim i As Integer
         Dim Rec As Recordset
         Dim Ans As String
         Dim 表示初期項目名(0 To 5) As String
@@ -366,20 +365,20 @@ Module Module1
         '接続中はかり管理タイマ開始
         受信メイン.Timer問い合わせ.Enabled = True
         For i = 1 To 30
-            If はかり情報(i).通信方式 = 1 Then
+            If はかり情報(i).通信方式 = 通信方式.Serial Then
                 If hSerialPort(i).ToInt32 > 0 Then
                     Call 受信メイン.Invoke(New DlgClosePort(AddressOf ClosePort), New Object() {i})
                     接続ポート番号(i) = 0
                 End If
-                Call CommPortOpen(i, 1, はかり情報(i).ポートORアドレス)
+                Call CommPortOpen(i, 通信方式.Serial, はかり情報(i).ポートORアドレス)
 
                 接続ポート番号(i) = はかり情報(i).ポートORアドレス
-            ElseIf はかり情報(i).通信方式 = 2 Then
+            ElseIf はかり情報(i).通信方式 = 通信方式.ZBee Then
                 If ZBeeポートOpenFlg = False Then
-                    If hSerialPort(0).ToInt32 > 0 Then
+                    If hSerialPort(ZBPortIndex).ToInt32 > 0 Then
                         Call 受信メイン.Invoke(New DlgClosePort(AddressOf ClosePort), New Object() {ZBPortIndex})
                     End If
-                    Call CommPortOpen(0, 2, ZBeeポート番号.ToString())
+                    Call CommPortOpen(ZBPortIndex, 通信方式.ZBee, ZBeeポート番号.ToString())
                     ZBeeポートOpenFlg = True
                 End If
             End If
@@ -389,29 +388,22 @@ Module Module1
     End Sub
     Public Sub CommPortOpen(ByVal Index As Short, ByVal CommForm As Short, ByVal PortNo As String)
 
-        Dim Ret, BitsWritten As Integer
-        Dim LeftStr As String
         Dim Result As Boolean
-        Dim point As String
-        Dim ComStatus As String
-        Dim BufferSize As Integer
-        Dim NumBytes As Integer
-        Dim EventStatus As String
         Dim InBuffSize As Integer = 4096
         Dim outBuffSize As Integer = 2048
         Dim dcb As DCB
         Dim cto As COMMTIMEOUTS
 
 
-        hSerialPort(Index) = CreateFile("\\.\COM" & PortNo, &H80000000 Or &H40000000, 0, _
-        IntPtr.Zero, 3, 128, IntPtr.Zero)
+        hSerialPort(Index) = CreateFile("\\.\COM" & PortNo, GENERIC_READ Or GENERIC_WRITE, 0, _
+        IntPtr.Zero, OPEN_EXISTING, FILE_ATTRIBUTE_NORMAL, IntPtr.Zero)
         'Open the serial port.
 
         If hSerialPort(Index).ToInt32 = -1 Then
-            If CommForm = 1 Then
+            If CommForm = 通信方式.Serial Then
                 MessageBox.Show("はかりNo." & Index & "（COM" & PortNo & "）と通信できません。" & _
                                 CR & "はかりの電源が入っているか確認してください。", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            ElseIf CommForm = 2 Then
+            ElseIf CommForm = 通信方式.ZBee Then
                 MessageBox.Show("ZBee用ポート（COM" & PortNo & "）を開くときにエラーが発生しました。", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
             hSerialPort(Index) = IntPtr.Zero
@@ -423,19 +415,19 @@ Module Module1
             End If
             Select Case CommForm
 
-                Case 1
+                Case 通信方式.Serial
                     dcb.BaudRate = 9600
                     dcb.ByteSize = 8
-                    dcb.Parity = 0
-                    dcb.StopBits = 0
+                    dcb.Parity = NOPARITY
+                    dcb.StopBits = ONESTOPBIT
                     dcb.fBitFields = &H1011
                     InBuffSize = 4096
                     outBuffSize = 2048
-                Case 2
+                Case 通信方式.ZBee
                     dcb.BaudRate = ZBSpd
                     dcb.ByteSize = 8
-                    dcb.Parity = 0
-                    dcb.StopBits = 0
+                    dcb.Parity = NOPARITY
+                    dcb.StopBits = ONESTOPBIT
                     dcb.fBitFields = &H1011
                     InBuffSize = 256 * 1024
                     outBuffSize = 2048
@@ -461,7 +453,7 @@ Module Module1
 
             PurgeComm(hSerialPort(Index), (PURGE_TXCLEAR Or PURGE_RXCLEAR))
 
-            If CommForm = 2 Then
+            If CommForm = 通信方式.ZBee Then
                 Call CommPortSend(Index, ESC & "S" & CR)
                 受信メイン.TimerResend.Enabled = True
                 ResendCnt = 0
@@ -485,10 +477,9 @@ Module Module1
 
     Public Function CommPortByteRead(ByVal Index As Short) As Integer
 
-        Dim dummy2 As Integer
         Dim DCOMSTAT As New COMSTAT
-        Dim dummy3 As Long
-        ClearCommError(hSerialPort(Index), dummy3, DCOMSTAT)
+        Dim CommErrors As Long
+        ClearCommError(hSerialPort(Index), CommErrors, DCOMSTAT)
         '受信したバイト数をbyteに入力
         CommPortByteRead = DCOMSTAT.cbInQue
     End Function
@@ -549,10 +540,10 @@ Module Module1
                     End If
                     FieldNo = (表示フィールド & 汎用表示フィールド).Substring(i - 1, 1)
                     If FieldNo = 1 Then
-                        If i <= 6 Then
+                        If i <= 基本項目数 Then
                             .Item(0, ColNo) = 表示項目名(i - 1)
                         Else
-                            .Item(0, ColNo) = ヘッダ管理情報(i - 6).意味
+                            .Item(0, ColNo) = ヘッダ管理情報(i - 基本項目数).意味
                         End If
                         ColNo = ColNo + 1
                     End If
@@ -572,7 +563,6 @@ Module Module1
 
     Public Sub CreateReceivedDataDB()
         On Error Resume Next
-        Dim i As Integer
         Dim TD As DAO.TableDef
         Dim 受信日時Fld, はかりNoFld, 単位Fld, MNoFld As DAO.Field
         Dim ヘッダFld, 意味Fld, 重量フラグFld, 表示Fld, 合計処理Fld, 合計可能Fld As DAO.Field
@@ -620,7 +610,6 @@ Module Module1
     Public Sub CreateMasterDataDB()
 
         On Error Resume Next
-        Dim i As Integer
         Dim Fld As DAO.Field
         Dim TD As DAO.TableDef
 
@@ -706,9 +695,9 @@ Module Module1
         If Dir(データベースファイル名, vbNormal) <> "ReceivedData.mdb" Then
             Ans = MessageBox.Show(現在のファイル, "データベース作成確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             Select Case Ans
-                Case 6
+                Case MsgBoxResult.Yes
                     Call CreateReceivedDataDB()
-                Case 7
+                Case MsgBoxResult.No
                     Return False
             End Select
         End If
@@ -718,9 +707,9 @@ Module Module1
         If Dir(データベースファイル名, vbNormal) <> "MasterData.mdb" Then
             Ans = MessageBox.Show(現在のファイル, "データベース作成確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             Select Case Ans
-                Case 6
+                Case MsgBoxResult.Yes
                     Call CreateMasterDataDB()
-                Case 7
+                Case MsgBoxResult.No
                     Return False
             End Select
         End If
@@ -765,13 +754,13 @@ Module Module1
                     If ヘッダ管理情報(j).ヘッダ = Mid(分割プロトコルデータ(i), 1, 2).Trim AndAlso 分割プロトコルデータ(i).Trim.Length > 2 Then
 
                         Select Case RecTable.Fields(ヘッダ管理情報(j).ヘッダ).Type
-                            Case 10
+                            Case DAO.DataTypeEnum.dbText
                                 If ヘッダ管理情報(j).重量FLG Then
                                     .Fields(ヘッダ管理情報(j).ヘッダ).Value = Mid(分割プロトコルデータ(i), 3, 分割プロトコルデータ(i).Length - 4).Trim
                                 Else
                                     .Fields(ヘッダ管理情報(j).ヘッダ).Value = Mid(分割プロトコルデータ(i), 3).Trim
                                 End If
-                            Case 7
+                            Case DAO.DataTypeEnum.dbDouble
                                 If ヘッダ管理情報(j).重量FLG Then
                                     If Double.TryParse(Mid(分割プロトコルデータ(i), 3, 分割プロトコルデータ(i).Length - 4).Replace(" ", ""), Value) Then
                                         .Fields(ヘッダ管理情報(j).ヘッダ).Value = Value
@@ -781,25 +770,25 @@ Module Module1
                                 Else
                                     .Fields(ヘッダ管理情報(j).ヘッダ).Value = CDbl(Mid(分割プロトコルデータ(i), 3).Replace(" ", ""))
                                 End If
-                            Case 6
+                            Case DAO.DataTypeEnum.dbSingle
                                 If ヘッダ管理情報(j).重量FLG Then
                                     .Fields(ヘッダ管理情報(j).ヘッダ).Value = CDbl(Mid(分割プロトコルデータ(i), 3, 分割プロトコルデータ(i).Length - 4).Replace(" ", ""))
                                 Else
                                     .Fields(ヘッダ管理情報(j).ヘッダ).Value = CDbl(Mid(分割プロトコルデータ(i), 3).Replace(" ", ""))
                                 End If
-                            Case 3
+                            Case DAO.DataTypeEnum.dbInteger
                                 If ヘッダ管理情報(j).重量FLG Then
                                     .Fields(ヘッダ管理情報(j).ヘッダ).Value = CInt(Mid(分割プロトコルデータ(i), 3, 分割プロトコルデータ(i).Length - 4).Replace(" ", ""))
                                 Else
                                     .Fields(ヘッダ管理情報(j).ヘッダ).Value = CInt(Mid(分割プロトコルデータ(i), 3).Replace(" ", ""))
                                 End If
-                            Case 4
+                            Case DAO.DataTypeEnum.dbLong
                                 If ヘッダ管理情報(j).重量FLG Then
                                     .Fields(ヘッダ管理情報(j).ヘッダ).Value = CInt(Mid(分割プロトコルデータ(i), 3, 分割プロトコルデータ(i).Length - 4).Replace(" ", ""))
                                 Else
                                     .Fields(ヘッダ管理情報(j).ヘッダ).Value = CInt(Mid(分割プロトコルデータ(i), 3).Replace(" ", ""))
                                 End If
-                            Case 8
+                            Case DAO.DataTypeEnum.dbDate
                                 If ヘッダ管理情報(j).重量FLG Then
                                     .Fields(ヘッダ管理情報(j).ヘッダ).Value = CDate(Mid(分割プロトコルデータ(i), 3, 分割プロトコルデータ(i).Length - 4).Trim)
                                 Else
@@ -916,9 +905,8 @@ Module Module1
 
     Public Sub 受信データ書込()
         Dim i As Integer
-        Dim TmpStr As String
-        Dim SerialNo As String
-        Dim Index As String
+        Dim HakariNo As String
+        Dim MNo As String
         Dim RecCnt As Integer
         Dim UnitStr As String
         Dim TmpDate As Date
@@ -960,16 +948,15 @@ Module Module1
             .Move(受信リスト.VSFG.Rows.Count - 1)
 
             While Not .EOF
-                SerialNo = フィールド読み出し("はかりNo", Rec)
+                HakariNo = フィールド読み出し("はかりNo", Rec)
                 RecCnt = 受信リスト.VSFG.Rows.Count
                 TmpDate = CDate(フィールド読み出し("受信日時", Rec))
                 CutDate = TmpDate.Date
-                TmpDate = CDate(フィールド読み出し("受信日時", Rec))
                 TmpDate = TmpDate.ToString("HH:mm:ss")
                 UnitStr = GetUnitStr(フィールド読み出し("単位", Rec))
-                Index = フィールド読み出し("MNo", Rec)
-                sWork = New Object() {CutDate, TmpDate, RecCnt, SerialNo, UnitStr, Index}
-                For i = 1 To 6
+                MNo = フィールド読み出し("MNo", Rec)
+                sWork = New Object() {CutDate, TmpDate, RecCnt, HakariNo, UnitStr, MNo}
+                For i = 1 To 基本項目数
                     ColumnDisplayFlag = (表示フィールド & 汎用表示フィールド).Substring(i - 1, 1)
                     If ColumnDisplayFlag = 1 Then
                         TmpBuf = TmpBuf & sWork(i - 1) & vbTab
@@ -978,7 +965,7 @@ Module Module1
                 'ヘッダ項目の表示
                 i = 1
                 Do While ヘッダ管理情報(i).ヘッダ <> ""
-                    ColumnDisplayFlag = (表示フィールド & 汎用表示フィールド).Substring(i + 6 - 1, 1)
+                    ColumnDisplayFlag = (表示フィールド & 汎用表示フィールド).Substring(i + 基本項目数 - 1, 1)
                     If ColumnDisplayFlag = 1 Then
                         TmpBuf = TmpBuf & .Fields(ヘッダ管理情報(i).ヘッダ).Value & vbTab
                     End If
@@ -1054,14 +1041,11 @@ Module Module1
     Public Sub ポート設定ファイル書出(ByVal 設定ファイル名 As String)
         Dim i As Integer
         Dim DSPNum As Integer
-        Dim Name As String
         Dim ID As String
         Dim Value As String
         For i = 1 To 30
-            Name = はかり情報(i).はかり名称
             ID = "ID" & i
             DSPNum = WritePrivateProfileString("Port", ID, はかり情報(i).はかり名称, 設定ファイル名)
-            はかり情報(i).はかり名称 = Name
             ID = "AD" & i
             DSPNum = WritePrivateProfileString("Port", ID, はかり情報(i).ポートORアドレス, 設定ファイル名)
             ID = "MT" & i
@@ -1148,10 +1132,8 @@ Module Module1
     End Sub
     Public Sub 保存先設定ファイル書出(ByVal 設定ファイル名 As String)
         Dim DSPNum As Integer
-        Dim Value As String
 
-        Value = 保存ディレクトリ
-        DSPNum = WritePrivateProfileString("SaveDir", "HD", Value, 設定ファイル名)
+        DSPNum = WritePrivateProfileString("SaveDir", "HD", 保存ディレクトリ, 設定ファイル名)
 
     End Sub
 
@@ -1171,10 +1153,8 @@ Module Module1
 
     Public Sub 表示はかり設定ファイル書出(ByVal 設定ファイル名 As String)
         Dim DSPNum As Integer
-        Dim Value As String
 
-        Value = 表示はかり番号.ToString
-        DSPNum = WritePrivateProfileString("System", "DSP", Value, 設定ファイル名)
+        DSPNum = WritePrivateProfileString("System", "DSP", 表示はかり番号.ToString, 設定ファイル名)
 
     End Sub
 
@@ -1208,14 +1188,14 @@ Module Module1
 
         DSPNum = GetPrivateProfileString("System", "FD", "0", Str.Value, 256, 設定ファイル名)
         If Str.Value.Trim = "" Then
-            For i = 1 To 6
+            For i = 1 To 基本項目数
                 表示フィールド = 表示フィールド & "1"
             Next
-        ElseIf DSPNum >= 6 Then
-            表示フィールド = Str.Value.Substring(0, DSPNum).Substring(0, 6)
+        ElseIf DSPNum >= 基本項目数 Then
+            表示フィールド = Str.Value.Substring(0, DSPNum).Substring(0, 基本項目数)
         Else
             表示フィールド = Str.Value.Substring(0, DSPNum)
-            For i = DSPNum + 1 To 6
+            For i = DSPNum + 1 To 基本項目数
                 表示フィールド = 表示フィールド & "1"
             Next
         End If
@@ -1517,7 +1497,7 @@ Module Module1
                 Bluetooth通信設定.VSFG(i, 1) = ""
             Else
                 Bluetooth通信設定.VSFG(i, 0) = i
-                If はかり情報ワーク(i).通信方式 = 1 Then
+                If はかり情報ワーク(i).通信方式 = 通信方式.Serial Then
                     Bluetooth通信設定.VSFG(i, 1) = はかり情報ワーク(i).はかり名称
                     Bluetooth通信設定.VSFG(i, 2) = "COM" & はかり情報ワーク(i).ポートORアドレス
                     For j = 1 To Rows - 1
@@ -1538,7 +1518,6 @@ Module Module1
     End Sub
     Public Function はかり情報差分チェック() As Boolean
         Dim i As Integer
-        Dim j As Integer
         For i = 1 To 30
             If はかり情報(i).はかり名称 <> はかり情報ワーク(i).はかり名称 Then
                 はかり情報差分チェック = False
@@ -1668,7 +1647,7 @@ Module Module1
             Dim i As Integer
             Dim TD As DAO.TableDef
             TD = データベース.TableDefs(テーブル名)
-            For i = 5 To TD.Fields.Count
+            For i = ヘッダ開始列 To TD.Fields.Count
                 If ヘッダ名 = TD.Fields(i - 1).Name Then
                     TD.Fields.Delete(ヘッダ名)
                     Return True
@@ -2083,7 +2062,7 @@ Module Module1
 
     Public Function pfUpdateMaster(ByVal mst As T_Master, ByVal iOrgMNo As Integer) As Boolean
         Dim idx As Integer
-        Dim idxii As Integer
+        Dim iHinban As Integer
         Dim strSQL As String
         Dim bpRC As Boolean = True
         strSQL = "SELECT * FROM マスタデータ WHERE MNo =" & iOrgMNo.ToString & ";"
@@ -2130,10 +2109,10 @@ Module Module1
             GoTo sub_exit
         End Try
         For idx = 0 To UBound(tpHinsyuMemory)
-            For idxii = 0 To UBound(tpHinsyuMemory(idx).tHinban)
+            For iHinban = 0 To UBound(tpHinsyuMemory(idx).tHinban)
 
-                If tpHinsyuMemory(idx).tHinban(idxii).iMNo = iOrgMNo Then
-                    tpHinsyuMemory(idx).tHinban(idxii) = mst
+                If tpHinsyuMemory(idx).tHinban(iHinban).iMNo = iOrgMNo Then
+                    tpHinsyuMemory(idx).tHinban(iHinban) = mst
                 End If
             Next
         Next
@@ -2144,7 +2123,7 @@ sub_exit:
 
     Public Function pfDeleteMaster(ByVal mst As T_Master) As Boolean
         Dim idx As Integer
-        Dim idxii As Integer
+        Dim iHinban As Integer
         Dim strSQL As String
         Dim bpRC As Boolean = True
         strSQL = "SELECT * FROM マスタデータ WHERE MNo =" & mst.iMNo.ToString & ";"
@@ -2182,9 +2161,9 @@ sub_exit:
             GoTo sub_exit
         End Try
         For idx = 0 To UBound(tpHinsyuMemory)
-            For idxii = 0 To UBound(tpHinsyuMemory(idx).tHinban)
-                If tpHinsyuMemory(idx).tHinban(idxii).iMNo = mst.iMNo Then
-                    psClearMaster(tpHinsyuMemory(idx).tHinban(idxii))
+            For iHinban = 0 To UBound(tpHinsyuMemory(idx).tHinban)
+                If tpHinsyuMemory(idx).tHinban(iHinban).iMNo = mst.iMNo Then
+                    psClearMaster(tpHinsyuMemory(idx).tHinban(iHinban))
                 End If
             Next
         Next
@@ -2274,13 +2253,12 @@ sub_exit:
     ''
     Public Function pfGetHinsyuDisplay(ByVal iHakari As Integer) As String
         Dim cRC As String
-        Dim cLH As String
         Dim cFormat As String
         Dim tMst As T_Master
 
         cRC = ""
 
-        If はかり情報(iHakari).通信方式 = 1 Then
+        If はかり情報(iHakari).通信方式 = 通信方式.Serial Then
             Return cRC
         End If
 
@@ -2337,7 +2315,7 @@ sub_exit:
             Exit Function
         End If
 
-        If はかり情報(index).通信方式 = 1 Then         'RS232C排反
+        If はかり情報(index).通信方式 = 通信方式.Serial Then         'RS232C排反
             Exit Function
         End If
 
@@ -2398,7 +2376,7 @@ sub_exit:
 
         cTempCommand = ESC & "W" & cpZBeeAddress & ENQ
 
-        Call CommPortSend(0, cTempCommand) '1
+        Call CommPortSend(ZBPortIndex, cTempCommand) '1
 
         ipRetCode = pfGetResponse(ZBTimeOut) '2
         If ipRetCode <> 0 Then
@@ -2410,7 +2388,7 @@ sub_exit:
         cTempData = iHinban.ToString("00")
         cTempData = "01  " & STX & "CD" & cTempData & "," & ETX
         cTempCommand = ESC & "W" & cpZBeeAddress & SOH & SOH & cTempData & pfGetBCC(cTempData) & CR
-        Call CommPortSend(0, cTempCommand) '3
+        Call CommPortSend(ZBPortIndex, cTempCommand) '3
         ipRetCode = pfGetResponse(ZBTimeOut) '4
         If ipRetCode <> 0 Then
             GoTo gotError
@@ -2418,7 +2396,7 @@ sub_exit:
 
         ipSequence = 3
         cTempCommand = ESC & "W" & cpZBeeAddress & EOT
-        Call CommPortSend(0, cTempCommand) '5
+        Call CommPortSend(ZBPortIndex, cTempCommand) '5
         ipRetCode = pfGetResponse(ZBTimeOut)
         If ipRetCode <> 0 Then
             GoTo sub_exit
@@ -2426,7 +2404,7 @@ sub_exit:
 
         ipSequence = 4
         cTempCommand = ESC & "W" & cpZBeeAddress & ENQ
-        Call CommPortSend(0, cTempCommand) '6
+        Call CommPortSend(ZBPortIndex, cTempCommand) '6
         ipRetCode = pfGetResponse(ZBTimeOut)
         If ipRetCode <> 0 Then
             GoTo gotError
@@ -2443,7 +2421,7 @@ sub_exit:
         cTempData = Right("      " & cTempData, 6)
         cTempData = "01  " & STX & cTempHead & cTempData & "," & ETX
         cTempCommand = ESC & "W" & cpZBeeAddress & SOH & SOH & cTempData & pfGetBCC(cTempData) & CR
-        Call CommPortSend(0, cTempCommand) '7
+        Call CommPortSend(ZBPortIndex, cTempCommand) '7
         ipRetCode = pfGetResponse(ZBTimeOut) '8
         If ipRetCode <> 0 Then
             GoTo gotError
@@ -2451,7 +2429,7 @@ sub_exit:
 
         ipSequence = 6
         cTempCommand = ESC & "W" & cpZBeeAddress & EOT
-        Call CommPortSend(0, cTempCommand) '9
+        Call CommPortSend(ZBPortIndex, cTempCommand) '9
         ipRetCode = pfGetResponse(ZBTimeOut)
         If ipRetCode <> 0 Then
             GoTo sub_exit
@@ -2459,7 +2437,7 @@ sub_exit:
 
         ipSequence = 7
         cTempCommand = ESC & "W" & cpZBeeAddress & ENQ
-        Call CommPortSend(0, cTempCommand) '10
+        Call CommPortSend(ZBPortIndex, cTempCommand) '10
         ipRetCode = pfGetResponse(ZBTimeOut)
         If ipRetCode <> 0 Then
             GoTo gotError
@@ -2476,7 +2454,7 @@ sub_exit:
         cTempData = Right("      " & cTempData, 6)
         cTempData = "01  " & STX & cTempHead & cTempData & "," & ETX
         cTempCommand = ESC & "W" & cpZBeeAddress & SOH & SOH & cTempData & pfGetBCC(cTempData) & CR
-        Call CommPortSend(0, cTempCommand) '11
+        Call CommPortSend(ZBPortIndex, cTempCommand) '11
         ipRetCode = pfGetResponse(ZBTimeOut) '12
         If ipRetCode <> 0 Then
             GoTo gotError
@@ -2485,7 +2463,7 @@ sub_exit:
 gotError:
         ipSequence = 9
         cTempCommand = ESC & "W" & cpZBeeAddress & EOT
-        Call CommPortSend(0, cTempCommand) '13
+        Call CommPortSend(ZBPortIndex, cTempCommand) '13
         Call pfGetResponse(ZBTimeOut)
 sub_exit:
         Return ipRetCode
