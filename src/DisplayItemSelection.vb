@@ -20,14 +20,14 @@ Public Class 表示項目選択
         Call ヘッダ管理一覧リスト表示()
 
         List表示フィールド.Items.Clear()       '汎用表示条件　ヘッダー名称のセット
-        For intCnt1 As Integer = 0 To 5
+        For intCnt1 As Integer = 0 To 基本項目数 - 1
             List表示フィールド.Items.Add(表示項目名(intCnt1))
         Next
 
         ' "0" means no field is shown; any other value needs at least six characters, one "1" or
         ' "0" per item, e.g. "101000" checks items 0 and 2.
         If 表示フィールド <> "0" Then
-            For intCnt1 As Integer = 1 To 6
+            For intCnt1 As Integer = 1 To 基本項目数
                 If 表示フィールド.Substring(intCnt1 - 1, 1) = "1" Then
                     List表示フィールド.SetItemChecked(intCnt1 - 1, True)
                 End If
@@ -63,31 +63,31 @@ Public Class 表示項目選択
         Dim rs As DAO.Recordset
         Dim myStyle As CellStyle
         Dim myCntA As Integer
-        Dim myCol As Short
+        Dim myRow As Short
 
         table = データベース.TableDefs("受信データ")
 
         ' The last grid row is the yellow entry row that holds the new header being added.
-        myCol = リスト.Rows.Count - 1
+        myRow = リスト.Rows.Count - 1
 
-        For myCntA = 1 To myCol - 1
-            If リスト(myCntA, 1) = リスト(myCol, 1) Then
+        For myCntA = 1 To myRow - 1
+            If リスト(myCntA, 1) = リスト(myRow, 1) Then
                 MessageBox.Show("既に存在する「ヘッダ」名称です。")
                 Exit Sub
             End If
         Next
 
-        If リスト(myCol, 1) = "" Then
+        If リスト(myRow, 1) = "" Then
             MessageBox.Show("追加行に「ヘッダ」情報が設定されていません。")
             Exit Sub
         End If
         ' A header name must be exactly two characters.
-        If リスト(myCol, 1).ToString.Length <> 2 Then
+        If リスト(myRow, 1).ToString.Length <> 2 Then
             MessageBox.Show("「ヘッダ」名は2文字で入力してください。")
             Exit Sub
         End If
 
-        If リスト(myCol, 3) Is Nothing OrElse リスト(myCol, 3).ToString = "" Then
+        If リスト(myRow, 3) Is Nothing OrElse リスト(myRow, 3).ToString = "" Then
             MessageBox.Show("追加行に「データ型」情報が設定されていません。")
             Exit Sub
 
@@ -102,21 +102,21 @@ Public Class 表示項目選択
             ' The database was closed and reopened above, so the TableDef is fetched again from
             ' the new connection.
             table = データベース.TableDefs("受信データ")
-            If DB列追加("受信データ", リスト(myCol, 1), リスト(myCol, 3)) = False Then
+            If DB列追加("受信データ", リスト(myRow, 1), リスト(myRow, 3)) = False Then
                 Exit Sub
             End If
 
             '行毎ヘッダ情報設定
             myStyle = リスト.Styles.Add("White")
             myStyle.BackColor = Color.White
-            リスト.Rows(myCol).Style = myStyle
+            リスト.Rows(myRow).Style = myStyle
 
-            ヘッダ管理情報(myCol).ヘッダ = リスト(myCol, 1)
-            ヘッダ管理情報(myCol).意味 = リスト(myCol, 2)
-            ヘッダ管理情報(myCol).重量FLG = リスト(myCol, 4)
-            ヘッダ管理情報(myCol).表示 = リスト(myCol, 5)
-            ヘッダ管理情報(myCol).合計処理 = リスト(myCol, 6)
-            ヘッダ管理情報(myCol).合計可能 = リスト(myCol, 7)
+            ヘッダ管理情報(myRow).ヘッダ = リスト(myRow, 1)
+            ヘッダ管理情報(myRow).意味 = リスト(myRow, 2)
+            ヘッダ管理情報(myRow).重量FLG = リスト(myRow, 4)
+            ヘッダ管理情報(myRow).表示 = リスト(myRow, 5)
+            ヘッダ管理情報(myRow).合計処理 = リスト(myRow, 6)
+            ヘッダ管理情報(myRow).合計可能 = リスト(myRow, 7)
 
 
             ' "受信データヘッダ情報"テーブルにデータ追加
@@ -126,12 +126,12 @@ Public Class 表示項目選択
             rs = データベース.OpenRecordset(SQLText, [Type]:=DAO.RecordsetTypeEnum.dbOpenDynaset, Options:=DAO.RecordsetOptionEnum.dbSeeChanges, LockEdit:=DAO.LockTypeEnum.dbOptimistic)
             With rs
                 .AddNew()
-                .Fields("ヘッダ").Value = リスト(myCol, 1)
-                .Fields("意味").Value = リスト(myCol, 2)
-                .Fields("重量フラグ").Value = リスト(myCol, 4)
-                .Fields("表示").Value = リスト(myCol, 5)
-                .Fields("合計処理").Value = リスト(myCol, 6)
-                .Fields("合計可能").Value = リスト(myCol, 7)
+                .Fields("ヘッダ").Value = リスト(myRow, 1)
+                .Fields("意味").Value = リスト(myRow, 2)
+                .Fields("重量フラグ").Value = リスト(myRow, 4)
+                .Fields("表示").Value = リスト(myRow, 5)
+                .Fields("合計処理").Value = リスト(myRow, 6)
+                .Fields("合計可能").Value = リスト(myRow, 7)
 
                 .Update()
                 .Close()
@@ -140,12 +140,12 @@ Public Class 表示項目選択
             ' Below 254 fields a fresh entry row is appended; otherwise the added row becomes the
             ' last row and no entry row remains.
             If table.Fields.Count < 254 Then
-                myCol = myCol + 1
-                リスト.AddItem(myCol.ToString)
-                リスト.Rows(myCol).AllowEditing = True
+                myRow = myRow + 1
+                リスト.AddItem(myRow.ToString)
+                リスト.Rows(myRow).AllowEditing = True
                 myStyle = リスト.Styles.Add("Yellow")
                 myStyle.BackColor = Color.Yellow
-                リスト.Rows(myCol).Style = myStyle
+                リスト.Rows(myRow).Style = myStyle
 
                 ヘッダ管理情報数 = リスト.Rows.Count - 2
 
@@ -263,7 +263,7 @@ Public Class 表示項目選択
         表示フィールド = ""
         ' Builds one character per item, e.g. items 0 and 2 checked give "101000", stored under
         ' key FD of section System.
-        For intCnt1 As Integer = 0 To 5
+        For intCnt1 As Integer = 0 To 基本項目数 - 1
             Select Case List表示フィールド.GetItemChecked(intCnt1)
                 Case False
                     表示フィールド = 表示フィールド & "0"
@@ -340,7 +340,7 @@ Public Class 表示項目選択
     Private Sub ヘッダ管理一覧リスト表示()
         Dim table As DAO.TableDef
         Dim strData型 As String
-        Dim Col數 As Short
+        Dim Col型 As Short
         Dim strName As String
         Dim myCol As Integer
         Dim myRow As Integer
@@ -351,27 +351,27 @@ Public Class 表示項目選択
         myRow = 1
         ' The first four fields of 受信データ are skipped, so grid row n shows field index n+3; with 10
         ' fields, rows 1 to 6 show fields 4 to 9.
-        For myCol = 5 To table.Fields.Count
+        For myCol = ヘッダ開始列 To table.Fields.Count
             strName = table.Fields(myCol - 1).Name
             リスト.AddItem(myRow.ToString)  '行数のコントロール
             リスト(myRow, 0) = myRow
             リスト(myRow, 1) = strName
-            Col數 = table.Fields(myCol - 1).Type
+            Col型 = table.Fields(myCol - 1).Type
 
             ' These are the DAO DataTypeEnum codes (10 Text, 6 Single, 3 Integer, 4 Long, 8 Date,
             ' 7 Double); any other type shows as an empty type name.
-            Select Case Col數
-                Case 10
+            Select Case Col型
+                Case DAO.DataTypeEnum.dbText
                     strData型 = "Text型"
-                Case 6
+                Case DAO.DataTypeEnum.dbSingle
                     strData型 = "Single型"
-                Case 3
+                Case DAO.DataTypeEnum.dbInteger
                     strData型 = "Integer型"
-                Case 4
+                Case DAO.DataTypeEnum.dbLong
                     strData型 = "Long型"
-                Case 8
+                Case DAO.DataTypeEnum.dbDate
                     strData型 = "Date型"
-                Case 7
+                Case DAO.DataTypeEnum.dbDouble
                     strData型 = "Double型"
                 Case Else
                     strData型 = ""
@@ -387,14 +387,14 @@ Public Class 表示項目選択
 
             ' Only numeric types can be totalled; other rows get the Disable style and an empty
             ' column 6, which BeforeEdit and the save routine rely on.
-            If Col數 = 6 Or Col數 = 3 Or Col數 = 4 Or Col數 = 7 Then
+            If Col型 = DAO.DataTypeEnum.dbSingle Or Col型 = DAO.DataTypeEnum.dbInteger Or Col型 = DAO.DataTypeEnum.dbLong Or Col型 = DAO.DataTypeEnum.dbDouble Then
                 If ヘッダ管理情報(myRow).合計可能 = False Then         '// 新規追加フィールドを組み込んだフィールド名を合計可能状態に戻しておく(非表示処理)
                     myCellRange = リスト.GetCellRange(myRow, 6)
                     myCellRange.Style = リスト.Styles("Disable")
                     リスト(myRow, 6) = ""
                 End If
             Else
-                'Col數 = 10(Text型) には「重量計算」はさせない
+                'Col型 = 10(Text型) には「重量計算」はさせない
                 myCellRange = リスト.GetCellRange(myRow, 6)
                 myCellRange.Style = リスト.Styles("Disable")
                 リスト(myRow, 6) = ""
@@ -418,7 +418,7 @@ Public Class 表示項目選択
             ヘッダ管理一覧リストMaxFlg = True
         End If
 
-        ヘッダ管理情報数 = table.Fields.Count - 5 + 1  'No 行とブランク行(1行)
+        ヘッダ管理情報数 = table.Fields.Count - ヘッダ開始列 + 1  'No 行とブランク行(1行)
     End Sub
 
     Private Function CheckCheckBox() As Boolean

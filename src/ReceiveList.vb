@@ -79,7 +79,7 @@ Friend Class 受信リスト
         Me.Close()
     End Sub
 
-    Private Sub 質量受信_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub 受信リスト_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
         Me.Text = My.Application.Info.Title
 
@@ -150,7 +150,7 @@ Friend Class 受信リスト
     '選択データ削除ボタン
     Private Sub Cmd削除_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Cmd削除.Click
         Dim RS As DAO.Recordset
-        Dim kensuu As Integer
+        Dim 削除位置 As Integer
         Dim k As Integer
         Dim respons As String
         If VSFG.Row < 1 Then
@@ -159,11 +159,11 @@ Friend Class 受信リスト
 
         With VSFG.Selection
 
-            Dim cnt As Integer
-            Dim b As Integer
+            Dim 開始行 As Integer
+            Dim 終了行 As Integer
 
-            cnt = .r1
-            b = .r2
+            開始行 = .r1
+            終了行 = .r2
             respons = MessageBox.Show("選択している受信データを削除しますか？", _
                 "削除の確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
             Select Case respons
@@ -176,8 +176,8 @@ Friend Class 受信リスト
             ' after a deleted one move up by one. Grid row r1 is record index r1 - 1; for example,
             ' selecting rows 3 to 5 deletes index 2 three times. The query must keep the same
             ' filter and order as AllDataWriteExecute, or the wrong records are deleted.
-            kensuu = cnt - 1
-            For k = cnt To b
+            削除位置 = 開始行 - 1
+            For k = 開始行 To 終了行
                 If 表示はかり番号 = 0 Then
                     If AllShow Then
                         SQLText = "SELECT 受信日時 FROM 受信データ ORDER BY 受信日時;"
@@ -197,7 +197,7 @@ Friend Class 受信リスト
                     ' that follows lands on the intended row.
                     .MoveLast()
                     .MoveFirst()
-                    .Move(kensuu)
+                    .Move(削除位置)
                     .Delete()
                     .Close()
                 End With
@@ -238,7 +238,7 @@ Friend Class 受信リスト
         Me.Close()
     End Sub
 
-    Private Sub 質量受信_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub 受信リスト_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' When the main screen is hidden, closing this form ends the application, so the close is
         ' cancelled and 処理終了 takes over.
         If 受信メイン.Visible = False Then
@@ -269,7 +269,7 @@ Friend Class 受信リスト
         表示項目選択.ShowDialog()
     End Sub
 
-    Private Sub 質量受信_SizeChanged(sender As Object, e As EventArgs) Handles MyBase.SizeChanged
+    Private Sub 受信リスト_SizeChanged(sender As Object, e As EventArgs) Handles MyBase.SizeChanged
         Dim GamenSize As Short
         GamenSize = Me.Size.Width
         受信データLabel.Left = (GamenSize - 177) / 2 - 105 / 2 + 177 - 21
@@ -348,14 +348,12 @@ Friend Class 受信リスト
         Dim MNo As String
         Dim iWork As Short
         Dim VData As Object
-        Dim Cmd As Short
         Dim Jyuyo As String
         Dim Datebuf As Date
         Dim TimeBuf As Date
         Dim Tani As String
 
-        Cmd = 表示はかり番号
-        If Cmd = 0 Then
+        If 表示はかり番号 = 0 Then
             If AllShow Then
                 SQLText = "SELECT * FROM 受信データ ORDER BY 受信日時;"
             Else
@@ -405,7 +403,7 @@ Friend Class 受信リスト
                     MNo = フィールド読み出し("MNo", RS)
 
                     VData = New Object() {Datebuf, TimeBuf, i, HakariNo, Tani, MNo}
-                    For iTof = 1 To 6
+                    For iTof = 1 To 基本項目数
                         ' The first six flag characters choose the date, time, row number, scale
                         ' number, unit and MNo columns, in that order; a "1" shows the column.
                         iWork = (表示フィールド + 汎用表示フィールド).Substring(iTof - 1, 1)
@@ -456,7 +454,7 @@ Friend Class 受信リスト
     ''' Colours a row Over or Under. Nothing happens when NW does not parse. A value equal to a
     ''' limit is not highlighted.
     ''' </summary>
-    Public Sub DecideOverUnder(ByVal RS As DAO.Recordset, ByVal Cnt As Integer)
+    Public Sub DecideOverUnder(ByVal RS As DAO.Recordset, ByVal iRow As Integer)
 
         Dim Judg1 As Boolean
         Dim Judg2 As Boolean
@@ -492,21 +490,21 @@ Friend Class 受信リスト
                     End If
 
                     If Jyuyo > LH Then
-                        VSFG.Rows(Cnt).Style = VSFG.Styles("Over")
+                        VSFG.Rows(iRow).Style = VSFG.Styles("Over")
                     ElseIf Jyuyo < LL Then
-                        VSFG.Rows(Cnt).Style = VSFG.Styles("Under")
+                        VSFG.Rows(iRow).Style = VSFG.Styles("Under")
                     End If
 
                 Else
                     ' Only LL parsed, so only the lower limit is checked.
                     If Jyuyo < LL Then
-                        VSFG.Rows(Cnt).Style = VSFG.Styles("Under")
+                        VSFG.Rows(iRow).Style = VSFG.Styles("Under")
                     End If
                 End If
             Else
                 If Judg3 = True Then
                     If Jyuyo > LH Then
-                        VSFG.Rows(Cnt).Style = VSFG.Styles("Over")
+                        VSFG.Rows(iRow).Style = VSFG.Styles("Over")
                     End If
                 Else
 
@@ -522,15 +520,15 @@ Friend Class 受信リスト
                             End If
                             If Jyuyo > PL + PH Then
 
-                                VSFG.Rows(Cnt).Style = VSFG.Styles("Over")
+                                VSFG.Rows(iRow).Style = VSFG.Styles("Over")
                             ElseIf Jyuyo < PL Then
 
-                                VSFG.Rows(Cnt).Style = VSFG.Styles("Under")
+                                VSFG.Rows(iRow).Style = VSFG.Styles("Under")
                             End If
                         Else
                             If Jyuyo < PL Then
 
-                                VSFG.Rows(Cnt).Style = VSFG.Styles("Under")
+                                VSFG.Rows(iRow).Style = VSFG.Styles("Under")
                             End If
                         End If
                     End If

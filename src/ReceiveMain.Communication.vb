@@ -116,7 +116,7 @@ Partial Public Class 受信メイン
             End If
 
             ' The result is checked when Timer再接続 fires, not right away.
-            CommPortOpen(再接続番号, 1, はかり情報(再接続番号).ポートORアドレス)
+            CommPortOpen(再接続番号, 通信方式.Serial, はかり情報(再接続番号).ポートORアドレス)
             Timer再接続.Enabled = True
 
         End If
@@ -171,7 +171,7 @@ Partial Public Class 受信メイン
         Dim TmpByteBuff(65536) As Byte
         Dim RcvStr As String
         Dim ReadLength, rc, y As Integer
-        Dim z As Short
+        Dim RcvTimes As Short
         Dim 単位文字 As String = ""
         'NZ1 Add start 2016/02/05 NZ1
         Dim オフセット As Short
@@ -211,7 +211,7 @@ Partial Public Class 受信メイン
 
                             While ExistTerminalCode(idx)
 
-                                If idx = 0 Then
+                                If idx = ZBPortIndex Then
                                     rc = fJudgeCommand(受信プロトコル(idx))
                                     ' A positive result is a response code (ACK, CAN or EOT). It
                                     ' is passed on through ipResponse, and no weight data is taken
@@ -257,7 +257,7 @@ Partial Public Class 受信メイン
                                     End If
                                 End If
 
-                                If idx = 0 Then
+                                If idx = ZBPortIndex Then
                                     'ATTENTION:ESC E送信後ACKを返さない仕様がある為、１秒後のタイムアウトを待たずに速やかに切断する
                                     TimerResend.Enabled = False
                                     ' Only a buffer that is exactly ESC E CR counts as the answer
@@ -297,7 +297,7 @@ Partial Public Class 受信メイン
                                             End If
                                         End If
 
-                                        Dim flidx As Boolean = False
+                                        Dim flgFound As Boolean = False
                                         Dim strACDRESS As String
                                         strACDRESS = 受信プロトコル(idx).Substring(1, 16).ToUpper
                                         RcvStr = ""
@@ -310,11 +310,11 @@ Partial Public Class 受信メイン
                                                 受信プロトコル(idx) = CutCR(受信プロトコル(idx))
                                                 'ZBee通信設定のはかりNo特定
                                                 destIndex = y
-                                                flidx = True
+                                                flgFound = True
                                                 Exit For
                                             End If
                                         Next
-                                        If flidx = False Then
+                                        If flgFound = False Then
                                             受信プロトコル(idx) = CutCR(受信プロトコル(idx))
                                         End If
 
@@ -354,22 +354,22 @@ Partial Public Class 受信メイン
                                 ' above the last one is dropped as a resend only if the last frame
                                 ' was already saved. Example: last digit 4 and saved, so 4 or 3 is
                                 ' dropped and 5 is stored.
-                                z = Val(RcvStr.Substring(2, 1))
+                                RcvTimes = Val(RcvStr.Substring(2, 1))
                                 ' Zero means nothing has been received yet for this scale, so any
                                 ' digit is accepted. A frame whose digit is 0 leaves it at 0, so
                                 ' the next frame is accepted too.
                                 If LastRcvTimes(destIndex) = 0 Then   'iArrayLastRcvTimes は、はかり情報Index(01~30)で比較
-                                    LastRcvTimes(destIndex) = z
+                                    LastRcvTimes(destIndex) = RcvTimes
                                     DataSaved(destIndex) = False
-                                ElseIf z <= LastRcvTimes(destIndex) Then
+                                ElseIf RcvTimes <= LastRcvTimes(destIndex) Then
                                     If DataSaved(destIndex) Then
-                                        LastRcvTimes(destIndex) = z
+                                        LastRcvTimes(destIndex) = RcvTimes
                                         Continue While
                                     Else
-                                        LastRcvTimes(destIndex) = z
+                                        LastRcvTimes(destIndex) = RcvTimes
                                     End If
                                 Else
-                                    LastRcvTimes(destIndex) = z
+                                    LastRcvTimes(destIndex) = RcvTimes
                                     DataSaved(destIndex) = False
                                 End If
 
@@ -440,7 +440,6 @@ Partial Public Class 受信メイン
 
                                 質量文字列 = ""
 
-                                Dim networkidSet As Boolean = False
                                 'NW(通信ID)
                                 RcvCnt = 1
                                 While 分割プロトコルデータ(RcvCnt) <> ""
@@ -590,12 +589,12 @@ Partial Public Class 受信メイン
         ' the name is left as it was.
         For i = 1 To 30
             If はかり情報ワーク(i).ポートORアドレス = "" Then
-                登録はかり名 = "登録はかり" & Trim(i.ToString)
+                登録はかり名 = 登録はかり名称 & i.ToString
                 If はかり名称重複チェック(登録はかり名) Then
-                    はかり情報ワーク(i).はかり名称 = "登録はかり" & Trim(i.ToString)
+                    はかり情報ワーク(i).はかり名称 = 登録はかり名称 & i.ToString
                 Else
                     For y = 1 To 30
-                        登録はかり名 = "登録はかり" & Trim(i.ToString) & "-" & Trim(y.ToString)
+                        登録はかり名 = 登録はかり名称 & i.ToString & "-" & y.ToString
                         If はかり名称重複チェック(登録はかり名) Then
                             はかり情報ワーク(i).はかり名称 = 登録はかり名
                             Exit For
@@ -631,7 +630,7 @@ Partial Public Class 受信メイン
     ''' </summary>
     Private Function CheckEndFlag(ByVal ComIndex As Integer, ByVal str As String) As Boolean
         'データの終端が含まれているか？
-        If ComIndex = 0 Then
+        If ComIndex = ZBPortIndex Then
             'ERRID:TG2 2014/05/28 START
             If str.IndexOf(CR) <> -1 Or str.IndexOf(ACK) <> -1 Or str.IndexOf(CAN) <> -1 Or str.IndexOf(EOT) <> -1 Then
                 CheckEndFlag = True
@@ -651,7 +650,7 @@ Partial Public Class 受信メイン
 
     Private Function ExistTerminalCode(ByVal ComIndex As Integer) As Boolean
         'データの終端が含まれているか？
-        If ComIndex = 0 Then
+        If ComIndex = ZBPortIndex Then
             If 受信プロトコル(ComIndex).IndexOf(CR) <> -1 Or 受信プロトコル(ComIndex).IndexOf(ACK) <> -1 Or 受信プロトコル(ComIndex).IndexOf(CAN) <> -1 Or 受信プロトコル(ComIndex).IndexOf(EOT) <> -1 Then
                 ExistTerminalCode = True
             Else
@@ -674,17 +673,17 @@ Partial Public Class 受信メイン
     ''' </summary>
     Public Sub 通信開始メイン()
         Dim i As Integer
-        Dim NoComPort As Boolean
-        '重量と名称のバックカラー(NoComPort)
+        Dim ComPortExists As Boolean
+        '重量と名称のバックカラー(ComPortExists)
 
         If 通信中 = False Then
             '通信開始
             Call 通信開始()
 
-            NoComPort = False
+            ComPortExists = False
             For i = 1 To 30
                 If はかり情報(i).ポートORアドレス <> "" Then
-                    NoComPort = True
+                    ComPortExists = True
                     Select Case はかり情報(i).通信方式
                         Case 通信方式.Serial
                             名称Label(i).BackColor = Color.Blue
@@ -697,7 +696,7 @@ Partial Public Class 受信メイン
                 End If
             Next
 
-            If NoComPort = False Then
+            If ComPortExists = False Then
                 MessageBox.Show("通信可能なポートがありません", My.Application.Info.Title, MessageBoxButtons.OK, _
                 MessageBoxIcon.Exclamation)
                 通信中 = False
@@ -738,17 +737,17 @@ Partial Public Class 受信メイン
         Dim i As Integer
 
         If ZBeeポートOpenFlg = True Then
-            If hSerialPort(0).ToInt32 > 0 Then
+            If hSerialPort(ZBPortIndex).ToInt32 > 0 Then
                 ' The module sends no ACK to ESC E, so resend is turned off. TimerTimeOut waits up
                 ' to 20000 ms while the form stays disabled.
-                CommPortSend(0, ESC & "E" & CR)
+                CommPortSend(ZBPortIndex, ESC & "E" & CR)
                 TimerResend.Enabled = False 'ATTENTION:ESC E送信後ACKを返さない仕様がある為
 
                 WriteRcvLog(Now.ToString("HH:mm:ss") & ",E送信," _
-                & 受信プロトコル(0) & CR)
+                & 受信プロトコル(ZBPortIndex) & CR)
 
                 ZBeeポートOpenFlg = False
-                TimerTimeOut.Interval = 20000
+                TimerTimeOut.Interval = ZBTimeOut
                 ' An empty Tag marks a plain stop; 処理終了 sets "End" after this call.
                 TimerTimeOut.Tag = ""
                 TimerTimeOut.Enabled = True
@@ -820,7 +819,7 @@ Partial Public Class 受信メイン
                     ' While the ZBee port is still open the program does not end here; the Tag
                     ' "End" is left for TimerTimeOut. End stops the process at once without normal
                     ' form closing.
-                    If hSerialPort(0).ToInt32 > 0 Then
+                    If hSerialPort(ZBPortIndex).ToInt32 > 0 Then
                         TimerTimeOut.Tag = "End"
                         Exit Function
                     End If

@@ -49,14 +49,14 @@ Partial Public Class 受信メイン
     Private Sub TimerTimeOut_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TimerTimeOut.Tick
 
         'タイムアウトタイマーTiner
-        Invoke(New DlgClosePort(AddressOf ClosePort), New Object() {CShort(0)})
+        Invoke(New DlgClosePort(AddressOf ClosePort), New Object() {ZBPortIndex})
         TimerTimeOut.Enabled = False
 
     End Sub
     Private Sub TimerResend_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TimerResend.Tick
 
         'ZBEE状態問い合わせの再送タイマーTiner
-        Call CommPortSend(0, ESC & "S" & CR)
+        Call CommPortSend(ZBPortIndex, ESC & "S" & CR)
         ResendCnt = ResendCnt + 1
         ' The warning comes on the same tick as the third query, with no wait for a reply to it.
         ' Disabling the timer first keeps the box from appearing again on later ticks.

@@ -92,9 +92,9 @@ Partial Public Class 受信メイン
             For Index = 1 To 30
                 If はかり情報(Index).ポートORアドレス <> "" Then
 
-                    If はかり情報(Index).通信方式 = 1 Then
+                    If はかり情報(Index).通信方式 = 通信方式.Serial Then
                         sEnabledMenuItem(名称Label(Index).ContextMenuStrip, True, False)
-                    ElseIf はかり情報(Index).通信方式 = 2 Then
+                    ElseIf はかり情報(Index).通信方式 = 通信方式.ZBee Then
                         sEnabledMenuItem(名称Label(Index).ContextMenuStrip, False, True)
                     End If
                 Else
@@ -121,7 +121,7 @@ Partial Public Class 受信メイン
 
         For Index = 1 To 30
             If 通信中 = True Then
-                If はかり情報(Index).通信方式 = 1 Then
+                If はかり情報(Index).通信方式 = 通信方式.Serial Then
                     If 接続ポート番号(Index) <> 0 Then
                         If hSerialPort(Index).ToInt32 > 0 Then
                             ' On a USB scale, losing CTS both turns the label red and closes that
@@ -147,9 +147,9 @@ Partial Public Class 受信メイン
                         名称Label(Index).BackColor = Color.Red
                         重量Label(Index).BackColor = Color.Silver
                     End If
-                ElseIf はかり情報(Index).通信方式 = 2 Then
+                ElseIf はかり情報(Index).通信方式 = 通信方式.ZBee Then
                     ' Every wireless scale checks the shared handle in slot 0, not its own slot.
-                    If hSerialPort(0).ToInt32 > 0 Then
+                    If hSerialPort(ZBPortIndex).ToInt32 > 0 Then
                         名称Label(Index).BackColor = System.Drawing.Color.MediumSeaGreen
                         重量Label(Index).BackColor = Color.White
                     Else
@@ -286,7 +286,7 @@ Partial Public Class 受信メイン
 
     Private Sub 受信メイン_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         Dim Index As Integer
-        Dim ラベル間隔, ラベル左端 As Short
+        Dim ラベル幅, ラベル左端 As Short
         Dim ラベル高, ラベル上端 As Short
         Dim フォーム幅 As Short = Me.Size.Width
         Dim フォーム高 As Short = Me.Size.Height
@@ -311,20 +311,20 @@ Partial Public Class 受信メイン
         フォーム高比 = フォーム高 / 728
 
         'ラベルの幅
-        ラベル間隔 = CShort((フォーム幅 - 177) / 5 - 10)
+        ラベル幅 = CShort((フォーム幅 - 177) / 5 - 10)
 
         'ラベルの高さ
         ラベル高 = CShort(フォーム高比 * 31)
 
         For Index = 1 To 30
-            名称Label(Index).Width = ラベル間隔 '80
-            重量Label(Index).Width = ラベル間隔 '80
-            はかりLabel(Index).Width = ラベル間隔 '80
+            名称Label(Index).Width = ラベル幅 '80
+            重量Label(Index).Width = ラベル幅 '80
+            はかりLabel(Index).Width = ラベル幅 '80
 
             名称Label(Index).Height = ラベル高
             重量Label(Index).Height = ラベル高 * (23 / 31)
 
-            名称Label(Index).Left = ラベル左端 + (ラベル間隔 + 5) * ((Index + 4) Mod 5) + 8
+            名称Label(Index).Left = ラベル左端 + (ラベル幅 + 5) * ((Index + 4) Mod 5) + 8
             名称Label(Index).Top = ラベル上端 + 85 * フォーム高比 * Fix((Index + 4) / 5 - 1)
 
             重量Label(Index).Left = 名称Label(Index).Left
