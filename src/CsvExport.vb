@@ -53,9 +53,9 @@ Public Class CSV書出
 
 		Call WriteVSFG()
 
-		CheckBoxDayDiv.Checked = IIf(CSVDayDiv = 1, True, False)
-		CheckBoxScaleDiv.Checked = IIf(CSVSclDiv = 1, True, False)
-		CheckBoxDel.Checked = IIf(データ削除 = 1, True, False)
+		CheckBoxDayDiv.Checked = (CSVDayDiv = 1)
+		CheckBoxScaleDiv.Checked = (CSVSclDiv = 1)
+		CheckBoxDel.Checked = (データ削除 = 1)
 
 		'グラフのエクスポートの場合は強制書出。はかりNo選択されていればそれで書出
 		If グラフ.Visible = True Then Call ForceExport()
@@ -69,29 +69,29 @@ Public Class CSV書出
 	Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
 		Dim ii As Short
-		Dim iCheckFlg As Boolean
+		Dim bCheckFlg As Boolean
 
 		'日付選択の確認
-		iCheckFlg = False
+		bCheckFlg = False
 		For ii = 1 To VSFG日付.Rows.Count - 1
 			If VSFG日付.GetCellCheck(ii, 0) = C1.Win.C1FlexGrid.CheckEnum.Checked Then
-				iCheckFlg = True
+				bCheckFlg = True
 				Exit For
 			End If
 		Next ii
-		If iCheckFlg = False Then
+		If bCheckFlg = False Then
 			MessageBox.Show("出力する内容を選択してください。", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 			Exit Sub
 		End If
 
 		'はかりNo選択の確認
-		iCheckFlg = False
+		bCheckFlg = False
 		For ii = 1 To VSFGはかり.Rows.Count - 1
 			If VSFGはかり.GetCellCheck(ii, 0) = C1.Win.C1FlexGrid.CheckEnum.Checked Then
-				iCheckFlg = True
+				bCheckFlg = True
 			End If
 		Next ii
-		If iCheckFlg = False Then
+		If bCheckFlg = False Then
 			MessageBox.Show("出力する内容を選択してください。", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 			Exit Sub
 		End If
@@ -169,20 +169,20 @@ Public Class CSV書出
         '日時で並び替えたCSV出力
 
         Dim i As Integer
-        Dim MesStr As System.Windows.Forms.Form
+        Dim MesForm As System.Windows.Forms.Form
         Dim ProBar As System.Windows.Forms.ProgressBar
         Dim LabelMes As System.Windows.Forms.Label
         Dim skey As String             ' Key文字列
         Dim Rs As DAO.Recordset
         Dim NowDate As Date            '絞込み用日時
-        Dim GO As String
-        Dim GOOT As String
+        Dim sUnit As String
+        Dim sMNo As String
 
         Dim tTime As Date              '出力時刻(Time)
         Dim sTime As String            '出力時刻(String)
 
         Dim rec As String
-        Dim all As Object
+        Dim 基本項目値 As Object
         Dim sw As System.IO.StreamWriter
 
         Dim fld As Integer
@@ -196,19 +196,19 @@ Public Class CSV書出
         If 受信メイン.Visible = True Then
             ProBar = 受信メイン.ProgressBar
             LabelMes = 受信メイン.LabelMes
-            MesStr = 受信メイン
+            MesForm = 受信メイン
         Else
             ProBar = 受信リスト.ProgressBar
             LabelMes = 受信リスト.LabelMes
-            MesStr = 受信リスト
+            MesForm = 受信リスト
         End If
 
         ProBar.Visible = True
         ProBar.Value = 0
         LabelMes.Text = "受信データをCSVファイルに書き出しています。しばらくお待ちください。"
-        MesStr.Refresh()
+        MesForm.Refresh()
 
-        SQLText = GetCSVSQL.ToString
+        SQLText = GetCSVSQL()
         Rs = データベース.OpenRecordset(SQLText, DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges, DAO.LockTypeEnum.dbOptimistic)
         rec = ""
         With Rs
@@ -218,7 +218,7 @@ Public Class CSV書出
                 .MoveFirst()
 
                 sw = New System.IO.StreamWriter(SaveFileDialog1.FileName, False, System.Text.Encoding.GetEncoding("shift_jis"))
-                sw.WriteLine(GetHeaderStr.ToString)
+                sw.WriteLine(GetHeaderStr())
 
                 Do Until .EOF
                     NowDate = フィールド読み出し("受信日時", Rs)
@@ -226,20 +226,20 @@ Public Class CSV書出
                     tTime = フィールド読み出し("受信日時", Rs)
                     sTime = tTime.ToString("HH:mm:ss")                                      '時刻表示
                     skey = フィールド読み出し("はかりNo", Rs)                                       ' キー項目
-                    GO = GetUnitStr(フィールド読み出し("単位", Rs))                             '単位
-                    GOOT = フィールド読み出し("MNo", Rs)                                       'GO/OT
+                    sUnit = GetUnitStr(フィールド読み出し("単位", Rs))                             '単位
+                    sMNo = フィールド読み出し("MNo", Rs)                                       'MNo
                     i = i + 1                                                              '連番
 
-                    all = {NowDate, sTime, i, skey, GO, GOOT}
-                    For fld = 1 To 6
+                    基本項目値 = {NowDate, sTime, i, skey, sUnit, sMNo}
+                    For fld = 1 To 基本項目数
                         If CShort((表示フィールド & 汎用表示フィールド).Substring(fld - 1, 1)) = 1 Then
-                            rec = rec & all(fld - 1) & ","
+                            rec = rec & 基本項目値(fld - 1) & ","
                         End If
                     Next fld
 
                     fld = 1
                     Do While ヘッダ管理情報(fld).ヘッダ <> ""
-                        If CShort((表示フィールド & 汎用表示フィールド).Substring(fld + 6 - 1, 1)) = 1 Then
+                        If CShort((表示フィールド & 汎用表示フィールド).Substring(fld + 基本項目数 - 1, 1)) = 1 Then
                             rec = rec & Rs.Fields(ヘッダ管理情報(fld).ヘッダ).Value & ","
                         End If
                         fld = fld + 1
@@ -289,31 +289,31 @@ Err_:
 
         Dim i As Integer
         Dim fld As Short
-        Dim MesStr As System.Windows.Forms.Form
+        Dim MesForm As System.Windows.Forms.Form
         Dim ProBar As System.Windows.Forms.ProgressBar
         Dim LabelMes As System.Windows.Forms.Label
         Dim skey As String             ' Key文字列
         Dim Rs As DAO.Recordset
         Dim Rs2 As DAO.Recordset
         Dim NowDate As Date            '絞込み用日時
-        Dim SclDateSQL As String
+        Dim DayDateSQL As String
         Dim Scl, sclStr As String
-        Dim GO As String
-        Dim GOOT As String
+        Dim sUnit As String
+        Dim sMNo As String
         Dim sFileName As String
 
         Dim tTime As Date              '出力時刻(Time)
         Dim sTime As String            '出力時刻(String)
 
         Dim rec As String
-        Dim all As Object
+        Dim 基本項目値 As Object
         Dim sw As System.IO.StreamWriter
         Dim iTotalCnt As Integer
         Dim intProgress As Integer
-        Dim _y As Integer
+        Dim iRow As Integer
 
         rec = ""
-        SclDateSQL = ""
+        DayDateSQL = ""
         sclStr = ""
         iTotalCnt = 0
 
@@ -322,38 +322,38 @@ Err_:
         If 受信メイン.Visible = True Then
             ProBar = 受信メイン.ProgressBar
             LabelMes = 受信メイン.LabelMes
-            MesStr = 受信メイン
+            MesForm = 受信メイン
         Else
             ProBar = 受信リスト.ProgressBar
             LabelMes = 受信リスト.LabelMes
-            MesStr = 受信リスト
+            MesForm = 受信リスト
         End If
 
         ProBar.Visible = True
         ProBar.Value = 0
         LabelMes.Text = "受信データをCSVファイルに書き出しています。しばらくお待ちください。"
-        MesStr.Refresh()
+        MesForm.Refresh()
 
         'はかりNo毎に出力する
         iTotalCnt = GetSelCnt
-        For _y = 1 To VSFG日付.Rows.Count - 1
-            If VSFG日付.GetCellCheck(_y, 0) = C1.Win.C1FlexGrid.CheckEnum.Checked Then
-                NowDate = CDate(VSFG日付(_y, 2).ToString)
+        For iRow = 1 To VSFG日付.Rows.Count - 1
+            If VSFG日付.GetCellCheck(iRow, 0) = C1.Win.C1FlexGrid.CheckEnum.Checked Then
+                NowDate = CDate(VSFG日付(iRow, 2).ToString)
                 NowDate = System.DateTime.FromOADate(NowDate.ToOADate + 集計開始時刻.ToOADate)
-                SclDateSQL = SclDateSQL & "(受信日時 >= #" & NowDate & "# AND 受信日時 < #" & System.DateTime.FromOADate(NowDate.ToOADate + 1) & "#) OR "
+                DayDateSQL = DayDateSQL & "(受信日時 >= #" & NowDate & "# AND 受信日時 < #" & System.DateTime.FromOADate(NowDate.ToOADate + 1) & "#) OR "
             End If
         Next
         '最後の OR をかき消す
-        SclDateSQL = SclDateSQL.Substring(0, SclDateSQL.Length - 4)
-        SQLText = GetCSVSQL.ToString
+        DayDateSQL = DayDateSQL.Substring(0, DayDateSQL.Length - 4)
+        SQLText = GetCSVSQL()
         Rs = データベース.OpenRecordset(SQLText, DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges, DAO.LockTypeEnum.dbOptimistic)
         Rs.Close()
 
-        For _y = 1 To VSFGはかり.Rows.Count - 1
-            If VSFGはかり.GetCellCheck(_y, 0) = C1.Win.C1FlexGrid.CheckEnum.Checked Then
-                Scl = VSFGはかり(_y, 1).ToString
+        For iRow = 1 To VSFGはかり.Rows.Count - 1
+            If VSFGはかり.GetCellCheck(iRow, 0) = C1.Win.C1FlexGrid.CheckEnum.Checked Then
+                Scl = VSFGはかり(iRow, 1).ToString
                 sclStr = "はかりNo = " & Scl
-                SQLText = "SELECT * FROM 受信データ WHERE (" & SclDateSQL & ") AND (" & sclStr & ") ORDER BY 受信日時;"
+                SQLText = "SELECT * FROM 受信データ WHERE (" & DayDateSQL & ") AND (" & sclStr & ") ORDER BY 受信日時;"
                 Rs = データベース.OpenRecordset(SQLText, DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges, DAO.LockTypeEnum.dbOptimistic)
                 With Rs
                     If .RecordCount <> 0 Then
@@ -367,7 +367,7 @@ Err_:
                                 Exit For
                             End If
                             If ヘッダ管理情報(fld).合計処理 = True Then
-                                SQLText = "SELECT SUM(" & ヘッダ管理情報(fld).ヘッダ & ") AS A FROM 受信データ WHERE (" & SclDateSQL & ") AND (" & sclStr & ");"
+                                SQLText = "SELECT SUM(" & ヘッダ管理情報(fld).ヘッダ & ") AS A FROM 受信データ WHERE (" & DayDateSQL & ") AND (" & sclStr & ");"
                                 Rs2 = データベース.OpenRecordset(SQLText, DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges, DAO.LockTypeEnum.dbOptimistic)
                                 sw.WriteLine(ヘッダ管理情報(fld).意味 & "," & VB.IIf(フィールド読み出し("A", Rs2) = "", "0", フィールド読み出し("A", Rs2)))
                                 Rs2.Close()
@@ -376,7 +376,7 @@ Err_:
 
                         sw.WriteLine("")
                         sw.WriteLine("")
-                        sw.WriteLine(GetHeaderStr.ToString)
+                        sw.WriteLine(GetHeaderStr())
 
                         Do Until .EOF
                             NowDate = フィールド読み出し("受信日時", Rs)
@@ -384,20 +384,20 @@ Err_:
                             tTime = フィールド読み出し("受信日時", Rs)
                             sTime = tTime.ToString("HH:mm:ss")                                      '時刻表示
                             skey = フィールド読み出し("はかりNo", Rs)                                       ' キー項目
-                            GO = GetUnitStr(フィールド読み出し("単位", Rs))                             '単位
-                            GOOT = フィールド読み出し("MNo", Rs)                                       'GO/OT
+                            sUnit = GetUnitStr(フィールド読み出し("単位", Rs))                             '単位
+                            sMNo = フィールド読み出し("MNo", Rs)                                       'MNo
                             i = i + 1                                                              '連番
 
-                            all = {NowDate, sTime, i, skey, GO, GOOT}
-                            For fld = 1 To 6
+                            基本項目値 = {NowDate, sTime, i, skey, sUnit, sMNo}
+                            For fld = 1 To 基本項目数
                                 If CShort((表示フィールド & 汎用表示フィールド).Substring(fld - 1, 1)) = 1 Then
-                                    rec = rec & all(fld - 1) & ","
+                                    rec = rec & 基本項目値(fld - 1) & ","
                                 End If
                             Next fld
 
                             fld = 1
                             Do While ヘッダ管理情報(fld).ヘッダ <> ""
-                                If CShort((表示フィールド & 汎用表示フィールド).Substring(fld + 6 - 1, 1)) = 1 Then
+                                If CShort((表示フィールド & 汎用表示フィールド).Substring(fld + 基本項目数 - 1, 1)) = 1 Then
                                     rec = rec & Rs.Fields(ヘッダ管理情報(fld).ヘッダ).Value & ","
                                 End If
                                 fld = fld + 1
@@ -423,7 +423,7 @@ Err_:
                     .Close()
                 End With
             End If
-        Next _y
+        Next iRow
 
         If iTotalCnt Then
             MessageBox.Show("データ書き出しが完了しました。", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -447,7 +447,7 @@ Err_:
     Public Sub CSV日付分割書出()
         '日付ごとに分割しCSV出力
         Dim i As Integer
-        Dim MesStr As System.Windows.Forms.Form
+        Dim MesForm As System.Windows.Forms.Form
         Dim ProBar As System.Windows.Forms.ProgressBar
         Dim LabelMes As System.Windows.Forms.Label
         Dim skey As String             ' Key文字列
@@ -455,21 +455,21 @@ Err_:
         Dim NowDate As Date            '絞込み用日時
         Dim SclDateSQL As String
         Dim Scl As String
-        Dim GO As String
-        Dim GOOT As String
+        Dim sUnit As String
+        Dim sMNo As String
         Dim sFileName As String
 
         Dim tTime As Date              '出力時刻(Time)
         Dim sTime As String            '出力時刻(String)
 
         Dim rec As String
-        Dim all As Object
+        Dim 基本項目値 As Object
         Dim sw As System.IO.StreamWriter
         Dim iTotalCnt As Integer
         Dim intProgress As Integer
         Dim fld As Short
         Dim DayDateSQL As String
-        Dim _y As Integer
+        Dim iRow As Integer
 
         rec = ""
         DayDateSQL = ""
@@ -481,29 +481,29 @@ Err_:
         If 受信メイン.Visible = True Then
             ProBar = 受信メイン.ProgressBar
             LabelMes = 受信メイン.LabelMes
-            MesStr = 受信メイン
+            MesForm = 受信メイン
         Else
             ProBar = 受信リスト.ProgressBar
             LabelMes = 受信リスト.LabelMes
-            MesStr = 受信リスト
+            MesForm = 受信リスト
         End If
 
         ProBar.Visible = True
         ProBar.Value = 0
         LabelMes.Text = "受信データをCSVファイルに書き出しています。しばらくお待ちください。"
-        MesStr.Refresh()
+        MesForm.Refresh()
 
         iTotalCnt = GetSelCnt
-        For _y = 1 To VSFGはかり.Rows.Count - 1
-            If VSFGはかり.GetCellCheck(_y, 0) = C1.Win.C1FlexGrid.CheckEnum.Checked Then
-                Scl = VSFGはかり(_y, 1).ToString
+        For iRow = 1 To VSFGはかり.Rows.Count - 1
+            If VSFGはかり.GetCellCheck(iRow, 0) = C1.Win.C1FlexGrid.CheckEnum.Checked Then
+                Scl = VSFGはかり(iRow, 1).ToString
                 SclDateSQL = SclDateSQL & "はかりNo = " & Scl & " OR "
             End If
-        Next _y
+        Next iRow
         SclDateSQL = SclDateSQL.Substring(0, SclDateSQL.Length - 4)
-        For _y = 1 To VSFG日付.Rows.Count - 1
-            If VSFG日付.GetCellCheck(_y, 0) = C1.Win.C1FlexGrid.CheckEnum.Checked Then
-                NowDate = CDate(VSFG日付(_y, 2).ToString)
+        For iRow = 1 To VSFG日付.Rows.Count - 1
+            If VSFG日付.GetCellCheck(iRow, 0) = C1.Win.C1FlexGrid.CheckEnum.Checked Then
+                NowDate = CDate(VSFG日付(iRow, 2).ToString)
                 NowDate = System.DateTime.FromOADate(NowDate.ToOADate + 集計開始時刻.ToOADate)
 
                 DayDateSQL = "受信日時 >= #" & NowDate & "# AND 受信日時 < #" & System.DateTime.FromOADate(NowDate.ToOADate + 1) & "#"
@@ -513,8 +513,8 @@ Err_:
                     If .RecordCount <> 0 Then
                         i = 0
                         sFileName = SaveFileDialog1.FileName
-                        sw = New System.IO.StreamWriter(sFileName.Substring(0, sFileName.Length - 4) & "_" & CDate(VSFG日付(_y, 2).ToString).ToString("yyMMdd") & sFileName.Substring(sFileName.Length - 4), False, System.Text.Encoding.GetEncoding("shift_jis"))
-                        sw.WriteLine(GetHeaderStr.ToString)
+                        sw = New System.IO.StreamWriter(sFileName.Substring(0, sFileName.Length - 4) & "_" & CDate(VSFG日付(iRow, 2).ToString).ToString("yyMMdd") & sFileName.Substring(sFileName.Length - 4), False, System.Text.Encoding.GetEncoding("shift_jis"))
+                        sw.WriteLine(GetHeaderStr())
 
                         Do Until .EOF
                             NowDate = フィールド読み出し("受信日時", Rs)
@@ -522,20 +522,20 @@ Err_:
                             tTime = フィールド読み出し("受信日時", Rs)
                             sTime = tTime.ToString("HH:mm:ss")                                      '時刻表示
                             skey = フィールド読み出し("はかりNo", Rs)                                       ' キー項目
-                            GO = GetUnitStr(フィールド読み出し("単位", Rs))                             '単位
-                            GOOT = フィールド読み出し("MNo", Rs)                                       'GO/OT
+                            sUnit = GetUnitStr(フィールド読み出し("単位", Rs))                             '単位
+                            sMNo = フィールド読み出し("MNo", Rs)                                       'MNo
                             i = i + 1                                                              '連番
 
-                            all = {NowDate, sTime, i, skey, GO, GOOT}
-                            For fld = 1 To 6
+                            基本項目値 = {NowDate, sTime, i, skey, sUnit, sMNo}
+                            For fld = 1 To 基本項目数
                                 If CShort((表示フィールド & 汎用表示フィールド).Substring(fld - 1, 1)) = 1 Then
-                                    rec = rec & all(fld - 1) & ","
+                                    rec = rec & 基本項目値(fld - 1) & ","
                                 End If
                             Next fld
 
                             fld = 1
                             Do While ヘッダ管理情報(fld).ヘッダ <> ""
-                                If CShort((表示フィールド & 汎用表示フィールド).Substring(fld + 6 - 1, 1)) = 1 Then
+                                If CShort((表示フィールド & 汎用表示フィールド).Substring(fld + 基本項目数 - 1, 1)) = 1 Then
                                     rec = rec & Rs.Fields(ヘッダ管理情報(fld).ヘッダ).Value & ","
                                 End If
                                 fld = fld + 1
@@ -561,7 +561,7 @@ Err_:
                     .Close()
                 End With
             End If
-        Next _y
+        Next iRow
 
         If iTotalCnt Then
             MessageBox.Show("データ書き出しが完了しました。", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -586,7 +586,7 @@ Err_:
     Public Sub CSV日付はかりNo分割書出()
         '日付とはかりNoごとに分割しCSV出力
         Dim i As Integer
-        Dim MesStr As System.Windows.Forms.Form
+        Dim MesForm As System.Windows.Forms.Form
         Dim ProBar As System.Windows.Forms.ProgressBar
         Dim LabelMes As System.Windows.Forms.Label
         Dim skey As String             ' Key文字列
@@ -596,20 +596,20 @@ Err_:
         Dim DayDateSQL As String
         Dim SclDateSQL As String
         Dim Scl As String
-        Dim GO As String
-        Dim GOOT As String
+        Dim sUnit As String
+        Dim sMNo As String
         Dim sFileName As String
 
         Dim tTime As Date              '出力時刻(Time)
         Dim sTime As String            '出力時刻(String)
 
         Dim rec As String
-        Dim all As Object
+        Dim 基本項目値 As Object
         Dim sw As System.IO.StreamWriter
         Dim iTotalCnt As Integer
         Dim intProgress As Integer
         Dim j, fld As Short
-        Dim _y As Integer
+        Dim iRow As Integer
 
         rec = ""
         DayDateSQL = ""
@@ -621,24 +621,24 @@ Err_:
         If 受信メイン.Visible = True Then
             ProBar = 受信メイン.ProgressBar
             LabelMes = 受信メイン.LabelMes
-            MesStr = 受信メイン
+            MesForm = 受信メイン
         Else
             ProBar = 受信リスト.ProgressBar
             LabelMes = 受信リスト.LabelMes
-            MesStr = 受信リスト
+            MesForm = 受信リスト
         End If
 
         ProBar.Visible = True
         ProBar.Value = 0
         LabelMes.Text = "受信データをCSVファイルに書き出しています。しばらくお待ちください。"
-        MesStr.Refresh()
+        MesForm.Refresh()
 
         iTotalCnt = GetSelCnt
 
-        For _y = 1 To VSFG日付.Rows.Count - 1
+        For iRow = 1 To VSFG日付.Rows.Count - 1
             '選択されている日付単位で取得
-            If VSFG日付.GetCellCheck(_y, 0) = C1.Win.C1FlexGrid.CheckEnum.Checked Then
-                NowDate = CDate(VSFG日付(_y, 2).ToString)
+            If VSFG日付.GetCellCheck(iRow, 0) = C1.Win.C1FlexGrid.CheckEnum.Checked Then
+                NowDate = CDate(VSFG日付(iRow, 2).ToString)
                 NowDate = System.DateTime.FromOADate(NowDate.ToOADate + 集計開始時刻.ToOADate)
                 DayDateSQL = "受信日時 >= #" & NowDate & "# AND 受信日時 < #" & System.DateTime.FromOADate(NowDate.ToOADate + 1) & "#"
                 '日付ごとにはかりNo別にSQL実行
@@ -652,7 +652,7 @@ Err_:
                             If .RecordCount <> 0 Then
                                 i = 0
                                 sFileName = SaveFileDialog1.FileName
-                                sw = New System.IO.StreamWriter(sFileName.Substring(0, sFileName.Length - 4) & "_はかりNo" & Scl & "_" & はかり情報(CInt(Scl)).はかり名称 & "_" & CDate(VSFG日付(_y, 2).ToString).ToString("yyMMdd") & sFileName.Substring(sFileName.Length - 4), False, System.Text.Encoding.GetEncoding("shift_jis"))
+                                sw = New System.IO.StreamWriter(sFileName.Substring(0, sFileName.Length - 4) & "_はかりNo" & Scl & "_" & はかり情報(CInt(Scl)).はかり名称 & "_" & CDate(VSFG日付(iRow, 2).ToString).ToString("yyMMdd") & sFileName.Substring(sFileName.Length - 4), False, System.Text.Encoding.GetEncoding("shift_jis"))
                                 sw.WriteLine("計量集計結果")
                                 sw.WriteLine("データ名,合計値")
                                 For fld = 1 To 255
@@ -668,7 +668,7 @@ Err_:
                                 Next fld
                                 sw.WriteLine("")
                                 sw.WriteLine("")
-                                sw.WriteLine(GetHeaderStr.ToString)
+                                sw.WriteLine(GetHeaderStr())
 
                                 Do Until .EOF
                                     NowDate = フィールド読み出し("受信日時", Rs)
@@ -676,20 +676,20 @@ Err_:
                                     tTime = フィールド読み出し("受信日時", Rs)
                                     sTime = tTime.ToString("HH:mm:ss")                                      '時刻表示
                                     skey = フィールド読み出し("はかりNo", Rs)                                       ' キー項目
-                                    GO = GetUnitStr(フィールド読み出し("単位", Rs))                             '単位
-                                    GOOT = フィールド読み出し("MNo", Rs)                                       'GO/OT
+                                    sUnit = GetUnitStr(フィールド読み出し("単位", Rs))                             '単位
+                                    sMNo = フィールド読み出し("MNo", Rs)                                       'MNo
                                     i = i + 1
 
-                                    all = {NowDate, sTime, i, skey, GO, GOOT}
-                                    For fld = 1 To 6
+                                    基本項目値 = {NowDate, sTime, i, skey, sUnit, sMNo}
+                                    For fld = 1 To 基本項目数
                                         If CShort((表示フィールド & 汎用表示フィールド).Substring(fld - 1, 1)) = 1 Then
-                                            rec = rec & all(fld - 1) & ","
+                                            rec = rec & 基本項目値(fld - 1) & ","
                                         End If
                                     Next fld
 
                                     fld = 1
                                     Do While ヘッダ管理情報(fld).ヘッダ <> ""
-                                        If CShort((表示フィールド & 汎用表示フィールド).Substring(fld + 6 - 1, 1)) = 1 Then
+                                        If CShort((表示フィールド & 汎用表示フィールド).Substring(fld + 基本項目数 - 1, 1)) = 1 Then
                                             rec = rec & Rs.Fields(ヘッダ管理情報(fld).ヘッダ).Value & ","
                                         End If
                                         fld = fld + 1
@@ -717,7 +717,7 @@ Err_:
                     End If
                 Next j
             End If
-        Next _y
+        Next iRow
 
         If iTotalCnt Then
             MessageBox.Show("データ書き出しが完了しました。", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -743,14 +743,14 @@ Err_:
         Dim sCsv As String = ""
         Dim fld As Short
 
-        For fld = 1 To 6
+        For fld = 1 To 基本項目数
             If CShort((表示フィールド & 汎用表示フィールド).Substring(fld - 1, 1)) = 1 Then
                 sCsv = sCsv & """" & 表示項目名(fld - 1) & """" & ","
             End If
         Next fld
         fld = 1
         Do While ヘッダ管理情報(fld).ヘッダ <> ""
-            If CShort((表示フィールド & 汎用表示フィールド).Substring(fld + 6 - 1, 1)) = 1 Then
+            If CShort((表示フィールド & 汎用表示フィールド).Substring(fld + 基本項目数 - 1, 1)) = 1 Then
                 sCsv = sCsv & """" & ヘッダ管理情報(fld).意味 & ""","
             End If
             fld = fld + 1
@@ -764,27 +764,27 @@ Err_:
 
         Dim NowDate As Date
         Dim DayDateSQL, SclDateSQL, Scl As String
-        Dim _y As Integer
+        Dim iRow As Integer
 
         DayDateSQL = ""
         SclDateSQL = ""
 
-        For _y = 1 To VSFG日付.Rows.Count - 1
-            If VSFG日付.GetCellCheck(_y, 0) = C1.Win.C1FlexGrid.CheckEnum.Checked Then
-                NowDate = CDate(VSFG日付(_y, 2).ToString)
+        For iRow = 1 To VSFG日付.Rows.Count - 1
+            If VSFG日付.GetCellCheck(iRow, 0) = C1.Win.C1FlexGrid.CheckEnum.Checked Then
+                NowDate = CDate(VSFG日付(iRow, 2).ToString)
                 NowDate = System.DateTime.FromOADate(NowDate.ToOADate + 集計開始時刻.ToOADate)
                 DayDateSQL = DayDateSQL & "(受信日時 >= #" & NowDate & "# AND 受信日時 < #" & System.DateTime.FromOADate(NowDate.ToOADate + 1) & "#) OR "
             End If
-        Next _y
+        Next iRow
 
         DayDateSQL = DayDateSQL.Substring(0, DayDateSQL.Length - 4)
 
-        For _y = 1 To VSFGはかり.Rows.Count - 1
-            If VSFGはかり.GetCellCheck(_y, 0) = C1.Win.C1FlexGrid.CheckEnum.Checked Then
-                Scl = VSFGはかり(_y, 1).ToString
+        For iRow = 1 To VSFGはかり.Rows.Count - 1
+            If VSFGはかり.GetCellCheck(iRow, 0) = C1.Win.C1FlexGrid.CheckEnum.Checked Then
+                Scl = VSFGはかり(iRow, 1).ToString
                 SclDateSQL = SclDateSQL & "はかりNo = " & Scl & " OR "
             End If
-        Next _y
+        Next iRow
         SclDateSQL = SclDateSQL.Substring(0, SclDateSQL.Length - 4)
         Return "SELECT * FROM 受信データ WHERE (" & DayDateSQL & ") AND (" & SclDateSQL & ") ORDER BY 受信日時;"
 
@@ -794,7 +794,7 @@ Err_:
 
         Dim Rs As DAO.Recordset
 
-        SQLText = GetCSVSQL.ToString
+        SQLText = GetCSVSQL()
         Rs = データベース.OpenRecordset(SQLText, DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges, DAO.LockTypeEnum.dbOptimistic)
         With Rs
             If .RecordCount <> 0 Then

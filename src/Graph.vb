@@ -104,11 +104,9 @@ Public Class グラフ
 
   Public Sub WriteLabel()
 
-    Dim S計測値 As Double           'ＮＷの一時退避場所
     Dim S平均値 As Double           'ＮＷの一時退避場所
 
-    Dim 繰り返し As Short   'ハカリ登録数繰り返し
-    Dim 最大桁数 As Short
+    Dim はかりNo As Short
     Dim 標準偏差 As Double
     Dim 記録セット As DAO.Recordset
     累計重量 = 0
@@ -127,13 +125,13 @@ Public Class グラフ
     If ComboはかりNo.SelectedIndex = 0 Then
       '全てが選択されている場合
       '受信日時のある最大桁数を求める
-      最大桁数 = fGetMaxDigitsHakari()
+      はかりNo = fGetMaxDigitsHakari()
     Else
-      最大桁数 = ComboはかりNo.SelectedItem
+      はかりNo = ComboはかりNo.SelectedItem
       If AllShow Then
-        SQLText &= "WHERE はかりNo = " & 最大桁数
+        SQLText &= "WHERE はかりNo = " & はかりNo
       Else
-        SQLText &= " AND はかりNo = " & 最大桁数
+        SQLText &= " AND はかりNo = " & はかりNo
       End If
 
     End If
@@ -158,13 +156,13 @@ Public Class グラフ
       合計個数 = IIf(フィールド読み出し("合計個数", 記録セット) = "", "0", フィールド読み出し("合計個数", 記録セット))
       Label合計個数.Text = 合計個数.ToString
       累計重量 = IIf(フィールド読み出し("累計重量", 記録セット) = "", "0", フィールド読み出し("累計重量", 記録セット))
-      Label合計値.Text = String.Format(getDSFormat(最大桁数), 累計重量)
+      Label合計値.Text = String.Format(getDSFormat(はかりNo), 累計重量)
       MaxValue = IIf(フィールド読み出し("最大値", 記録セット) = "", "0", フィールド読み出し("最大値", 記録セット))
-      Label最大値.Text = String.Format(getDSFormat(最大桁数), MaxValue)
+      Label最大値.Text = String.Format(getDSFormat(はかりNo), MaxValue)
       MinValue = IIf(フィールド読み出し("最小値", 記録セット) = "", "0", フィールド読み出し("最小値", 記録セット))
-      Label最小値.Text = String.Format(getDSFormat(最大桁数), MinValue)
+      Label最小値.Text = String.Format(getDSFormat(はかりNo), MinValue)
       S平均値 = IIf(フィールド読み出し("平均重量", 記録セット) = "", "0", フィールド読み出し("平均重量", 記録セット))
-      Label平均値.Text = String.Format(getDSFormat(最大桁数), S平均値)
+      Label平均値.Text = String.Format(getDSFormat(はかりNo), S平均値)
 
       If フィールド読み出し("標準偏差", 記録セット) = "" Then
         Label標準偏差.Text = ""
@@ -189,12 +187,9 @@ Public Class グラフ
 
     Dim 記録セット As DAO.Recordset
     Dim 繰り返し As Short   'ハカリ登録数繰り返し
-    Dim SQLコマンド As String
     Dim はかりNoを求める As Short
 
-    Dim はかりNo As Short               'はかりNo.
     Dim 小数点位置 As Short           'はかりの小数点位置
-    Dim 最大桁数 As Short
     Dim Yは最大値 As Integer
     Dim Y軸目盛個数 As Integer
     Dim X軸下限 As Single             'Ｘ軸の下限
@@ -203,9 +198,8 @@ Public Class グラフ
     Dim 下限 As Single
     Dim 上限 As Single
 
-    Dim 目盛値 As Single
     Dim 幅 As Single
-    Dim max As Single
+    Dim 区画幅 As Single
     Dim linebit As Single
     Dim 区画個数 As Short
     Dim 対象フィールド As String = ""
@@ -241,8 +235,8 @@ Public Class グラフ
     End If
 
     Yは最大値 = 20
-    max = 幅 / 10 ^ 小数点位置
-    区画個数 = (上限 - 下限) / max
+    区画幅 = 幅 / 10 ^ 小数点位置
+    区画個数 = (上限 - 下限) / 区画幅
 
     'チャート１
 
@@ -253,12 +247,12 @@ Public Class グラフ
       .ChartGroups(0).ChartData.SeriesList.Clear()
 
       If Ｘの差 <> 0 Then     'X軸が０ではない
-        X軸上限 = 上限 + max
-        X軸下限 = 下限 - max
+        X軸上限 = 上限 + 区画幅
+        X軸下限 = 下限 - 区画幅
       Else                    'X軸が０ 
 
-        X軸上限 = 上限 + max * 3
-        X軸下限 = 下限 - max * 3
+        X軸上限 = 上限 + 区画幅 * 3
+        X軸下限 = 下限 - 区画幅 * 3
 
       End If
 
@@ -279,7 +273,7 @@ Public Class グラフ
       .ChartArea.Axes("Y").GridMajor.Pattern = C1.Win.C1Chart.LinePatternEnum.Dash
 
       For 繰り返し = 0 To 区画個数
-        対象フィールド &= "COUNT(SWITCH(NW BETWEEN " & 下限 + max * 繰り返し & " AND " & 下限 + max * (繰り返し + 1) - 0.0001 & "," & 繰り返し & ")) AS " & 繰り返し & ","
+        対象フィールド &= "COUNT(SWITCH(NW BETWEEN " & 下限 + 区画幅 * 繰り返し & " AND " & 下限 + 区画幅 * (繰り返し + 1) - 0.0001 & "," & 繰り返し & ")) AS " & 繰り返し & ","
       Next
       対象フィールド = 対象フィールド.Substring(0, 対象フィールド.Length - 1) & " "
 
@@ -321,13 +315,13 @@ Public Class グラフ
         .PointData.Length = 区画個数 + 1
         For 繰り返し = 0 To 区画個数
 
-          Dim aaa As Integer = フィールド読み出し(繰り返し.ToString, 記録セット)
-          If aaa > Y軸目盛個数 Then
-            Y軸目盛個数 = aaa
+          Dim 区画内個数 As Integer = フィールド読み出し(繰り返し.ToString, 記録セット)
+          If 区画内個数 > Y軸目盛個数 Then
+            Y軸目盛個数 = 区画内個数
           End If
 
-          .X(繰り返し) = 下限 + max * 繰り返し
-          .Y(繰り返し) = aaa
+          .X(繰り返し) = 下限 + 区画幅 * 繰り返し
+          .Y(繰り返し) = 区画内個数
 
         Next
       End With
@@ -337,7 +331,7 @@ Public Class グラフ
         '２個ないと表示されないので・・・
         With .ChartGroups(0).ChartData.SeriesList(0)
           .PointData.Length = .PointData.Length + 1
-          .X(1) = 下限 + max
+          .X(1) = 下限 + 区画幅
           .Y(1) = 0
         End With
 
@@ -418,7 +412,7 @@ Public Class グラフ
 
     Dim 加算位置 As Short
     Dim 幅 As Decimal
-    Dim max As Decimal
+    Dim 区画幅 As Decimal
     Dim 上限 As Double
     Dim 下限 As Double
     Dim 小数点位置 As Short           'はかりの小数点位置
@@ -431,7 +425,6 @@ Public Class グラフ
     Dim Xの差 As Double
     Dim 平均値 As Double
     Dim 標準偏差 As Double
-    Dim 移動平均 As Decimal
 
     '表示するはかりと一致しない場合は膨らませない
     Dim piMNo As Integer
@@ -498,15 +491,15 @@ Public Class グラフ
               幅 = Floor(Xの差 / 16)
           End Select
 
-          max = 幅 / 10 ^ 小数点位置
+          区画幅 = 幅 / 10 ^ 小数点位置
 
           Yは最大 = .ChartArea.Axes("Y").Max
 
-          区画個数 = (上限 - 下限) / max
+          区画個数 = (上限 - 下限) / 区画幅
 
           系列 = .ChartGroups(0).ChartData.SeriesList(0)
           For 現在の区画位置 = 0 To 区画個数
-            If NW >= 下限 + max * 現在の区画位置 AndAlso NW <= 下限 + max * (現在の区画位置 + 1) - 0.0001 Then
+            If NW >= 下限 + 区画幅 * 現在の区画位置 AndAlso NW <= 下限 + 区画幅 * (現在の区画位置 + 1) - 0.0001 Then
               系列.Y(現在の区画位置) += 1
               加算位置 = 現在の区画位置 + 1
               Exit For
@@ -681,14 +674,14 @@ Public Class グラフ
     Dim tempMstレコードセット As DAO.Recordset
     Dim i As Integer
 
-    Dim pi As Integer = 0
+    Dim iIndex As Integer = 0
 
-    ReDim m_Mst(pi)
-    m_Mst(pi).iMNo = -1
-    m_Mst(pi).cName = "(全て)"
-    m_Mst(pi).sLower = 0
-    m_Mst(pi).sUpper = 0
-    m_Mst(pi).iPoint = 0
+    ReDim m_Mst(iIndex)
+    m_Mst(iIndex).iMNo = -1
+    m_Mst(iIndex).cName = "(全て)"
+    m_Mst(iIndex).sLower = 0
+    m_Mst(iIndex).sUpper = 0
+    m_Mst(iIndex).iPoint = 0
 
     sTempSQLText = "SELECT マスタデータ.MNo AS MNo, マスタデータ.品名 AS Hinmei, マスタデータ.下限値 AS Lower, マスタデータ.上限値 as Upper, マスタデータ.小数点 as Point "
     sTempSQLText &= "FROM 受信データ INNER JOIN マスタデータ ON 受信データ.MNo = マスタデータ.MNo "
@@ -704,13 +697,13 @@ Public Class グラフ
     With tempMstレコードセット
 
       Do Until .EOF
-        pi = pi + 1
-        ReDim Preserve m_Mst(pi)
-        m_Mst(pi).iMNo = CInt(.Fields("MNo").Value)
-        m_Mst(pi).cName = IIf(IsDBNull(.Fields("Hinmei").Value), "", .Fields("Hinmei").Value)
-        m_Mst(pi).sLower = IIf(IsDBNull(.Fields("Lower").Value), 0, .Fields("Lower").Value)
-        m_Mst(pi).sUpper = IIf(IsDBNull(.Fields("Upper").Value), 0, .Fields("Upper").Value)
-        m_Mst(pi).iPoint = IIf(IsDBNull(.Fields("Point").Value), 0, .Fields("Point").Value)
+        iIndex = iIndex + 1
+        ReDim Preserve m_Mst(iIndex)
+        m_Mst(iIndex).iMNo = CInt(.Fields("MNo").Value)
+        m_Mst(iIndex).cName = IIf(IsDBNull(.Fields("Hinmei").Value), "", .Fields("Hinmei").Value)
+        m_Mst(iIndex).sLower = IIf(IsDBNull(.Fields("Lower").Value), 0, .Fields("Lower").Value)
+        m_Mst(iIndex).sUpper = IIf(IsDBNull(.Fields("Upper").Value), 0, .Fields("Upper").Value)
+        m_Mst(iIndex).iPoint = IIf(IsDBNull(.Fields("Point").Value), 0, .Fields("Point").Value)
         .MoveNext()
       Loop
 
