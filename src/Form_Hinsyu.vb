@@ -20,7 +20,7 @@ Public Class Form_Hinsyu
 
 #Region "Form_Hinsyu_Load"
     Private Sub Form_Hinsyu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim buf As C1.Win.C1FlexGrid.CellStyle
+        Dim cs As C1.Win.C1FlexGrid.CellStyle
         Dim i As Integer
 
         With lstMaster
@@ -30,9 +30,9 @@ Public Class Form_Hinsyu
             ' Style names exist only for 0 to 5 decimal places. The suffix picks the number
             ' format, so ColorW2 shows 12.5 as 12.50.
             For i = 0 To 5
-                buf = .Styles.Add("ColorW" & i.ToString())
-                buf.BackColor = Color.White
-                buf.Format = "F" & i.ToString
+                cs = .Styles.Add(CS_COLOR_W & i.ToString())
+                cs.BackColor = Color.White
+                cs.Format = "F" & i.ToString
             Next
 
         End With
@@ -40,7 +40,7 @@ Public Class Form_Hinsyu
         Call Module1.pfGetMaster(lstMaster)
 
         m_SortCol = 0
-        m_SortDir = 1
+        m_SortDir = SortFlags.Ascending
         lstMaster.Sort(m_SortDir, m_SortCol)
 
         With lstHakari
@@ -48,20 +48,20 @@ Public Class Form_Hinsyu
             .Col = -1
 
             For i = 0 To 5
-                buf = .Styles.Add("ColorW" & i.ToString())
-                buf.BackColor = Color.White
-                buf.Format = "F" & i.ToString
+                cs = .Styles.Add(CS_COLOR_W & i.ToString())
+                cs.BackColor = Color.White
+                cs.Format = "F" & i.ToString
 
                 ' Yellow marks a scale that can take the selected product; blue, bold italic marks
                 ' one waiting to be sent.
-                buf = .Styles.Add("ColorY" & i.ToString())
-                buf.BackColor = Color.Yellow
-                buf.Format = "F" & i.ToString
+                cs = .Styles.Add(CS_COLOR_Y & i.ToString())
+                cs.BackColor = Color.Yellow
+                cs.Format = "F" & i.ToString
 
-                buf = .Styles.Add("ColorB" & i.ToString())
-                buf.BackColor = Color.Blue
-                buf.Font = New Font(buf.Font.Name, buf.Font.Size, FontStyle.Italic Or FontStyle.Bold)
-                buf.Format = "F" & i.ToString
+                cs = .Styles.Add(CS_COLOR_B & i.ToString())
+                cs.BackColor = Color.Blue
+                cs.Font = New Font(cs.Font.Name, cs.Font.Size, FontStyle.Italic Or FontStyle.Bold)
+                cs.Format = "F" & i.ToString
 
             Next
         End With
@@ -83,15 +83,15 @@ Public Class Form_Hinsyu
 #End Region
 
     Private Sub lstMaster_CellChanged(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs) Handles lstMaster.CellChanged
-        Dim cstl2 As CellStyle
+        Dim cstl As CellStyle
 
         If e.Col = 4 Then
             If IsNothing(lstMaster.GetData(e.Row, 4)) = False Then
                 ' The lower and upper limits in columns 2 and 3 follow the decimal places entered
                 ' in column 4.
-                cstl2 = lstMaster.Styles("ColorW" & fGetInteger(lstMaster, e.Row, 4).ToString())
-                lstMaster.SetCellStyle(e.Row, 2, cstl2)
-                lstMaster.SetCellStyle(e.Row, 3, cstl2)
+                cstl = lstMaster.Styles(CS_COLOR_W & fGetInteger(lstMaster, e.Row, 4).ToString())
+                lstMaster.SetCellStyle(e.Row, 2, cstl)
+                lstMaster.SetCellStyle(e.Row, 3, cstl)
             End If
         End If
 
@@ -124,7 +124,7 @@ Public Class Form_Hinsyu
             m_SortDir = 3 - m_SortDir
         Else
             m_SortCol = ht.Column
-            m_SortDir = 1
+            m_SortDir = SortFlags.Ascending
         End If
 
         lstMaster.Sort(CType(m_SortDir, C1.Win.C1FlexGrid.SortFlags), m_SortCol)
@@ -167,7 +167,7 @@ Public Class Form_Hinsyu
                 Continue For
             End If
 
-            cStyle = IIf(bEnabled, "ColorY", "ColorW") & fGetInteger(lstHakari, row, 6).ToString()
+            cStyle = IIf(bEnabled, CS_COLOR_Y, CS_COLOR_W) & fGetInteger(lstHakari, row, 6).ToString()
             rng = lstHakari.GetCellRange(row, 1, row, lstHakari.Cols.Count - 1)
             rng.Style = lstHakari.Styles.Item(cStyle)
 
@@ -233,7 +233,7 @@ Public Class Form_Hinsyu
                 lstHakari.SetData(row, 4, tMst.sLower)
                 lstHakari.SetData(row, 5, tMst.sUpper)
                 lstHakari.SetData(row, 6, tMst.iPoint)
-                cStyle = "ColorB" & fGetInteger(lstHakari, row, 6).ToString()
+                cStyle = CS_COLOR_B & fGetInteger(lstHakari, row, 6).ToString()
             Else
                 lstHakari.Clear(ClearFlags.Content, lstHakari.GetCellRange(row, 2, row, 6))
                 ' A product number of 0 or below means nothing is stored, so the cells stay blank.
@@ -245,7 +245,7 @@ Public Class Form_Hinsyu
                     lstHakari.SetData(row, 6, tpHinsyuNoMemory(iHakariNo).tHinban(1).iPoint)
                 End If
                 lstHakari.SetData(row, 8, False)
-                cStyle = IIf(bEnabled, "ColorY", "ColorW") & fGetInteger(lstHakari, row, 6).ToString()
+                cStyle = IIf(bEnabled, CS_COLOR_Y, CS_COLOR_W) & fGetInteger(lstHakari, row, 6).ToString()
             End If
 
         Else
@@ -261,7 +261,7 @@ Public Class Form_Hinsyu
             lstHakari.SetData(row, 6, tMst.iPoint)
 
             lstHakari.SetData(row, 8, True)
-            cStyle = "ColorB" & fGetInteger(lstHakari, row, 6).ToString()
+            cStyle = CS_COLOR_B & fGetInteger(lstHakari, row, 6).ToString()
         End If
 
         rng = lstHakari.GetCellRange(row, 1, row, lstHakari.Cols.Count - 1)
@@ -271,21 +271,21 @@ Public Class Form_Hinsyu
 
     Private Sub lstHakari_CellChanged(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs) Handles lstHakari.CellChanged
         Dim cstl As CellStyle
-        Dim cfg As String
+        Dim cStyle As String
 
         If e.Col = 6 Then
             If (IsNothing(lstHakari.GetData(e.Row, 6))) = False Then
                 ' Priority is waiting (blue), then enabled (yellow), then white, which matches the
                 ' row styles set elsewhere.
                 If lstHakari.GetData(e.Row, 8) Then
-                    cfg = "ColorB"
+                    cStyle = CS_COLOR_B
                 ElseIf lstHakari.GetData(e.Row, 7) Then
-                    cfg = "ColorY"
+                    cStyle = CS_COLOR_Y
                 Else
-                    cfg = "ColorW"
+                    cStyle = CS_COLOR_W
                 End If
 
-                cstl = lstHakari.Styles(cfg & fGetInteger(lstHakari, e.Row, 6).ToString())
+                cstl = lstHakari.Styles(cStyle & fGetInteger(lstHakari, e.Row, 6).ToString())
                 lstHakari.SetCellStyle(e.Row, 4, cstl)
                 lstHakari.SetCellStyle(e.Row, 5, cstl)
             End If
@@ -459,7 +459,7 @@ Public Class Form_Hinsyu
                     tpHinsyuNoMemory(iHakariNo).tHinban(1) = tMst
                     lstHakari.SetData(row, 8, False)
                     rng = lstHakari.GetCellRange(row, 1, row, lstHakari.Cols.Count - 1)
-                    rng.Style = lstHakari.Styles.Item(IIf(lstHakari.GetData(row, 7), "ColorY", "ColorW") & tMst.iPoint.ToString())
+                    rng.Style = lstHakari.Styles.Item(IIf(lstHakari.GetData(row, 7), CS_COLOR_Y, CS_COLOR_W) & tMst.iPoint.ToString())
                 Else
                     bSts = True
                 End If
@@ -572,9 +572,9 @@ Public Class Form_Hinsyu
             lstHakari.SetData(row, 8, m_Hakari(row).bTarget)
 
             If m_Hakari(row).bTarget Then
-                cstlNm = "ColorB"
+                cstlNm = CS_COLOR_B
             Else
-                cstlNm = IIf(m_Hakari(row).bEnabled, "ColorY", "ColorW")
+                cstlNm = IIf(m_Hakari(row).bEnabled, CS_COLOR_Y, CS_COLOR_W)
             End If
             cstlNm &= fGetInteger(lstHakari, row, 6).ToString()
 
@@ -612,9 +612,9 @@ Public Class Form_Hinsyu
             lstHakari.SetData(row, 8, m_Hakari(row).bTarget)
 
             If m_Hakari(row).bTarget Then
-                cstlNm = "ColorB"
+                cstlNm = CS_COLOR_B
             Else
-                cstlNm = IIf(m_Hakari(row).bEnabled, "ColorY", "ColorW")
+                cstlNm = IIf(m_Hakari(row).bEnabled, CS_COLOR_Y, CS_COLOR_W)
             End If
             cstlNm &= fGetInteger(lstHakari, row, 6).ToString()
 

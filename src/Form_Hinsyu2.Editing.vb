@@ -12,7 +12,7 @@ Partial Public Class Form_Hinsyu2
     Private Sub lstHakari_CellChanged(ByVal sender As Object, ByVal e As RowColEventArgs) Handles lstHakari1.CellChanged, lstHakari2.CellChanged, lstHakari3.CellChanged, lstHakari4.CellChanged, lstHakari5.CellChanged, lstHakari6.CellChanged, lstHakari7.CellChanged, lstHakari8.CellChanged, lstHakari9.CellChanged, lstHakari10.CellChanged, lstHakari11.CellChanged, lstHakari12.CellChanged, lstHakari13.CellChanged, lstHakari14.CellChanged, lstHakari15.CellChanged, lstHakari16.CellChanged, lstHakari17.CellChanged, lstHakari18.CellChanged, lstHakari19.CellChanged, lstHakari20.CellChanged, lstHakari21.CellChanged, lstHakari22.CellChanged, lstHakari23.CellChanged, lstHakari24.CellChanged, lstHakari25.CellChanged, lstHakari26.CellChanged, lstHakari27.CellChanged, lstHakari28.CellChanged, lstHakari29.CellChanged, lstHakari30.CellChanged
 
         Dim st As CellStyle
-        Dim Color As String
+        Dim cStyle As String
 
         ' Only a change in the point column triggers a restyle, because the style name is built
         ' from the point value.
@@ -23,14 +23,14 @@ Partial Public Class Form_Hinsyu2
             ' Selected (blue) takes priority over unsent (yellow), and unsent over plain (white).
             ' For example, an unsent row with point 2 gets style "ColorY2".
             If sender.GetData(e.Row, 6) Then
-                Color = "ColorB"
+                cStyle = CS_COLOR_B
             Else
-                Color = IIf(sender.GetData(e.Row, 7), "ColorY", "ColorW")
+                cStyle = IIf(sender.GetData(e.Row, 7), CS_COLOR_Y, CS_COLOR_W)
             End If
 
             ' Only the lower and upper cells are restyled here. The send and drop handlers restyle
             ' the whole row.
-            st = sender.Styles(Color & fGetInteger(sender, e.Row, 5).ToString)
+            st = sender.Styles(cStyle & fGetInteger(sender, e.Row, 5).ToString)
             sender.SetCellStyle(e.Row, 3, st)
             sender.SetCellStyle(e.Row, 4, st)
 
@@ -59,7 +59,7 @@ Partial Public Class Form_Hinsyu2
 
     Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdate.Click
 
-        Dim MNo As Integer
+        Dim iOrgMNo As Integer
         Dim iRow As Integer = lstMaster.Row
 
         If iRow < 0 Then Return
@@ -74,14 +74,14 @@ Partial Public Class Form_Hinsyu2
         tpMst.iPoint = lstMaster.GetData(iRow, 4)
 
         ' Keeps the product number from before editing, since the dialog may change tpMst.iMNo.
-        MNo = tpMst.iMNo
+        iOrgMNo = tpMst.iMNo
         Form_HinsyuMaster.m_Mode = EN_MODE.Update
         Form_HinsyuMaster.ShowDialog()
 
         ' OKが押されたら
         If bpMstResult Then
 
-            sSetStatusForUpdate(tpMst, MNo)
+            sSetStatusForUpdate(tpMst, iOrgMNo)
 
             lstMaster.SetData(iRow, 0, tpMst.iMNo)
             lstMaster.SetData(iRow, 1, tpMst.cName)
@@ -135,7 +135,7 @@ Partial Public Class Form_Hinsyu2
         Dim bSend As Boolean = False
         Dim stCell As CellRange
         Dim nResult As Integer
-        Dim tpHeader As T_Master
+        Dim tMst As T_Master
 
         ' A negative value means no tab page is selected. Adding 1 gives the scale number.
         Dim HakariNo As Integer = tpManager.GetTabPageNumber(tcHakari.SelectedIndex)
@@ -167,15 +167,15 @@ Partial Public Class Form_Hinsyu2
 
             If lstHakari(HakariNo).GetData(i, 6) = False Then Continue For
 
-            tpHeader.iMNo = lstHakari(HakariNo).GetData(i, 1)
-            tpHeader.cName = lstHakari(HakariNo).GetData(i, 2)
-            tpHeader.sLower = lstHakari(HakariNo).GetData(i, 3)
-            tpHeader.sUpper = lstHakari(HakariNo).GetData(i, 4)
-            tpHeader.iPoint = lstHakari(HakariNo).GetData(i, 5)
+            tMst.iMNo = lstHakari(HakariNo).GetData(i, 1)
+            tMst.cName = lstHakari(HakariNo).GetData(i, 2)
+            tMst.sLower = lstHakari(HakariNo).GetData(i, 3)
+            tMst.sUpper = lstHakari(HakariNo).GetData(i, 4)
+            tMst.iPoint = lstHakari(HakariNo).GetData(i, 5)
 
             ' 0 means success. -1 means timeout, 1 means CAN received, and any other value is
             ' reported as EOT received.
-            nResult = pfSendSetting(HakariNo, i, tpHeader)
+            nResult = pfSendSetting(HakariNo, i, tMst)
 
             If nResult <> 0 Then
 
@@ -186,18 +186,18 @@ Partial Public Class Form_Hinsyu2
                 ' send retries them.
                 Exit For
             Else
-                If Not pfUpdateHakariSettings(True, HakariNo, i, tpHeader.iMNo) Then
+                If Not pfUpdateHakariSettings(True, HakariNo, i, tMst.iMNo) Then
                     sMsg = "はかり別設定情報の更新に失敗しました。"
                     Exit For
                 End If
 
                 ' The in-memory copy is updated only once the slot is both sent and stored.
-                tpHinsyuMemory(HakariNo).tHinban(i) = tpHeader
+                tpHinsyuMemory(HakariNo).tHinban(i) = tMst
                 ' Clears both the selected and unsent flags and repaints the whole row white.
                 lstHakari(HakariNo).SetData(i, 6, False)
                 lstHakari(HakariNo).SetData(i, 7, False)
                 stCell = lstHakari(HakariNo).GetCellRange(i, 1, i, lstHakari(HakariNo).Cols.Count - 1)
-                stCell.Style = lstHakari(HakariNo).Styles("ColorW" & tpHeader.iPoint.ToString)
+                stCell.Style = lstHakari(HakariNo).Styles(CS_COLOR_W & tMst.iPoint.ToString)
 
             End If
         Next
@@ -219,7 +219,7 @@ Partial Public Class Form_Hinsyu2
         Dim bSend As Boolean = False
         Dim stCell As CellRange
         Dim nResult As Integer
-        Dim tpHeader As T_Master
+        Dim tMst As T_Master
 
         Dim HakariNo As Integer = tpManager.GetTabPageNumber(tcHakari.SelectedIndex)
         If HakariNo < 0 Then
@@ -234,7 +234,7 @@ Partial Public Class Form_Hinsyu2
             If IsNothing(lstHakari(HakariNo).GetData(i, 1)) = False Then
                 lstHakari(HakariNo).SetData(i, 6, True)
                 stCell = lstHakari(HakariNo).GetCellRange(i, 1, i, lstHakari(HakariNo).Cols.Count - 1)
-                stCell.Style = lstHakari(HakariNo).Styles("ColorB" & lstHakari(HakariNo).GetData(i, 5).ToString)
+                stCell.Style = lstHakari(HakariNo).Styles(CS_COLOR_B & lstHakari(HakariNo).GetData(i, 5).ToString)
                 bSend = True
             End If
         Next
@@ -256,13 +256,13 @@ Partial Public Class Form_Hinsyu2
 
             If lstHakari(HakariNo).GetData(i, 6) = False Then Continue For
 
-            tpHeader.iMNo = lstHakari(HakariNo).GetData(i, 1)
-            tpHeader.cName = lstHakari(HakariNo).GetData(i, 2)
-            tpHeader.sLower = lstHakari(HakariNo).GetData(i, 3)
-            tpHeader.sUpper = lstHakari(HakariNo).GetData(i, 4)
-            tpHeader.iPoint = lstHakari(HakariNo).GetData(i, 5)
+            tMst.iMNo = lstHakari(HakariNo).GetData(i, 1)
+            tMst.cName = lstHakari(HakariNo).GetData(i, 2)
+            tMst.sLower = lstHakari(HakariNo).GetData(i, 3)
+            tMst.sUpper = lstHakari(HakariNo).GetData(i, 4)
+            tMst.iPoint = lstHakari(HakariNo).GetData(i, 5)
 
-            nResult = pfSendSetting(HakariNo, i, tpHeader)
+            nResult = pfSendSetting(HakariNo, i, tMst)
 
             If nResult <> 0 Then
 
@@ -271,16 +271,16 @@ Partial Public Class Form_Hinsyu2
                 MsgBox(sMsg, vbCritical)
                 Exit For
             Else
-                If Not pfUpdateHakariSettings(True, HakariNo, i, tpHeader.iMNo) Then
+                If Not pfUpdateHakariSettings(True, HakariNo, i, tMst.iMNo) Then
                     sMsg = "はかり別設定情報の更新に失敗しました。"
                     Exit For
                 End If
 
-                tpHinsyuMemory(HakariNo).tHinban(i) = tpHeader
+                tpHinsyuMemory(HakariNo).tHinban(i) = tMst
                 lstHakari(HakariNo).SetData(i, 6, False)
                 lstHakari(HakariNo).SetData(i, 7, False)
                 stCell = lstHakari(HakariNo).GetCellRange(i, 1, i, lstHakari(HakariNo).Cols.Count - 1)
-                stCell.Style = lstHakari(HakariNo).Styles("ColorW" & tpHeader.iPoint.ToString)
+                stCell.Style = lstHakari(HakariNo).Styles(CS_COLOR_W & tMst.iPoint.ToString)
 
             End If
         Next
@@ -303,9 +303,9 @@ Partial Public Class Form_Hinsyu2
     Private Sub lstMaster_MouseDown(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.BeforeMouseDownEventArgs) Handles lstMaster.BeforeMouseDown
 
         Dim ht As HitTestInfo
-        Dim List As C1FlexGrid = DirectCast(sender, C1FlexGrid)
+        Dim lstGrid As C1FlexGrid = DirectCast(sender, C1FlexGrid)
 
-        ht = List.HitTest(e.X, e.Y)
+        ht = lstGrid.HitTest(e.X, e.Y)
 
         ' Only a left-button press starts a drag or opens the editor.
         If e.Button <> System.Windows.Forms.MouseButtons.Left Then Exit Sub
@@ -317,11 +317,11 @@ Partial Public Class Form_Hinsyu2
             Case 1                      ' 単クリックなら
                 m_DragNo = ht.Row       ' ドラッグする行を保持
 
-                ' Selects the whole row so that List.Clip carries all five master columns.
-                List.Select(m_DragNo, 0, m_DragNo, List.Cols.Count - 1, False)
+                ' Selects the whole row so that lstGrid.Clip carries all five master columns.
+                lstGrid.Select(m_DragNo, 0, m_DragNo, lstGrid.Cols.Count - 1, False)
 
                 ' The Clip text is tab-separated, with master columns 0 to 4 in order.
-                Dim effect As DragDropEffects = List.DoDragDrop(List.Clip, DragDropEffects.Move)
+                lstGrid.DoDragDrop(lstGrid.Clip, DragDropEffects.Move)
             Case 2
                 ' A double click opens the selected record for editing.
                 btnUpdate_Click(sender, e)
@@ -338,33 +338,33 @@ Partial Public Class Form_Hinsyu2
 
     Private Sub lstHakari_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lstHakari1.DragDrop, lstHakari2.DragDrop, lstHakari3.DragDrop, lstHakari4.DragDrop, lstHakari5.DragDrop, lstHakari6.DragDrop, lstHakari7.DragDrop, lstHakari8.DragDrop, lstHakari9.DragDrop, lstHakari10.DragDrop, lstHakari11.DragDrop, lstHakari12.DragDrop, lstHakari13.DragDrop, lstHakari14.DragDrop, lstHakari15.DragDrop, lstHakari16.DragDrop, lstHakari17.DragDrop, lstHakari18.DragDrop, lstHakari19.DragDrop, lstHakari20.DragDrop, lstHakari21.DragDrop, lstHakari22.DragDrop, lstHakari23.DragDrop, lstHakari24.DragDrop, lstHakari25.DragDrop, lstHakari26.DragDrop, lstHakari27.DragDrop, lstHakari28.DragDrop, lstHakari29.DragDrop, lstHakari30.DragDrop
 
-        Dim Color As String
+        Dim cStyle As String
         Dim st As CellRange
         Dim Row As Integer
 
-        Dim List As C1FlexGrid = DirectCast(sender, C1FlexGrid)
+        Dim lstGrid As C1FlexGrid = DirectCast(sender, C1FlexGrid)
 
         Dim htl As HitTestInfo
         ' Drag coordinates are in screen space and must be converted before the hit test.
-        htl = List.HitTest(List.PointToClient(New Point(e.X, e.Y)).X, List.PointToClient(New Point(e.X, e.Y)).Y)
+        htl = lstGrid.HitTest(lstGrid.PointToClient(New Point(e.X, e.Y)).X, lstGrid.PointToClient(New Point(e.X, e.Y)).Y)
 
         Row = htl.Row                                                      ' ドラッグ行
         ' Row 0 is the header, and -1 means the drop was below the last row.
         If Row <= 0 Then Exit Sub
         ' Selection starts at column 1, so master columns 0 to 4 are pasted into slot columns 1 to
         ' 5.
-        List.Select(Row, 1, Row, List.Cols.Count - 1, False)
+        lstGrid.Select(Row, 1, Row, lstGrid.Cols.Count - 1, False)
 
-        List.Clip = CType(e.Data.GetData(GetType(String)), String)
+        lstGrid.Clip = CType(e.Data.GetData(GetType(String)), String)
 
         '       強制的にチェックを入れる
-        List.SetData(Row, 6, True)
-        List.SetData(Row, 7, True)
+        lstGrid.SetData(Row, 6, True)
+        lstGrid.SetData(Row, 7, True)
 
         ' An empty point cell yields style suffix 0.
-        Color = "ColorB" & fGetInteger(sender, Row, 5).ToString
+        cStyle = CS_COLOR_B & fGetInteger(sender, Row, 5).ToString
         st = sender.GetCellRange(Row, 1, Row, sender.Cols.Count - 1)
-        st.Style = sender.Styles(Color)
+        st.Style = sender.Styles(cStyle)
 
     End Sub
 

@@ -29,7 +29,7 @@ Partial Public Class Form_Hinsyu2
         For i = 0 To 5
             ' The suffix of each style name is its decimal count, used as the "F" format, e.g.
             ' ColorW2 shows 1.50.
-            cs = lstMaster.Styles.Add("ColorW" & i.ToString)
+            cs = lstMaster.Styles.Add(CS_COLOR_W & i.ToString)
             With cs
                 .BackColor = Color.White
                 .Format = "F" & i.ToString
@@ -40,7 +40,7 @@ Partial Public Class Form_Hinsyu2
         pfGetMaster(lstMaster)
 
         m_SortCol = 0
-        m_SortDir = 1
+        m_SortDir = SortFlags.Ascending
 
         lstMaster.Sort(m_SortDir, m_SortCol)
 
@@ -51,20 +51,20 @@ Partial Public Class Form_Hinsyu2
 
             '########## 選択行の背景色を元に戻す ##########
             For j As Integer = 0 To 5
-                cs = lstHakari(i).Styles.Add("ColorW" & j.ToString)
+                cs = lstHakari(i).Styles.Add(CS_COLOR_W & j.ToString)
                 With cs
                     .BackColor = Color.White
                     .Format = "F" & j.ToString
                 End With
 
-                cs = lstHakari(i).Styles.Add("ColorY" & j.ToString)
+                cs = lstHakari(i).Styles.Add(CS_COLOR_Y & j.ToString)
                 With cs
                     .BackColor = Color.Yellow
                     .Font = New Font(.Font.Name, .Font.Size, FontStyle.Bold Or FontStyle.Italic)
                     .Format = "F" & j.ToString
                 End With
 
-                cs = lstHakari(i).Styles.Add("ColorB" & j.ToString)
+                cs = lstHakari(i).Styles.Add(CS_COLOR_B & j.ToString)
                 With cs
                     .BackColor = Color.Blue
                     .Font = New Font(.Font.Name, .Font.Size, FontStyle.Bold Or FontStyle.Italic)
@@ -76,12 +76,12 @@ Partial Public Class Form_Hinsyu2
             lbHakari(i).Text = fGetHakariInfomation(i)
 
             '########## 行ヘッダーに数字を設定 ##########
-            Dim sRow As Integer
+            Dim iRow As Integer
             With lstHakari(i)
                 ' Starts at 1 because row 0 is the header. Row numbers match slot indexes.
-                For sRow = 1 To .Rows.Count - 1
-                    .SetData(sRow, 0, sRow.ToString)
-                Next sRow
+                For iRow = 1 To .Rows.Count - 1
+                    .SetData(iRow, 0, iRow.ToString)
+                Next iRow
             End With
 
             '########## はかり別機種スタイルに、読み込まれた機種を設定 ##########
@@ -128,7 +128,7 @@ Partial Public Class Form_Hinsyu2
 
         ' Only scales with 通信方式 2 show capacity, division and mode. Any other scale shows just its
         ' name.
-        If はかり情報(iHakari).通信方式 = 2 Then
+        If はかり情報(iHakari).通信方式 = 通信方式.ZBee Then
             fGetHakariInfomation = fGetHakariInfomation & "（ひょう量："
             fGetHakariInfomation = fGetHakariInfomation _
                 & はかり情報(iHakari).sCapacity.ToString(sFormatStr)
@@ -153,7 +153,7 @@ Partial Public Class Form_Hinsyu2
         Dim cs As CellStyle
         ' Only ColorW0 to ColorW5 are created in Load, so the decimals in column 4 must lie in 0
         ' to 5.
-        cs = lstMaster.Styles("ColorW" & fGetInteger(lstMaster, e.Row, 4).ToString)
+        cs = lstMaster.Styles(CS_COLOR_W & fGetInteger(lstMaster, e.Row, 4).ToString)
         lstMaster.SetCellStyle(e.Row, 2, cs)
         lstMaster.SetCellStyle(e.Row, 3, cs)
     End Sub
@@ -216,7 +216,7 @@ Partial Public Class Form_Hinsyu2
     ''' <summary>
     ''' One handler serves all thirty grids, so sender is whichever grid has focus.
     ''' </summary>
-    Private Sub lstHakari1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lstHakari2.KeyDown, lstHakari3.KeyDown, lstHakari4.KeyDown, lstHakari5.KeyDown, lstHakari6.KeyDown, lstHakari7.KeyDown, lstHakari9.KeyDown, lstHakari8.KeyDown, lstHakari10.KeyDown, lstHakari11.KeyDown, lstHakari12.KeyDown, lstHakari13.KeyDown, lstHakari14.KeyDown, lstHakari15.KeyDown, lstHakari16.KeyDown, lstHakari17.KeyDown, lstHakari18.KeyDown, lstHakari20.KeyDown, lstHakari19.KeyDown, lstHakari21.KeyDown, lstHakari22.KeyDown, lstHakari23.KeyDown, lstHakari24.KeyDown, lstHakari25.KeyDown, lstHakari26.KeyDown, lstHakari27.KeyDown, lstHakari28.KeyDown, lstHakari29.KeyDown, lstHakari30.KeyDown, lstHakari1.KeyDown
+    Private Sub lstHakari_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lstHakari2.KeyDown, lstHakari3.KeyDown, lstHakari4.KeyDown, lstHakari5.KeyDown, lstHakari6.KeyDown, lstHakari7.KeyDown, lstHakari9.KeyDown, lstHakari8.KeyDown, lstHakari10.KeyDown, lstHakari11.KeyDown, lstHakari12.KeyDown, lstHakari13.KeyDown, lstHakari14.KeyDown, lstHakari15.KeyDown, lstHakari16.KeyDown, lstHakari17.KeyDown, lstHakari18.KeyDown, lstHakari20.KeyDown, lstHakari19.KeyDown, lstHakari21.KeyDown, lstHakari22.KeyDown, lstHakari23.KeyDown, lstHakari24.KeyDown, lstHakari25.KeyDown, lstHakari26.KeyDown, lstHakari27.KeyDown, lstHakari28.KeyDown, lstHakari29.KeyDown, lstHakari30.KeyDown, lstHakari1.KeyDown
         Const FLEX_COL_ACTIVATION As Integer = 6
         Const FLEX_COL_NULL_ACTIVATION As Integer = 7
 
@@ -251,7 +251,7 @@ Partial Public Class Form_Hinsyu2
             sender.SetData(iRow, FLEX_COL_NULL_ACTIVATION, False)
 
             ' The style suffix comes from the restored decimals in column 5.
-            sender.GetCellRange(iRow, 1, iRow, sender.Cols.Count - 1).Style = sender.Styles("ColorW" & fGetInteger(sender, iRow, 5).ToString)
+            sender.GetCellRange(iRow, 1, iRow, sender.Cols.Count - 1).Style = sender.Styles(CS_COLOR_W & fGetInteger(sender, iRow, 5).ToString)
         End If
     End Sub
 
@@ -282,11 +282,11 @@ Partial Public Class Form_Hinsyu2
         ' row becoming active gets ColorB. A row becoming inactive gets ColorY when column 7 is
         ' set, otherwise ColorW.
         If bActivation Then
-            sKey = IIf(CBool(sender.GetData(iRow, 7)), "ColorY", "ColorW")
+            sKey = IIf(CBool(sender.GetData(iRow, 7)), CS_COLOR_Y, CS_COLOR_W)
         Else
-            sKey = "ColorB"
+            sKey = CS_COLOR_B
         End If
-        sKey = sKey & fGetInteger(CType(sender, C1.Win.C1FlexGrid.C1FlexGrid), iRow, 5).ToString
+        sKey = sKey & fGetInteger(lstGrid, iRow, 5).ToString
 
         sender.GetCellRange(iRow, 1, iRow, sender.Cols.Count - 1).Style = sender.Styles(sKey)
 

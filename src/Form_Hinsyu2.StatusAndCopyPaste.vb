@@ -59,9 +59,9 @@ Partial Public Class Form_Hinsyu2
 
                 ' A target row takes the blue style even when it is also unsent.
                 If m_Hakari(i).tHinban(j).bTarget = True Then
-                    cStyle = "ColorB"
+                    cStyle = CS_COLOR_B
                 Else
-                    cStyle = CStr(IIf(m_Hakari(i).tHinban(j).bUnsent = True, "ColorY", "ColorW"))
+                    cStyle = CStr(IIf(m_Hakari(i).tHinban(j).bUnsent = True, CS_COLOR_Y, CS_COLOR_W))
                 End If
                 ' The style name is the colour plus the point in column 5. For example, an unsent
                 ' row with point 2 uses "ColorY2". That style must exist in the grid.
@@ -105,9 +105,9 @@ Partial Public Class Form_Hinsyu2
                 lstHakari(i).SetData(j, 7, m_Hakari(i).tHinban(j).bUnsent)
 
                 If m_Hakari(i).tHinban(j).bTarget = True Then
-                    cStyle = "ColorB"
+                    cStyle = CS_COLOR_B
                 Else
-                    cStyle = CStr(IIf(m_Hakari(i).tHinban(j).bUnsent = True, "ColorY", "ColorW"))
+                    cStyle = CStr(IIf(m_Hakari(i).tHinban(j).bUnsent = True, CS_COLOR_Y, CS_COLOR_W))
                 End If
                 cStyle &= fGetInteger(lstHakari(i), j, 5).ToString
                 Dim range As C1.Win.C1FlexGrid.CellRange = lstHakari(i).GetCellRange(j, 1, j, lstHakari(i).Cols.Count - 1)
@@ -146,22 +146,22 @@ Partial Public Class Form_Hinsyu2
         Dim msg As String
         Dim style As String
         Dim i As Integer
-        Dim iNo As Integer
-        iNo = tpManager.GetHakariNo()
-        If iNo < 0 Then
+        Dim iHakariNo As Integer
+        iHakariNo = tpManager.GetHakariNo()
+        If iHakariNo < 0 Then
             Exit Sub
         Else
             bCopy = True
             ' The two scales must match in all four fields. Otherwise the paste is refused before
             ' any row changes.
-            If はかり情報(iNo).iMultiFunction <> はかり情報(m_CopyNo).iMultiFunction Then bCopy = False
-            If はかり情報(iNo).sCapacity <> はかり情報(m_CopyNo).sCapacity Then bCopy = False
-            If はかり情報(iNo).sScale <> はかり情報(m_CopyNo).sScale Then bCopy = False
-            If はかり情報(iNo).iPoint <> はかり情報(m_CopyNo).iPoint Then bCopy = False
+            If はかり情報(iHakariNo).iMultiFunction <> はかり情報(m_CopyNo).iMultiFunction Then bCopy = False
+            If はかり情報(iHakariNo).sCapacity <> はかり情報(m_CopyNo).sCapacity Then bCopy = False
+            If はかり情報(iHakariNo).sScale <> はかり情報(m_CopyNo).sScale Then bCopy = False
+            If はかり情報(iHakariNo).iPoint <> はかり情報(m_CopyNo).iPoint Then bCopy = False
             If bCopy = True Then
                 ' Scale numbers are shown in full-width digits.
                 msg = "はかり" & StrConv(CStr(m_CopyNo), VbStrConv.Wide) & "の品種設定を"
-                msg = msg & "はかり" & StrConv(CStr(iNo), VbStrConv.Wide) & "にコピーします。" & vbCrLf
+                msg = msg & "はかり" & StrConv(CStr(iHakariNo), VbStrConv.Wide) & "にコピーします。" & vbCrLf
                 msg = msg & "よろしいですか？"
                 If MsgBox(msg, MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.No Then Exit Sub
             Else
@@ -171,21 +171,21 @@ Partial Public Class Form_Hinsyu2
             End If
 
             For i = 1 To 99 Step 1
-                lstHakari(iNo).Clear(C1.Win.C1FlexGrid.ClearFlags.Content, lstHakari(iNo).GetCellRange(i, 1, i, 7))
+                lstHakari(iHakariNo).Clear(C1.Win.C1FlexGrid.ClearFlags.Content, lstHakari(iHakariNo).GetCellRange(i, 1, i, 7))
                 If m_CopyMst(i).iMNo >= 0 Then
-                    lstHakari(iNo).SetData(i, 1, m_CopyMst(i).iMNo)
-                    lstHakari(iNo).SetData(i, 2, m_CopyMst(i).cName)
-                    lstHakari(iNo).SetData(i, 3, m_CopyMst(i).sLower)
-                    lstHakari(iNo).SetData(i, 4, m_CopyMst(i).sUpper)
-                    lstHakari(iNo).SetData(i, 5, m_CopyMst(i).iPoint)
+                    lstHakari(iHakariNo).SetData(i, 1, m_CopyMst(i).iMNo)
+                    lstHakari(iHakariNo).SetData(i, 2, m_CopyMst(i).cName)
+                    lstHakari(iHakariNo).SetData(i, 3, m_CopyMst(i).sLower)
+                    lstHakari(iHakariNo).SetData(i, 4, m_CopyMst(i).sUpper)
+                    lstHakari(iHakariNo).SetData(i, 5, m_CopyMst(i).iPoint)
                     ' Pasted rows are marked unsent and not targeted, so they use the yellow
                     ' style.
-                    lstHakari(iNo).SetData(i, 6, False)
-                    lstHakari(iNo).SetData(i, 7, True)
+                    lstHakari(iHakariNo).SetData(i, 6, False)
+                    lstHakari(iHakariNo).SetData(i, 7, True)
 
-                    style = "ColorY" & fGetInteger(lstHakari(iNo), i, 5).ToString
-                    Dim range As C1.Win.C1FlexGrid.CellRange = lstHakari(iNo).GetCellRange(i, 1, i, lstHakari(iNo).Cols.Count - 1)
-                    range.Style = lstHakari(iNo).Styles(style)
+                    style = CS_COLOR_Y & fGetInteger(lstHakari(iHakariNo), i, 5).ToString
+                    Dim range As C1.Win.C1FlexGrid.CellRange = lstHakari(iHakariNo).GetCellRange(i, 1, i, lstHakari(iHakariNo).Cols.Count - 1)
+                    range.Style = lstHakari(iHakariNo).Styles(style)
                 End If
             Next i
         End If
