@@ -52,7 +52,7 @@ Friend Class Bluetooth通信設定
         'ソート
         Dim loop1 As Integer
         Dim idlist1, idlist2 As Short
-        Dim max, min As String
+        Dim lowerPort, higherPort As String
         ' AddItem above puts the returned port at row 1. The rest is already ascending, so one
         ' pass of neighbour swaps carries it down to its place: 7,3,5,9 becomes 3,5,7,9.
         For loop1 = 1 To VSFG空き.Rows.Count - 2
@@ -60,10 +60,10 @@ Friend Class Bluetooth通信設定
             idlist1 = CShort(VSFG空き.Item(loop1, 0).ToString.Substring(3, VSFG空き.Item(loop1, 0).ToString.Length - 3))
             idlist2 = CShort(VSFG空き.Item(loop1 + 1, 0).ToString.Substring(3, VSFG空き.Item(loop1 + 1, 0).ToString.Length - 3))
             If idlist1 > idlist2 Then
-                max = "COM" & CStr(idlist2)
-                min = "COM" & CStr(idlist1)
-                VSFG空き.Item(loop1, 0) = max
-                VSFG空き.Item(loop1 + 1, 0) = min
+                lowerPort = "COM" & CStr(idlist2)
+                higherPort = "COM" & CStr(idlist1)
+                VSFG空き.Item(loop1, 0) = lowerPort
+                VSFG空き.Item(loop1 + 1, 0) = higherPort
             End If
         Next
 
@@ -100,11 +100,11 @@ Friend Class Bluetooth通信設定
 
         ドラッグ番号 = CShort(R)
         myGrid.Select(R, 0, R, myGrid.Cols.Count - 1, False)
-        Dim d = myGrid.DoDragDrop(myGrid.Clip, DragDropEffects.Move)
+        myGrid.DoDragDrop(myGrid.Clip, DragDropEffects.Move)
 
     End Sub
 
-    Private Sub fg_DragOver(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles VSFG.DragOver
+    Private Sub VSFG_DragOver(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles VSFG.DragOver
         e.Effect = DragDropEffects.Move
     End Sub
 
@@ -124,14 +124,14 @@ Friend Class Bluetooth通信設定
             myGrid.Select(R, 2, R, myGrid.Cols.Count - 1, False)
             myGrid.Clip = e.Data.GetData(GetType(String))
             ' The default name comes from the slot number, e.g. slot 5 gives "登録はかり5".
-            VSFG.Item(R, 1) = "登録はかり" & (VSFG.Item(R, 0)).ToString
+            VSFG.Item(R, 1) = 登録はかり名称 & (VSFG.Item(R, 0)).ToString
 
             'はかり名称
             はかり情報ワーク(R).はかり名称 = VSFG.Item(R, 1)
             'ポート(または、アドレス)
             はかり情報ワーク(R).ポートORアドレス = (VSFG.Item(R, 2)).ToString.Substring(3)
             '通信方式
-            はかり情報ワーク(R).通信方式 = 1
+            はかり情報ワーク(R).通信方式 = 通信方式.Serial
             'マルチファンクション(0:通常,1:速度)
             はかり情報ワーク(R).iMultiFunction = 0
             'はかり容量
@@ -160,13 +160,13 @@ Friend Class Bluetooth通信設定
         ' the first zero.
         Dim idtable(4096) As Integer
         Dim idstring As String
-        Dim str() As String
+        Dim portNames() As String
 
         Call はかり情報ワーククリア()
         Call はかり情報ワーク設定()
 
         'BTLIST初期化
-        str = IO.Ports.SerialPort.GetPortNames()
+        portNames = IO.Ports.SerialPort.GetPortNames()
 
         'シリアルポートIDの取得
         For loop1 = 1 To 4096
@@ -175,7 +175,7 @@ Friend Class Bluetooth通信設定
 
         loop1 = 1
 
-        For Each port As String In str
+        For Each port As String In portNames
             ' Keeps only the digits after the first three characters, e.g. "COM12" gives "12".
             ' Names with no digits are left out.
             idstring = System.Text.RegularExpressions.Regex.Replace(port.ToString.Substring(3), "[^0-9]", "")
@@ -238,7 +238,7 @@ Friend Class Bluetooth通信設定
 
 	End Sub
     
-    Private Sub リスト_AfterEdit(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs) Handles VSFG.AfterEdit
+    Private Sub VSFG_AfterEdit(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs) Handles VSFG.AfterEdit
         Dim row, col As Short
 
         row = CShort(VSFG.Row)

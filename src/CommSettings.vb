@@ -39,7 +39,7 @@ Public Class 通信設定
 
     Private Sub Bluetooth設定_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bluetooth設定.Click
 
-        Dim NEDFLG As String
+        Dim NEDFLG As Windows.Forms.DialogResult
         ' -----------------------------------------------------------------------------------------------
 
         BZ画面遷移FLG = True
@@ -47,7 +47,7 @@ Public Class 通信設定
             ' No is the default button, so pressing Enter leaves the changes unsaved before moving
             ' to the setup screen.
             NEDFLG = MessageBox.Show("設定値が変更されています。" & CR & "更新しますか？", "設定保存の確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
-            If NEDFLG = vbYes Then
+            If NEDFLG = Windows.Forms.DialogResult.Yes Then
                 Call はかり情報設定保存(False)
                 Call ポート設定ファイル書出(iniファイル名)
             End If
@@ -62,13 +62,13 @@ Public Class 通信設定
 
     Private Sub ZBee設定_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZBee設定.Click
 
-        Dim NEDFLG As String
+        Dim NEDFLG As Windows.Forms.DialogResult
         ' -----------------------------------------------------------------------------------------------
 
         BZ画面遷移FLG = True
         If はかり情報差分チェック() = False Then
             NEDFLG = MessageBox.Show("設定値が変更されています。" & CR & "更新しますか？", "設定保存の確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
-            If NEDFLG = vbYes Then
+            If NEDFLG = Windows.Forms.DialogResult.Yes Then
                 Call はかり情報設定保存(False)
                 Call ポート設定ファイル書出(iniファイル名)
             End If
@@ -141,7 +141,7 @@ Public Class 通信設定
 
         Dim はかり名称 As String
         Dim ポートORアドレス As String
-        Dim 通信方式 As String
+        Dim 通信方式 As Short
         Dim 小数点位置 As Short
         ' --------------------------------------------------------------------------------------------
         R1 = sr.r1
@@ -264,7 +264,7 @@ Public Class 通信設定
 
         Dim はかり名称 As String
         Dim ポートORアドレス As String
-        Dim 通信方式 As String
+        Dim 通信方式 As Short
         Dim 小数点位置 As Short
         ' --------------------------------------------------------------------------------------------
 

@@ -7,14 +7,14 @@ Public Class TabPageManager
 	Private Class TabPageInfo
 		Public m_TabPage As System.Windows.Forms.TabPage
 		Public m_Visible As Boolean
-		Public Sub New(ByVal page As System.Windows.Forms.TabPage, ByVal v As Boolean)
+		Public Sub New(ByVal page As System.Windows.Forms.TabPage, ByVal isVisible As Boolean)
 			m_TabPage = page
-			m_Visible = v
+			m_Visible = isVisible
 		End Sub
 	End Class
 
-	Public Sub New(ByVal crl As System.Windows.Forms.TabControl)
-		m_tabControl = crl
+	Public Sub New(ByVal tabControl As System.Windows.Forms.TabControl)
+		m_tabControl = tabControl
 		' Pages present now are captured once and all start visible; pages added to the control
 		' later are never tracked.
 		ReDim m_TabPageInfos(m_tabControl.TabPages.Count - 1)

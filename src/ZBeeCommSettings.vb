@@ -20,11 +20,11 @@ Public Class ZBee通信設定
 
         Select Case cFunctionName
             Case "定量計量"
-                fGetMultiFunctionIndex = 0
+                fGetMultiFunctionIndex = eMultiFunction.定量計量
             Case "チェッカ"
-                fGetMultiFunctionIndex = 1
+                fGetMultiFunctionIndex = eMultiFunction.チェッカ
             Case Else
-                fGetMultiFunctionIndex = 2
+                fGetMultiFunctionIndex = eMultiFunction.その他
         End Select
 
     End Function
@@ -32,9 +32,9 @@ Public Class ZBee通信設定
     Private Function fGetMultiFunctionName(ByVal iFunctionIndex As Integer) As String
 
         Select Case iFunctionIndex
-            Case 0
+            Case eMultiFunction.定量計量
                 fGetMultiFunctionName = "定量計量"
-            Case 1
+            Case eMultiFunction.チェッカ
                 fGetMultiFunctionName = "チェッカ"
             Case Else
                 fGetMultiFunctionName = "その他"
@@ -226,7 +226,7 @@ Public Class ZBee通信設定
         For i = 1 To 30
             ' Only entries with 通信方式 = 2 are listed. Each one is packed into the next free row,
             ' and its slot number is kept in column 0.
-            If はかり情報ワーク(i).通信方式 = 2 Then
+            If はかり情報ワーク(i).通信方式 = 通信方式.ZBee Then
                 リスト.Item(j, 0) = i
                 リスト.Item(j, 1) = はかり情報ワーク(i).はかり名称
                 リスト.Item(j, 2) = アドレス表示区切り(はかり情報ワーク(i).ポートORアドレス)
@@ -255,15 +255,13 @@ Public Class ZBee通信設定
 
         If Not ZBee通信確認Flg Then
 
-            Dim Returned_Port As String = ZBee用ポートCmb.Text
-
             ' Closes port 0 on 受信メイン's thread before reopening it on the selected number.
-            If hSerialPort(0).ToInt32 > 0 Then
-                受信メイン.Invoke(New DlgClosePort(AddressOf ClosePort), CShort(0))
+            If hSerialPort(ZBPortIndex).ToInt32 > 0 Then
+                受信メイン.Invoke(New DlgClosePort(AddressOf ClosePort), ZBPortIndex)
             End If
 
-            CommPortOpen(0, 2, ZBeeポート番号.ToString)
-            If hSerialPort(0).ToInt32 > 0 Then
+            CommPortOpen(ZBPortIndex, 通信方式.ZBee, ZBeeポート番号.ToString)
+            If hSerialPort(ZBPortIndex).ToInt32 > 0 Then
                 メッセージ.Text = "ZBeeはかり登録中．．．"
                 通信はかり検索Flg = True
             End If
@@ -274,11 +272,11 @@ Public Class ZBee通信設定
             選択はかり削除.Enabled = False
             通信はかり検索.Text = "はかり登録停止"
         Else
-            If hSerialPort(0).ToInt32 > 0 Then
+            If hSerialPort(ZBPortIndex).ToInt32 > 0 Then
 
                 ' Sends ESC "E" CR, stops resending, and waits 300 ms before the receive buffers
                 ' are cleared.
-                CommPortSend(0, ESC & "E" & CR)
+                CommPortSend(ZBPortIndex, ESC & "E" & CR)
                 受信メイン.TimerResend.Enabled = False
                 System.Threading.Thread.Sleep(300) '300ms
             End If
@@ -352,19 +350,17 @@ Public Class ZBee通信設定
             Exit Sub
         End If
 
-        Dim Returned_Port As String = ZBee用ポートCmb.Text
-
-        If hSerialPort(0).ToInt32 > 0 Then
-            受信メイン.Invoke(New DlgClosePort(AddressOf ClosePort), CShort(0))
+        If hSerialPort(ZBPortIndex).ToInt32 > 0 Then
+            受信メイン.Invoke(New DlgClosePort(AddressOf ClosePort), ZBPortIndex)
         End If
 
-        CommPortOpen(0, 2, ZBeeポート番号)
+        CommPortOpen(ZBPortIndex, 通信方式.ZBee, ZBeeポート番号)
 
-        If hSerialPort(0).ToInt32 > 0 Then
+        If hSerialPort(ZBPortIndex).ToInt32 > 0 Then
             メッセージ.Text = "ZBee通信確認中．．．"
             ' The reply is handled by ZBee接続情報更新メイン, which clears this flag and re-enables the
             ' buttons.
-            CommPortSend(0, ESC & 1 & CR)
+            CommPortSend(ZBPortIndex, ESC & 1 & CR)
             ZBee接続情報更新Flg = True
             通信はかり検索.Enabled = False
             選択はかり削除.Enabled = False
@@ -380,11 +376,11 @@ Public Class ZBee通信設定
     Public Sub ZBee接続情報更新メイン(ByVal 受信データ As String)
 
         'データの次位置をアドレス(16文字)+半角スペース(1文字)+アドレス(16文字)+半角スペース(1文字)+...
-        Dim str(30) As String
+        Dim 受信アドレス(30) As String
         Dim i, n As Integer
 
         For i = 1 To 30
-            str(i) = ""
+            受信アドレス(i) = ""
         Next
 
         受信データ = 受信データ.Substring(2)
@@ -396,7 +392,7 @@ Public Class ZBee通信設定
             ' (two addresses, each with its space, and CR) yields two addresses and stops at the third.
             If 17 * i > 受信データ.Length Then Exit For
 
-            str(i) = 受信データ.Substring(17 * (i - 1), 16)
+            受信アドレス(i) = 受信データ.Substring(17 * (i - 1), 16)
         Next
 
         ' Rows are packed from row 1, so the first empty slot cell marks the end of the list.
@@ -408,7 +404,7 @@ Public Class ZBee通信設定
 
             For n = 1 To 30
                 'アドレスが一致していればOK
-                If はかり情報ワーク(CType(リスト.Item(i, 0), Integer)).ポートORアドレス.ToUpper = str(n).ToUpper Then
+                If はかり情報ワーク(CType(リスト.Item(i, 0), Integer)).ポートORアドレス.ToUpper = 受信アドレス(n).ToUpper Then
                     リスト.Item(i, 3) = "OK"
                     Exit For
                 End If
@@ -438,8 +434,8 @@ Public Class ZBee通信設定
             ZBeeポート番号 = OrgZBport
         End If
 
-        If hSerialPort(0).ToInt32 > 0 Then
-            CommPortSend(0, ESC & "E" & CR)
+        If hSerialPort(ZBPortIndex).ToInt32 > 0 Then
+            CommPortSend(ZBPortIndex, ESC & "E" & CR)
             受信メイン.TimerResend.Enabled = False
         End If
 
