@@ -93,9 +93,9 @@ Namespace C1.Win.C1FlexGrid
 
         Private _colInfo, _styleInfo As String
         Private _hi As HighLightEnum, _focus As FocusRectEnum, _drop As DropModeEnum, _redraw As Boolean = True
-        Private _row As Integer = 1, _col As Integer, _r2 As Integer = 1, _c2 As Integer, _top As Integer = 1, _x As Integer
+        Private _row As Integer = 1, _col As Integer, _r2 As Integer = 1, _c2 As Integer, _top As Integer = 1, _scrollX As Integer
         Private _vs As VScrollBar, _hs As HScrollBar, _needV, _needH, _mouseSel As Boolean
-        Private _tb As EditBox, _cb As ComboBox, _ed As Control, _er, _ec As Integer
+        Private _tb As EditBox, _cb As ComboBox, _ed As Control, _editRow, _editCol As Integer
 
         Public Sub New()
             SetStyle(ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or
@@ -130,7 +130,7 @@ Namespace C1.Win.C1FlexGrid
                     If p.TryGetValue("Width", t) Then col.Width = CInt(t)
                     If p.TryGetValue("Visible", t) Then col.Visible = CBool(t)
                     If p.TryGetValue("AllowEditing", t) Then col.AllowEditing = CBool(t)
-                    If p.TryGetValue("DataType", t) Then col.DataType = TypeOf_(t)
+                    If p.TryGetValue("DataType", t) Then col.DataType = TypeNamed(t)
                     If p.TryGetValue("Style", t) Then ApplyStyle(col.Style, ParseLayout("s{" & t & "}")(0).Value)
                     If p.TryGetValue("StyleFixed", t) Then ApplyStyle(col.StyleFixed, ParseLayout("s{" & t & "}")(0).Value)
                 Next
@@ -151,7 +151,7 @@ Namespace C1.Win.C1FlexGrid
             End Set
         End Property
 
-        Private Shared Function TypeOf_(name As String) As Type
+        Private Shared Function TypeNamed(name As String) As Type
             Return Type.GetType(If(name.Contains("."), name, "System." & name))
         End Function
 
@@ -160,7 +160,7 @@ Namespace C1.Win.C1FlexGrid
             If p.TryGetValue("BackColor", t) Then st.BackColor = ColorOf(t)
             If p.TryGetValue("ForeColor", t) Then st.Fore = ColorOf(t)
             If p.TryGetValue("Format", t) Then st.Format = t
-            If p.TryGetValue("DataType", t) Then st.DataType = TypeOf_(t)
+            If p.TryGetValue("DataType", t) Then st.DataType = TypeNamed(t)
             If p.TryGetValue("TextAlign", t) Then st.Align = CInt([Enum].Parse(GetType(TextAlignEnum), t))
         End Sub
 
@@ -372,18 +372,18 @@ Namespace C1.Win.C1FlexGrid
             Rows.L.RemoveAt(index)
             Dim r = _row
             If r > index Then r -= 1
-            Dim fixedRow = Fix(r)
-            SetSel(fixedRow, _col, fixedRow, _col, False)
+            Dim newRow = ClampRow(r)
+            SetSel(newRow, _col, newRow, _col, False)
             Changed()
         End Sub
 
-        Friend Function Fix(r As Integer) As Integer
+        Friend Function ClampRow(r As Integer) As Integer
             If r < Rows.Count Then Return r
             Return If(Rows.Count > 1, Rows.Count - 1, -1)
         End Function
 
         Friend Sub RowsShrunk()
-            If _row >= Rows.Count OrElse _r2 >= Rows.Count Then SetSel(Fix(_row), _col, Fix(_row), _col, False)
+            If _row >= Rows.Count OrElse _r2 >= Rows.Count Then SetSel(ClampRow(_row), _col, ClampRow(_row), _col, False)
         End Sub
 
         Public Sub Sort(flags As SortFlags, col As Integer)
@@ -508,7 +508,7 @@ Namespace C1.Win.C1FlexGrid
         End Property
 
         Public Function HitTest(x As Integer, y As Integer) As HitTestInfo
-            Dim h = RowH(), r = -1, c = -1, xx = -_x
+            Dim h = RowH(), r = -1, c = -1, xx = -_scrollX
             If x >= 0 AndAlso y >= 0 AndAlso x < DataW() AndAlso y < DataH() Then
                 r = If(y < h, 0, _top + (y - h) \ h)
                 If r >= Rows.Count Then r = -1
@@ -574,7 +574,7 @@ Namespace C1.Win.C1FlexGrid
                 _tb.SelectAll()
                 _ed = _tb
             End If
-            _er = row : _ec = col
+            _editRow = row : _editCol = col
             _ed.Font = lk.Font
             _ed.Bounds = CellRect(row, col)
             _ed.Visible = True
@@ -586,11 +586,11 @@ Namespace C1.Win.C1FlexGrid
             If _ed Is Nothing Then Return
             Dim ed = _ed, ok As Boolean
             _ed = Nothing
-            Dim v = Conv(ed.Text, LookAt(_er, _ec).DType, ok)
+            Dim v = Conv(ed.Text, LookAt(_editRow, _editCol).DType, ok)
             ed.Visible = False
             If ok Then
-                SetData(_er, _ec, v)
-                RaiseEvent AfterEdit(Me, New RowColEventArgs(_er, _ec))
+                SetData(_editRow, _editCol, v)
+                RaiseEvent AfterEdit(Me, New RowColEventArgs(_editRow, _editCol))
             End If
             If ContainsFocus Then Focus()
         End Sub
@@ -751,7 +751,7 @@ Namespace C1.Win.C1FlexGrid
         End Function
 
         Private Function CellRect(r As Integer, c As Integer) As Rectangle
-            Return New Rectangle(ColLeft(c) - _x, If(r = 0, 0, (r - _top + 1) * RowH()), Cols(c).W, RowH())
+            Return New Rectangle(ColLeft(c) - _scrollX, If(r = 0, 0, (r - _top + 1) * RowH()), Cols(c).W, RowH())
         End Function
 
         Private Sub ShowCell(r As Integer, c As Integer)
@@ -761,8 +761,8 @@ Namespace C1.Win.C1FlexGrid
             End If
             If c >= 0 AndAlso c < Cols.Count Then
                 Dim l = ColLeft(c)
-                If l < _x Then _x = l
-                If l + Cols(c).W > _x + DataW() Then _x = Math.Max(0, l + Cols(c).W - DataW())
+                If l < _scrollX Then _scrollX = l
+                If l + Cols(c).W > _scrollX + DataW() Then _scrollX = Math.Max(0, l + Cols(c).W - DataW())
             End If
         End Sub
 
@@ -774,7 +774,7 @@ Namespace C1.Win.C1FlexGrid
                                                  If _vs.Value <> _top Then TopRow = _vs.Value
                                              End Sub
                 AddHandler _hs.ValueChanged, Sub()
-                                                 If _hs.Value <> _x Then _x = _hs.Value : Changed()
+                                                 If _hs.Value <> _scrollX Then _scrollX = _hs.Value : Changed()
                                              End Sub
                 Controls.Add(_vs)
                 Controls.Add(_hs)
@@ -787,7 +787,7 @@ Namespace C1.Win.C1FlexGrid
             Next
             Dim vis = VisRows()
             _top = Math.Max(1, Math.Min(_top, Rows.Count - vis))
-            _x = Math.Max(0, Math.Min(_x, tw - DataW()))
+            _scrollX = Math.Max(0, Math.Min(_scrollX, tw - DataW()))
             If _needV Then
                 _vs.SetBounds(cw - _vs.Width, 0, _vs.Width, DataH())
                 _vs.Minimum = 1
@@ -799,7 +799,7 @@ Namespace C1.Win.C1FlexGrid
                 _hs.SetBounds(0, ch - _hs.Height, DataW(), _hs.Height)
                 _hs.Maximum = Math.Max(0, tw - 1)
                 _hs.LargeChange = Math.Max(1, DataW())
-                _hs.Value = _x
+                _hs.Value = _scrollX
             End If
             _vs.Visible = _needV
             _hs.Visible = _needH
@@ -814,7 +814,7 @@ Namespace C1.Win.C1FlexGrid
             g.SetClip(New Rectangle(0, 0, DataW(), DataH()))
             Dim r = 0
             Do While r < Rows.Count
-                Dim y = If(r = 0, 0, (r - _top + 1) * h), x = -_x
+                Dim y = If(r = 0, 0, (r - _top + 1) * h), x = -_scrollX
                 If y > DataH() Then Exit Do
                 For c = 0 To Cols.Count - 1
                     If Not Cols(c).Visible Then Continue For

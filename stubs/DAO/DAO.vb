@@ -39,7 +39,7 @@ Namespace DAO
             Return """" & name.Replace("""", """""") & """"
         End Function
         Friend Function Decl(ByVal t As Short) As String
-            Return "DAO" & t & If(t = 10, "_TEXT", If(t >= 6 AndAlso t <= 8, "_REAL", "_INT"))
+            Return "DAO" & t & If(t = DataTypeEnum.dbText, "_TEXT", If(t >= DataTypeEnum.dbSingle AndAlso t <= DataTypeEnum.dbDate, "_REAL", "_INT"))
         End Function
         Friend Function Code(ByVal decl As String) As Short
             Return If(decl IsNot Nothing AndAlso decl.StartsWith("DAO"), CShort(Val(decl.Substring(3))), 0S)
@@ -48,13 +48,13 @@ Namespace DAO
         Friend Function ToDao(ByVal v As Object, ByVal t As Short) As Object
             If v Is Nothing OrElse IsDBNull(v) Then Return DBNull.Value
             Select Case t
-                Case 1 : Return CBool(v)
-                Case 3 : Return CShort(v)
-                Case 4 : Return CInt(v)
-                Case 6 : Return CSng(v)
-                Case 7 : Return CDbl(v)
-                Case 8 : Return If(TypeOf v Is Date OrElse TypeOf v Is String, CDate(v), Date.FromOADate(CDbl(v)))
-                Case 10 : Return CStr(v)
+                Case DataTypeEnum.dbBoolean : Return CBool(v)
+                Case DataTypeEnum.dbInteger : Return CShort(v)
+                Case DataTypeEnum.dbLong : Return CInt(v)
+                Case DataTypeEnum.dbSingle : Return CSng(v)
+                Case DataTypeEnum.dbDouble : Return CDbl(v)
+                Case DataTypeEnum.dbDate : Return If(TypeOf v Is Date OrElse TypeOf v Is String, CDate(v), Date.FromOADate(CDbl(v)))
+                Case DataTypeEnum.dbText : Return CStr(v)
             End Select
             If TypeOf v Is Long AndAlso Math.Abs(CLng(v)) <= Integer.MaxValue Then Return CInt(v)
             Return v
@@ -258,7 +258,7 @@ Namespace DAO
                 Return New Fields(Me, Nothing)
             End Get
         End Property
-        Public Function CreateField(Optional ByVal Name As Object = "", Optional ByVal [Type] As Object = 10) As Field
+        Public Function CreateField(Optional ByVal Name As Object = "", Optional ByVal [Type] As Object = DataTypeEnum.dbText) As Field
             Return New Field(CStr(Name), CShort([Type]), Nothing, 0)
         End Function
         Friend Function List() As List(Of Field)
@@ -356,7 +356,7 @@ Namespace DAO
                     If Names.Count = 0 Then
                         For i = o To r.FieldCount - 1
                             Names.Add(r.GetName(i))
-                            Types.Add(If(Sql.Dates.Contains(i - o), 8S, Code(r.GetDataTypeName(i))))
+                            Types.Add(If(Sql.Dates.Contains(i - o), CShort(DataTypeEnum.dbDate), Code(r.GetDataTypeName(i))))
                         Next
                     End If
                     While r.Read()

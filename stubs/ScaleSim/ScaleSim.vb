@@ -195,7 +195,7 @@ Module ScaleSim
                             Dim data As String = got.Substring(20, i - 19)
                             If reply = ACK Then
                                 If got.Substring(19, 1) = SOH And got.Substring(i + 2, 1) = CR And Bcc(data) = AscW(got(i + 1)) Then
-                                    Console.WriteLine(addr.ToUpper & " " & data.Substring(data.IndexOf(STX) + 1).TrimEnd(ChrW(3), ","c))
+                                    Console.WriteLine(addr.ToUpper & " " & data.Substring(data.IndexOf(STX) + 1).TrimEnd(CChar(ETX), ","c))
                                 Else
                                     reply = NAK
                                 End If
