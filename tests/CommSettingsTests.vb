@@ -10,13 +10,13 @@ Imports DRAVEVIA.Module1
 Public Class CommSettingsTests
     Implements IDisposable
     Private ReadOnly Sims As New List(Of Process)
-    Private Const Ini2 As String = "[Port]" & vbCrLf & "ID1=計量ライン1" & vbCrLf & "AD1=46" & vbCrLf & "MT1=1" & vbCrLf &
+    Private Const TwoScales As String = "[Port]" & vbCrLf & "ID1=計量ライン1" & vbCrLf & "AD1=46" & vbCrLf & "MT1=1" & vbCrLf &
         "ID2=無線はかり" & vbCrLf & "AD2=0013A20040A1B2C3" & vbCrLf & "MT2=2" & vbCrLf & "MF2=1" & vbCrLf & "WE2=30" & vbCrLf &
         "SI2=0.05" & vbCrLf & "DP2=2" & vbCrLf & "ZP=47" & vbCrLf
 
     <Fact>
     Public Sub CommSettingsMovesAScaleWithItsProductsRenamesItAndSaves()
-        StartProgram(Ini2)
+        StartProgram(TwoScales)
         データベース.Execute("INSERT INTO マスタデータ (MNo, 品名, 下限値, 上限値, 小数点) VALUES (7, 'みかん', 9.5, 10.5, 1);")
         データベース.Execute("INSERT INTO はかり別設定_記憶なし (はかりNo, 品番, MNo) VALUES (2, 1, 7);")
         データベース.Execute("INSERT INTO はかり別設定_記憶あり (はかりNo, 品番, MNo) VALUES (2, 5, 7);")
@@ -52,7 +52,7 @@ Public Class CommSettingsTests
     <Fact>
     Public Sub BluetoothRegistersADroppedPortPutsOneBackAndSaves()
         Sim("serial", "48") : Sim("serial", "45") : Sim("serial", "46") : Sim("serial", "47")
-        StartProgram(Ini2)
+        StartProgram(TwoScales)
         F.受信メイン.Show()
         F.通信設定.Show()
         F.通信設定.Bluetooth設定.PerformClick()
@@ -129,7 +129,7 @@ Public Class CommSettingsTests
     <Fact>
     Public Sub ZBeeEditsDeletesAndRestoresThePort()
         Sim("serial", "45")
-        StartProgram(Ini2 & "ID5=増設" & vbCrLf & "AD5=0013A20040A1B2C5" & vbCrLf & "MT5=2" & vbCrLf)
+        StartProgram(TwoScales & "ID5=増設" & vbCrLf & "AD5=0013A20040A1B2C5" & vbCrLf & "MT5=2" & vbCrLf)
         データベース.Execute("INSERT INTO マスタデータ (MNo, 品名, 下限値, 上限値, 小数点) VALUES (7, 'みかん', 9.5, 10.5, 1);")
         データベース.Execute("INSERT INTO はかり別設定_記憶なし (はかりNo, 品番, MNo) VALUES (2, 1, 7);")
         データベース.Execute("INSERT INTO はかり別設定_記憶なし (はかりNo, 品番, MNo) VALUES (5, 1, 7);")
@@ -214,7 +214,7 @@ Public Class CommSettingsTests
     ''' <summary>No to 通信設定's question keeps communication running, and the main screen still asks before it closes.</summary>
     <Fact>
     Public Sub NoToTheQuestionKeepsCommunicationAndTheExitQuestion()
-        StartProgram(Ini2)
+        StartProgram(TwoScales)
         F.受信メイン.Show()
         通信中 = True
         Try

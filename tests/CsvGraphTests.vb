@@ -34,12 +34,12 @@ Public Class CsvGraphTests
     End Sub
 
     Private Sub Add(ByVal At As Date, ByVal Scale As Short, ByVal MNo As Integer, ByVal NW As Double)
-        Rec(At, Scale, "MNo", MNo, "NW", NW, "CD", MNo)
+        AddRecord(At, Scale, "MNo", MNo, "NW", NW, "CD", MNo)
     End Sub
 
     ' Runs Action while a timer answers the modal windows it opens, as a user would: the save dialog gets
     ' FileName in its file name box and Save, a message OK; Seen keeps their captions.
-    Private Sub Answering(ByVal FileName As String, ByVal Action As Action)
+    Private Sub AnsweringSave(ByVal FileName As String, ByVal Action As Action)
         Dim Done As New HashSet(Of Form)
         Seen.Clear()
         Using t As New Timer With {.Interval = 200}
@@ -70,7 +70,7 @@ Public Class CsvGraphTests
         F.CSV書出.CmdはかりON.PerformClick()
         F.CSV書出.CheckBoxDayDiv.Checked = DayDiv
         F.CSV書出.CheckBoxScaleDiv.Checked = ScaleDiv
-        Answering(Path.Combine(OutDir, Name), Sub() F.CSV書出.Button1.PerformClick())
+        AnsweringSave(Path.Combine(OutDir, Name), Sub() F.CSV書出.Button1.PerformClick())
     End Sub
 
     Private Function Lines(ByVal Name As String) As String()
@@ -117,7 +117,7 @@ Public Class CsvGraphTests
 
     <Fact>
     Public Sub ExportInOneFilePerDayAndPerScale()
-        FD() ' only 日付, 時刻, はかりNo and NW
+        ShowFourFields() ' only 日付, 時刻, はかりNo and NW
         F.CSV書出.Show()
         Export("all.csv", False, False)
         Export("day.csv", True, False)
@@ -135,7 +135,7 @@ Public Class CsvGraphTests
     End Sub
 
     ' Shows only 日付, 時刻, はかりNo and NW, as 表示項目選択 leaves them.
-    Private Sub FD()
+    Private Sub ShowFourFields()
         表示フィールド = "110100"
         汎用表示フィールド = "100000"
     End Sub
@@ -151,7 +151,7 @@ Public Class CsvGraphTests
         F.CSV書出.CheckBoxDayDiv.Checked = False
         F.CSV書出.CheckBoxScaleDiv.Checked = False
         F.CSV書出.CheckBoxDel.Checked = True
-        Answering(Path.Combine(OutDir, "del.csv"), Sub() F.CSV書出.Button1.PerformClick())
+        AnsweringSave(Path.Combine(OutDir, "del.csv"), Sub() F.CSV書出.Button1.PerformClick())
         Assert.Equal(2, Lines("del.csv").Length)
         Assert.Equal(8, Query("SELECT COUNT(*) FROM 受信データ;")(0))
         Assert.Equal(0, Query("SELECT COUNT(*) FROM 受信データ WHERE はかりNo = 2 AND NW = 4.5;")(0))
@@ -160,7 +160,7 @@ Public Class CsvGraphTests
         Assert.Equal(3, F.CSV書出.VSFG日付.Rows.Count)
         Assert.Equal(3, F.CSV書出.VSFGはかり.Rows.Count)
         Choose()
-        Answering(Path.Combine(OutDir, "none.csv"), Sub() F.CSV書出.Button1.PerformClick())
+        AnsweringSave(Path.Combine(OutDir, "none.csv"), Sub() F.CSV書出.Button1.PerformClick())
         F.CSV書出.Close()
         Assert.Equal({"Save As", "DRAVEVIA"}, Seen)
         Assert.False(File.Exists(Path.Combine(OutDir, "none.csv")))
@@ -183,12 +183,12 @@ Public Class CsvGraphTests
         F.CSV書出.Cmd日付OFF.PerformClick()
         Assert.Equal(AllOff, Checks(F.CSV書出.VSFG日付))
         Assert.Equal(AllOn, Checks(F.CSV書出.VSFGはかり))
-        Answering("", Sub() F.CSV書出.Button1.PerformClick())
+        AnsweringSave("", Sub() F.CSV書出.Button1.PerformClick())
         Assert.Equal({"DRAVEVIA"}, Seen) ' the program's message, no save dialog
         F.CSV書出.Cmd日付ON.PerformClick()
         F.CSV書出.CmdはかりOFF.PerformClick()
         Assert.Equal(AllOff, Checks(F.CSV書出.VSFGはかり))
-        Answering("", Sub() F.CSV書出.Button1.PerformClick())
+        AnsweringSave("", Sub() F.CSV書出.Button1.PerformClick())
         Assert.Equal({"DRAVEVIA"}, Seen)
         F.CSV書出.Close()
         Assert.Empty(Directory.GetFiles(OutDir))
@@ -197,7 +197,7 @@ Public Class CsvGraphTests
     <Fact>
     Public Sub DayListHoldsMoreThanAThousandDays()
         For k = 2 To 1001
-            Rec(D.AddDays(-k).AddHours(12), 1, "NW", 1.0)
+            AddRecord(D.AddDays(-k).AddHours(12), 1, "NW", 1.0)
         Next
         F.CSV書出.Show()
         Assert.Equal(1003, F.CSV書出.VSFG日付.Rows.Count)
@@ -259,7 +259,7 @@ Public Class CsvGraphTests
     Public Sub GraphCsvButtonExportsItsDayAndScale()
         F.グラフ.Show()
         F.グラフ.ComboはかりNo.SelectedIndex = 2
-        Answering(Path.Combine(OutDir, "g.csv"), Sub() F.グラフ.ButtonCSV.PerformClick())
+        AnsweringSave(Path.Combine(OutDir, "g.csv"), Sub() F.グラフ.ButtonCSV.PerformClick())
         F.グラフ.Close()
         Assert.Equal({"Save As", "DRAVEVIA"}, Seen)
         Assert.Equal({"g_はかりNo2_ライン2_" & D.ToString("yyMMdd") & ".csv"}, Directory.GetFiles(OutDir).Select(Function(f) Path.GetFileName(f)))

@@ -10,8 +10,8 @@ Public Class DbWriteTests
         データベース.Execute("INSERT INTO はかり別設定_記憶なし (はかりNo, 品番, MNo) VALUES (2, 0, 7);")
         pfGetHakariNoMemory()
         ' The fields of "NW   12.50kg,CD05,XX9,PL    12.0kg," as the receive routine splits them, unit kg.
-        For y = 1 To 128
-            分割プロトコルデータ(y) = ""
+        For i = 1 To 128
+            分割プロトコルデータ(i) = ""
         Next
         分割プロトコルデータ(1) = "NW   12.50kg"
         分割プロトコルデータ(2) = "CD05"

@@ -14,10 +14,10 @@ Public Class ListTests
     Public Sub ListShowsTheDaysRowsAndTheChosenScaleAndTakesNewOnes()
         Start("DLH=1" & vbCrLf & "FD=111111" & vbCrLf)
         Dim t0 As Date = 日付
-        Rec(t0.AddHours(-2), 1, "NW", 10.0)
-        Rec(t0.AddHours(1), 1, "NW", 10.6, "LL", 9.8, "LH", 10.4)
-        Rec(t0.AddHours(2), 2, "NW", 5.0)
-        Rec(t0.AddHours(3), 1, "NW", 9.5, "LL", 9.8, "LH", 10.4)
+        AddRecord(t0.AddHours(-2), 1, "NW", 10.0)
+        AddRecord(t0.AddHours(1), 1, "NW", 10.6, "LL", 9.8, "LH", 10.4)
+        AddRecord(t0.AddHours(2), 2, "NW", 5.0)
+        AddRecord(t0.AddHours(3), 1, "NW", 9.5, "LL", 9.8, "LH", 10.4)
         Try
             OpenList()
             Assert.Equal({"日付", "時刻", "シリアル", "はかりNo", "単位", "MNo", "正味重量"}, Captions().Take(7))
@@ -34,8 +34,8 @@ Public Class ListTests
             Assert.Equal(2, F.受信リスト.VSFG.Rows.Count)
 
             ' A weighing as 計測データ受信 hands it on: the new record of the shown scale joins the list.
-            Rec(t0.AddHours(4), 1, "NW", 10.0)
-            Rec(t0.AddHours(5), 2, "NW", 5.5)
+            AddRecord(t0.AddHours(4), 1, "NW", 10.0)
+            AddRecord(t0.AddHours(5), 2, "NW", 5.5)
             受信データ書込()
             Assert.Equal(3, F.受信リスト.VSFG.Rows.Count)
             Assert.Equal({"2", "5.5"}, {Cell(2, "シリアル"), Cell(2, "正味重量")})
@@ -47,7 +47,7 @@ Public Class ListTests
     <Fact>
     Public Sub DisplayItemsSaveWritesTheFlagsAndReloadsTheList()
         Start("FD=011111" & vbCrLf)
-        Rec(日付.AddHours(1), 1, "NW", 10.0, "PL", 9.0)
+        AddRecord(日付.AddHours(1), 1, "NW", 10.0, "PL", 9.0)
         Try
             OpenList()
             Assert.Equal("時刻", Captions()(0))
@@ -76,10 +76,10 @@ Public Class ListTests
     Public Sub SettingsSaveWritesSystemAndShowsThePastDayFromTheStartTime()
         Start("FD=111111" & vbCrLf)
         Dim y As Date = 日付.AddDays(-1)
-        Rec(y.AddHours(5), 1, "NW", 1.0)
-        Rec(y.AddHours(10), 1, "NW", 2.0)
-        Rec(日付.AddHours(5), 2, "NW", 3.0)
-        Rec(日付.AddHours(7), 1, "NW", 4.0)
+        AddRecord(y.AddHours(5), 1, "NW", 1.0)
+        AddRecord(y.AddHours(10), 1, "NW", 2.0)
+        AddRecord(日付.AddHours(5), 2, "NW", 3.0)
+        AddRecord(日付.AddHours(7), 1, "NW", 4.0)
         Try
             OpenList()
             Assert.Equal({"3", "4"}, {Cell(1, "正味重量"), Cell(2, "正味重量")})
@@ -115,8 +115,8 @@ Public Class ListTests
     <Fact>
     Public Sub SettingsRefuseOver60DaysOrTextKeepDaysOnZeroAndTakeHeaderColumnsAlone()
         Start("DHN=15" & vbCrLf & "FD=000000" & vbCrLf)
-        Rec(日付.AddDays(-3), 1, "NW", 1.0)
-        Rec(日付.AddHours(1), 1, "NW", 2.0)
+        AddRecord(日付.AddDays(-3), 1, "NW", 1.0)
+        AddRecord(日付.AddHours(1), 1, "NW", 2.0)
         Try
             OpenList()
             Assert.Equal({"正味重量"}, Captions().Take(1))
@@ -150,8 +150,8 @@ Public Class ListTests
     <Fact>
     Public Sub ListOfASavedScaleWithoutANameShowsAll()
         Start("FD=111111" & vbCrLf & "DSP=3" & vbCrLf)
-        Rec(日付.AddHours(1), 1, "NW", 1.0)
-        Rec(日付.AddHours(2), 2, "NW", 2.0)
+        AddRecord(日付.AddHours(1), 1, "NW", 1.0)
+        AddRecord(日付.AddHours(2), 2, "NW", 2.0)
         Try
             OpenList()
             Assert.Equal("全て", F.受信リスト.Combo表示.Text)
@@ -176,7 +176,7 @@ Public Class ListTests
             New Object() {"Under", "NW", 99.0, "PL", 100.0, "PH", 5.0},
             New Object() {"Under", "NW", 99.0, "PL", 100.0}}
         For i = 0 To rows.Length - 1
-            Rec(日付.AddMinutes(i + 1), 1, rows(i).Skip(1).ToArray())
+            AddRecord(日付.AddMinutes(i + 1), 1, rows(i).Skip(1).ToArray())
         Next
         Try
             OpenList()
@@ -196,7 +196,7 @@ Public Class ListTests
         Start("FD=111111" & vbCrLf)
         集計開始時刻 = CDate(Now.AddHours(1).ToString("HH:mm"))
         日付 = Date.FromOADate(Today.ToOADate + 集計開始時刻.ToOADate)
-        Rec(Now.AddMinutes(-30), 1, "NW", 7.0)
+        AddRecord(Now.AddMinutes(-30), 1, "NW", 7.0)
         Try
             OpenList()
             Raise(F.受信メイン, "Timer問い合わせ_Tick", Nothing, EventArgs.Empty)
@@ -212,11 +212,11 @@ Public Class ListTests
     <Fact>
     Public Sub DeleteRemovesTheSelectedRowsOfTheShownScaleAfterYes()
         Start("FD=111111" & vbCrLf & "DSP=1" & vbCrLf)
-        Rec(日付.AddHours(-1), 1, "NW", 0.5)
-        Rec(日付.AddHours(1), 1, "NW", 1.0)
-        Rec(日付.AddHours(2), 2, "NW", 2.0)
-        Rec(日付.AddHours(3), 1, "NW", 3.0)
-        Rec(日付.AddHours(4), 1, "NW", 4.0)
+        AddRecord(日付.AddHours(-1), 1, "NW", 0.5)
+        AddRecord(日付.AddHours(1), 1, "NW", 1.0)
+        AddRecord(日付.AddHours(2), 2, "NW", 2.0)
+        AddRecord(日付.AddHours(3), 1, "NW", 3.0)
+        AddRecord(日付.AddHours(4), 1, "NW", 4.0)
         Try
             OpenList()
             F.受信リスト.VSFG.Select(2, 0, 3, 0, False)

@@ -58,7 +58,7 @@ Friend Module TestEnv
     End Function
 
     ''' <summary>Writes a record of 受信データ: its time, scale (kg), and header values given as name, value, ...</summary>
-    Friend Sub Rec(ByVal t As Date, ByVal scale As Short, ByVal ParamArray headers() As Object)
+    Friend Sub AddRecord(ByVal t As Date, ByVal scale As Short, ByVal ParamArray headers() As Object)
         Dim rs = データベース.OpenRecordset("SELECT * FROM 受信データ;", DAO.RecordsetTypeEnum.dbOpenDynaset, DAO.RecordsetOptionEnum.dbSeeChanges, DAO.LockTypeEnum.dbOptimistic)
         rs.AddNew()
         rs.Fields("受信日時").Value = t
